@@ -1,0 +1,144 @@
+Imports ZalvaNor
+Imports App_Class_Library
+
+Public Class Splasher
+    '构造函数
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    '创建Splash窗体
+    Private Shared mySplasher As frmSplash
+
+    '创建线程来承载Splash
+    Private Shared MySplashThread As System.Threading.Thread
+
+    '线程过程来实例化和运行Splash窗体
+    Public Shared Sub ShowThread()
+        mySplasher = New frmSplash
+        Application.Run(mySplasher)
+    End Sub
+
+    '用于显示Splash对象的共享方法
+    Public Shared Sub Show()
+        ' Only one splash thread is ever created; later calls do nothing.
+        If MySplashThread Is Nothing = False Then Exit Sub
+        MySplashThread = New System.Threading.Thread(AddressOf ShowThread)
+        ' A background thread lets the process exit without waiting for the splash form.
+        MySplashThread.IsBackground = True
+        ' Windows Forms needs a single-threaded apartment on the thread that runs a form.
+        MySplashThread.ApartmentState = Threading.ApartmentState.STA
+        MySplashThread.Start()
+    End Sub
+
+End Class
+
+Public Class MainMenuSet
+    Sub LogIn()
+        Dim Odb As ToolBarButton
+        For Each Odb In MDIMainForm.tbrToolBar.Buttons
+            Odb.Enabled = True
+        Next
+        Dim i As XP_Style_Control_Library.MenuItem
+        For Each i In MDIMainForm.MainMenu1.MenuItems
+            i.Enabled = True
+        Next
+        For Each i In MDIMainForm.MnuSystemSet.MenuItems
+            i.Enabled = True
+        Next
+        With MDIMainForm
+            .mnuReLogIn.Enabled = False
+            ' Only users ranked 超级用户 or higher get this menu.
+            .MenuItem13.Enabled = UserInfo.PPD >= Functions.PopedomDegree.超级用户
+        End With
+    End Sub
+
+    Sub LogOut()
+        Dim f As Form
+        For Each f In MDIMainForm.MdiChildren
+            f.Close()
+        Next
+        For Each db As ToolBarButton In MDIMainForm.tbrToolBar.Buttons
+            If db Is MDIMainForm.tbrExitSystem Then
+                db.Enabled = True
+            Else
+                db.Enabled = False
+            End If
+        Next
+        For Each i As XP_Style_Control_Library.MenuItem In MDIMainForm.MainMenu1.MenuItems
+            ' System settings and technical support stay usable after logout so the user can log
+            ' in again or exit.
+            If i Is MDIMainForm.MnuSystemSet Then Continue For
+            If i Is MDIMainForm.mnuTechnicSupport Then Continue For
+            i.Enabled = False
+        Next
+        For Each i As XP_Style_Control_Library.MenuItem In MDIMainForm.MnuSystemSet.MenuItems
+            i.Enabled = False
+        Next
+        With MDIMainForm
+            .MnuSystemSet.Enabled = True
+            .mnuReLogIn.Enabled = True
+            .mnuSystemExit.Enabled = True
+        End With
+    End Sub
+End Class
+
+Module Variable
+    Public ApCls As AppConfig
+    Public AdoNet As ADO_Dot_Net
+    Public UserInfo As UserInformation
+    Public Fun As Functions
+    Public FCL As FormsCollect
+    Public MDIMainForm As MDIfrmMain
+    Public MoneyDispose As Functions.MoneyDisposeEnum
+    Public Tip As New TipBar
+    Public Err As Error_Dispose
+    Public CurrentXiaoQuName As String
+    Public CurrentXiaoQuCode As String
+End Module
+
+Module MainSub
+    <STAThread()> _
+    Public Sub Main()
+        Try
+            Dim mymod As Diagnostics.Process = Diagnostics.Process.GetCurrentProcess
+            Dim mooel() As Diagnostics.Process = Diagnostics.Process.GetProcessesByName(mymod.ProcessName)
+            ' The list includes this process, so an upper bound above zero means another copy is
+            ' running.
+            If UBound(mooel) > 0 Then
+                ' 292 is Yes/No with a question icon and No as default; 7 is No, which ends this
+                ' copy, while Yes kills every other copy.
+                If MsgBox("您需要加载的程序正在运行 ..." & vbNewLine & vbNewLine & "是否重新加载？", 292, "重新加载？") = 7 Then
+                    mymod.Kill()
+                Else
+                    For Each p As Diagnostics.Process In mooel
+                        If p Is mymod = False Then
+                            p.Kill()
+                        End If
+                    Next
+                End If
+            End If
+            Splasher.Show()
+            ApCls = New AppConfig
+            AdoNet = New ADO_Dot_Net(ApCls.ConnectString)
+            UserInfo = New UserInformation
+            Fun = New Functions
+            FCL = New FormsCollect
+            Err = New Error_Dispose
+            Dim frmMain As New MDIfrmMain
+            Tip = frmMain.TipBar1
+            FCL.MdiForm = frmMain
+            MDIMainForm = frmMain
+            ' An empty setting falls back to rounding half up; any other value must convert to an
+            ' integer or startup fails.
+            If Trim(ApCls.Parameter("货币角分位处理方式")) = "" Then
+                MoneyDispose = Functions.MoneyDisposeEnum.四舍五入
+            Else
+                MoneyDispose = CInt(ApCls.Parameter("货币角分位处理方式"))
+            End If
+            Application.Run(frmMain)
+        Catch ex As Exception
+            Err.Disposal(ex, False, "")
+        End Try
+    End Sub
+End Module

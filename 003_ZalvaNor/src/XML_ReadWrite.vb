@@ -1,0 +1,3 @@
+Public Class XML_ReadWrite
+
+End Class
