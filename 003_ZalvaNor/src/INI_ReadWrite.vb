@@ -63,7 +63,7 @@ Public Class INI_ReadWrite
     ' 此类（Class）是用来读写 .INI 文件，用法如下：
     ' 1. 首先使用 Section 设定要访问 INI 的那个节
     '=====================================================
-    Public Property KeyValue() As String
+    Public Property CurrentKeyValue() As String
         Set(ByVal Value As String)
             mKeyValue = Value
             Try
@@ -96,7 +96,7 @@ Public Class INI_ReadWrite
             End Try
         End Set
         Get
-            KeyValue = mKeyValue
+            CurrentKeyValue = mKeyValue
         End Get
     End Property
     '*************************************************************************
@@ -113,26 +113,26 @@ Public Class INI_ReadWrite
             ' Assigning KeyWord is what reads the file. Its setter looks up the key and caches the
             ' decoded value in mKeyValue.
             KeyWord = m_KeyWord
-            ' Inside this Get, KeyValue on the left is the return value, while Me.KeyValue calls
+            ' Inside this Get, KeyValue on the left is the return value, while Me.CurrentKeyValue calls
             ' the parameterless property. The file was already read when KeyWord was assigned
             ' above.
-            KeyValue = Me.KeyValue
+            KeyValue = Me.CurrentKeyValue
         End Get
         Set(ByVal Value As String)
             ' The key is read from the file before the new value is written.
             KeyWord = m_KeyWord
-            Me.KeyValue = Value
+            Me.CurrentKeyValue = Value
         End Set
     End Property
     Default Public Property KeyValue(ByVal m_Section As String, ByVal m_KeyWord As String) As String
         Get
             ' The section is set first, then the key, whose setter triggers the read.
             KeyWord(m_Section) = m_KeyWord
-            KeyValue = Me.KeyValue
+            KeyValue = Me.CurrentKeyValue
         End Get
         Set(ByVal Value As String)
             KeyWord(m_Section) = m_KeyWord
-            Me.KeyValue = Value
+            Me.CurrentKeyValue = Value
         End Set
     End Property
     ' =========================================================
