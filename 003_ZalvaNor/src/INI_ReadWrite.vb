@@ -27,7 +27,7 @@ Public Class INI_ReadWrite
     Private Declare Function WritePrivateProfileString Lib "kernel32" _
      Alias "WritePrivateProfileStringA" _
      (ByVal lpApplicationName As String, _
-     ByVal lpKeyName As String, ByVal lpString As String, _
+     ByVal lpKeyName As String, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpString As String, _
      ByVal lpFileName As String) As Int32
 
     '=======================================================

@@ -1,0 +1,12 @@
+' 物业退费收据：退费收据头（feesumtable_pri_return，表名 feesumtable_pri）和退费明细（feesumtable_return，表名 feesumtable）。
+Public Class cptTuiFeiBill
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public ReadOnly Property Section6 As CrystalDecisions.CrystalReports.Engine.Section = AddSection("text2")
+    Public ReadOnly Property Section7 As CrystalDecisions.CrystalReports.Engine.Section = AddSection("text14")
+
+    Public Sub New()
+        MyBase.New("feesumtable_pri.ReceiptNo", "Fang", "OwnerName", "DayTime", "JiaoFeiFangShi", "SumFee", "UCase", "ZhangHuYuE", "Operator",
+                   "No", "Year", "Month", "Caption", "LastReading", "ThisReading", "Amount", "FeeRate", "Fee")
+    End Sub
+End Class
