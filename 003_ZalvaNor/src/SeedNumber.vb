@@ -334,9 +334,12 @@ Public Class SeedNumber
                         Exit Do
                     End If
                 Else
-                    ' With more than one row, the lowest row by text order is a returned number
+                    ' With more than one row, the numerically lowest row is a returned number
                     ' and is issued before the stored next value.
                     Seed = SQL.RowItem("Slave")
+                    For i = 1 To MyIf - 1
+                        If Val(SQL.RowItem(i, "Slave")) < Val(Seed) Then Seed = SQL.RowItem(i, "Slave")
+                    Next
                     If Val(Seed) <> 0 Then
                         If ((mStartValue <> "") And (mPrefixLength > 0)) Then  '除了序列号以外的情况
                             If Not (Len(Seed) = Len(mStartValue) + 1 And Left(Seed, Len(mPrefix)) = mPrefix And Val(Right(Seed, mPrefixLength)) <> 0) Then
