@@ -41,7 +41,7 @@ Partial Friend Class FrmUser
         Me.cboUser.BackColor = System.Drawing.Color.WhiteSmoke
         Me.cboUser.Caption = "cboUser"
         Me.cboUser.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cboUser.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.simple_List
+        Me.cboUser.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Simple
         Me.cboUser.EnterFindItem = True
         Me.cboUser.EnterNullSendTab = False
         Me.cboUser.EnterSendTab = True
@@ -69,7 +69,7 @@ Partial Friend Class FrmUser
         Me.cmdExit.EnterRaiseClick = True
         Me.cmdExit.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdExit.Icon = CType(resources.GetObject("cmdExit.Icon"), System.Drawing.Image)
-        Me.cmdExit.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdExit.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdExit.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdExit.Location = New System.Drawing.Point(454, 288)
         Me.cmdExit.Name = "cmdExit"
@@ -87,7 +87,7 @@ Partial Friend Class FrmUser
         Me.cmdCancel.EnterRaiseClick = True
         Me.cmdCancel.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdCancel.Icon = Nothing
-        Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdCancel.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdCancel.Location = New System.Drawing.Point(368, 288)
         Me.cmdCancel.Name = "cmdCancel"
@@ -105,7 +105,7 @@ Partial Friend Class FrmUser
         Me.cmdOK.EnterRaiseClick = True
         Me.cmdOK.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdOK.Icon = Nothing
-        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdOK.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdOK.Location = New System.Drawing.Point(282, 288)
         Me.cmdOK.Name = "cmdOK"
@@ -122,7 +122,7 @@ Partial Friend Class FrmUser
         Me.cmdEdit.EnterRaiseClick = True
         Me.cmdEdit.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdEdit.Icon = Nothing
-        Me.cmdEdit.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdEdit.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdEdit.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdEdit.Location = New System.Drawing.Point(196, 288)
         Me.cmdEdit.Name = "cmdEdit"
@@ -139,7 +139,7 @@ Partial Friend Class FrmUser
         Me.cmdAdd.EnterRaiseClick = True
         Me.cmdAdd.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdAdd.Icon = Nothing
-        Me.cmdAdd.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdAdd.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdAdd.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdAdd.Location = New System.Drawing.Point(110, 288)
         Me.cmdAdd.Name = "cmdAdd"
@@ -156,7 +156,7 @@ Partial Friend Class FrmUser
         Me.cmdDelete.EnterRaiseClick = True
         Me.cmdDelete.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdDelete.Icon = CType(resources.GetObject("cmdDelete.Icon"), System.Drawing.Image)
-        Me.cmdDelete.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdDelete.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdDelete.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdDelete.Location = New System.Drawing.Point(24, 288)
         Me.cmdDelete.Name = "cmdDelete"
@@ -244,7 +244,7 @@ Partial Friend Class FrmUser
         Me.cboPope.BackColor = System.Drawing.SystemColors.Window
         Me.cboPope.Caption = "cboPope"
         Me.cboPope.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cboPope.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Drop_List
+        Me.cboPope.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboPope.Enabled = False
         Me.cboPope.EnterFindItem = True
         Me.cboPope.EnterNullSendTab = False

@@ -1003,7 +1003,7 @@ Partial Class MDIfrmMain
         Me.Panel1.TextAlignment = XP_Style_Control_Library.StatusBar.Panel.AlignmentEnum.Center
         Me.Panel1.Tip = Nothing
         Me.Panel1.Top = 0
-        Me.Panel1.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Standard
+        Me.Panel1.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Fixed
         Me.Panel1.Visible = True
         Me.Panel1.Width = 46
         '
@@ -1024,7 +1024,7 @@ Partial Class MDIfrmMain
         Me.Panel2.TextAlignment = XP_Style_Control_Library.StatusBar.Panel.AlignmentEnum.Center
         Me.Panel2.Tip = Nothing
         Me.Panel2.Top = 0
-        Me.Panel2.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Standard
+        Me.Panel2.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Fixed
         Me.Panel2.Visible = True
         Me.Panel2.Width = 46
         '
@@ -1045,7 +1045,7 @@ Partial Class MDIfrmMain
         Me.Panel3.TextAlignment = XP_Style_Control_Library.StatusBar.Panel.AlignmentEnum.Center
         Me.Panel3.Tip = Nothing
         Me.Panel3.Top = 0
-        Me.Panel3.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.AutoWidth
+        Me.Panel3.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Spring
         Me.Panel3.Visible = True
         Me.Panel3.Width = 490
         '
@@ -1066,7 +1066,7 @@ Partial Class MDIfrmMain
         Me.Panel4.TextAlignment = XP_Style_Control_Library.StatusBar.Panel.AlignmentEnum.Center
         Me.Panel4.Tip = Nothing
         Me.Panel4.Top = 0
-        Me.Panel4.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Standard
+        Me.Panel4.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Fixed
         Me.Panel4.Visible = True
         Me.Panel4.Width = 46
         '
@@ -1087,7 +1087,7 @@ Partial Class MDIfrmMain
         Me.Panel5.TextAlignment = XP_Style_Control_Library.StatusBar.Panel.AlignmentEnum.Center
         Me.Panel5.Tip = Nothing
         Me.Panel5.Top = 0
-        Me.Panel5.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Standard
+        Me.Panel5.Type = XP_Style_Control_Library.StatusBar.Panel.PanelTypeEnum.Fixed
         Me.Panel5.Visible = True
         Me.Panel5.Width = 46
         '

@@ -592,6 +592,22 @@ Public Class MDIfrmMain
         Variable.FCL.Show(New xitongshujuchushihua, False)
     End Sub
 
+    Private Sub mnuHorizontalTile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHorizontalTile.Click
+        Me.LayoutMdi(MdiLayout.TileHorizontal)
+    End Sub
+
+    Private Sub mnuVerticalTile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuVerticalTile.Click
+        Me.LayoutMdi(MdiLayout.TileVertical)
+    End Sub
+
+    Private Sub mnuCascade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCascade.Click
+        Me.LayoutMdi(MdiLayout.Cascade)
+    End Sub
+
+    Private Sub mnuArrangeIcon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArrangeIcon.Click
+        Me.LayoutMdi(MdiLayout.ArrangeIcons)
+    End Sub
+
 #Region "菜单配置数据"
 
     ''' <summary>

@@ -49,7 +49,7 @@ Public Class MainMenuSet
         With MDIMainForm
             .mnuReLogIn.Enabled = False
             ' Only users ranked 超级用户 or higher get this menu.
-            .MenuItem13.Enabled = UserInfo.PPD >= Functions.PopedomDegree.超级用户
+            .MenuItem13.Enabled = UserInfo.PPD >= UserInformation.UserPopedomEnum.SuperUser
         End With
     End Sub
 
@@ -95,6 +95,7 @@ Module Variable
     Public Err As Error_Dispose
     Public CurrentXiaoQuName As String
     Public CurrentXiaoQuCode As String
+    Public Const FenMingName As String = ""
 End Module
 
 Module MainSub
@@ -132,7 +133,7 @@ Module MainSub
             ' An empty setting falls back to rounding half up; any other value must convert to an
             ' integer or startup fails.
             If Trim(ApCls.Parameter("货币角分位处理方式")) = "" Then
-                MoneyDispose = Functions.MoneyDisposeEnum.四舍五入
+                MoneyDispose = Functions.MoneyDisposeEnum.厘位四舍五入
             Else
                 MoneyDispose = CInt(ApCls.Parameter("货币角分位处理方式"))
             End If

@@ -242,7 +242,7 @@ Partial Class frmDanYuanSet
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -332,7 +332,7 @@ Partial Class frmDanYuanSet
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False

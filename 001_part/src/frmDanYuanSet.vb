@@ -13,7 +13,7 @@ Public Class frmDanYuanSet
 #End Region
     Sub frmDongZuangSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '初始化小区码
-        cboXiaoQu.DataSource("caption", "code", , , , AdoNet.DataTableTo("select * from xiaoqu_infotable order by code"))
+        cboXiaoQu.DataSource("caption", "code") = AdoNet.DataTableTo("select * from xiaoqu_infotable order by code")
         cboXiaoQu.DataToItem(CurrentXiaoQuCode)
 
         If UserInfo.PPD < 3 Then '权限不足锁定
@@ -21,7 +21,7 @@ Public Class frmDanYuanSet
             cboXiaoQu.Enabled = False
         End If
         '加载窗体后文本框清0
-        ActiveX_Property.Texts(, txtCode, txtCaption)
+        ActiveX_Property.Texts("", txtCode, txtCaption)
         ' Loads every unit of the current estate once; choosing a building only filters this table
         ' in memory.
         adoxiaoqu.DataTableTo("Select Code,Caption From Property_DanYuanInfo Where XiaoQuCode='" & CurrentXiaoQuCode & "'")
@@ -57,7 +57,7 @@ Public Class frmDanYuanSet
         Try
             isAdd = True
             '文本框清0
-            ActiveX_Property.Texts(, txtCode, txtCaption)
+            ActiveX_Property.Texts("", txtCode, txtCaption)
             '启用编辑
             ActiveX_Property.Enableds(True, txtCode, txtCaption, cmdOK, cmdCancel, False, grd, cboZhuang, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
             '焦点传递
@@ -148,7 +148,7 @@ Public Class frmDanYuanSet
             Exit Sub
         End If
         ' Buildings are loaded for CurrentXiaoQuCode, not for the item shown in cboXiaoQu.
-        cboZhuang.DataSource("caption", "code", , , , AdoNet.DataTableTo("select * from Property_ZhuangDongInfo where xiaoqucode='" & CurrentXiaoQuCode & "'"))
+        cboZhuang.DataSource("caption", "code") = AdoNet.DataTableTo("select * from Property_ZhuangDongInfo where xiaoqucode='" & CurrentXiaoQuCode & "'")
         cboZhuang.DataToItem(apZhuang.Parameter(), , True)
     End Sub
 End Class

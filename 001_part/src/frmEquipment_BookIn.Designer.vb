@@ -169,7 +169,7 @@ Partial Class frmEquipment_BookIn
     Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
     Me.cmdReturn.EnterRaiseClick = True
     Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-    Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.RightOfCaption
+    Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
     Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
     Me.cmdReturn.Location = New System.Drawing.Point(538, 320)
     Me.cmdReturn.Name = "cmdReturn"
@@ -184,7 +184,7 @@ Partial Class frmEquipment_BookIn
     Me.cmdCancel.Enabled = False
     Me.cmdCancel.EnterRaiseClick = True
     Me.cmdCancel.Icon = CType(resources.GetObject("cmdCancel.Icon"), System.Drawing.Image)
-    Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.RightOfCaption
+    Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
     Me.cmdCancel.IconSize = New System.Drawing.Size(16, 16)
     Me.cmdCancel.Location = New System.Drawing.Point(452, 320)
     Me.cmdCancel.Name = "cmdCancel"
@@ -199,7 +199,7 @@ Partial Class frmEquipment_BookIn
     Me.cmdOK.Enabled = False
     Me.cmdOK.EnterRaiseClick = True
     Me.cmdOK.Icon = CType(resources.GetObject("cmdOK.Icon"), System.Drawing.Image)
-    Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.RightOfCaption
+    Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
     Me.cmdOK.IconSize = New System.Drawing.Size(16, 16)
     Me.cmdOK.Location = New System.Drawing.Point(366, 320)
     Me.cmdOK.Name = "cmdOK"
@@ -214,7 +214,7 @@ Partial Class frmEquipment_BookIn
     Me.cmdModify.Enabled = False
     Me.cmdModify.EnterRaiseClick = True
     Me.cmdModify.Icon = Nothing
-    Me.cmdModify.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.RightOfCaption
+    Me.cmdModify.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
     Me.cmdModify.IconSize = New System.Drawing.Size(16, 16)
     Me.cmdModify.Location = New System.Drawing.Point(280, 320)
     Me.cmdModify.Name = "cmdModify"
@@ -228,7 +228,7 @@ Partial Class frmEquipment_BookIn
     Me.cmdAdd.Cursor = System.Windows.Forms.Cursors.Hand
     Me.cmdAdd.EnterRaiseClick = True
     Me.cmdAdd.Icon = Nothing
-    Me.cmdAdd.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.RightOfCaption
+    Me.cmdAdd.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
     Me.cmdAdd.IconSize = New System.Drawing.Size(16, 16)
     Me.cmdAdd.Location = New System.Drawing.Point(194, 320)
     Me.cmdAdd.Name = "cmdAdd"
@@ -243,7 +243,7 @@ Partial Class frmEquipment_BookIn
     Me.cmdDelete.Enabled = False
     Me.cmdDelete.EnterRaiseClick = True
     Me.cmdDelete.Icon = CType(resources.GetObject("cmdDelete.Icon"), System.Drawing.Image)
-    Me.cmdDelete.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.RightOfCaption
+    Me.cmdDelete.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
     Me.cmdDelete.IconSize = New System.Drawing.Size(16, 16)
     Me.cmdDelete.Location = New System.Drawing.Point(108, 320)
     Me.cmdDelete.Name = "cmdDelete"
@@ -258,7 +258,7 @@ Partial Class frmEquipment_BookIn
     Me.cmdPrint.Enabled = False
     Me.cmdPrint.EnterRaiseClick = True
     Me.cmdPrint.Icon = CType(resources.GetObject("cmdPrint.Icon"), System.Drawing.Image)
-    Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.RightOfCaption
+    Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
     Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)
     Me.cmdPrint.Location = New System.Drawing.Point(22, 320)
     Me.cmdPrint.Name = "cmdPrint"
@@ -291,7 +291,7 @@ Partial Class frmEquipment_BookIn
     Me.grd.BackColorFixed = System.Drawing.SystemColors.Control
     Me.grd.BackColorSel = System.Drawing.Color.RoyalBlue
     Me.grd.Caption = "所有设备列表"
-    Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleCenter
+    Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
     Me.grd.CaptionColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
     Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
     Me.grd.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -303,15 +303,15 @@ Partial Class frmEquipment_BookIn
     Me.grd.ColSign = False
     Me.grd.ColumnWidth_Design = "18|80|150"
     Me.grd.DeleteCell = True
-    Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.DeleteForm
+    Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
     Me.grd.EditMode = False
     Me.grd.EmptySetSign = False
     Me.grd.FixedCols = 1
-    Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleLeft
+    Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
     Me.grd.FixedRows = 1
     Me.grd.FlatManner = False
     Me.grd.FootNote = ""
-    Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleRight
+    Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Right_Center
     Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
     Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
     Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -319,7 +319,7 @@ Partial Class frmEquipment_BookIn
     Me.grd.GridBackColor = System.Drawing.SystemColors.Window
     Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
     Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-    Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Cell
+    Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
     Me.grd.LeftCol = 1
     Me.grd.LetAlone = False
     Me.grd.Location = New System.Drawing.Point(14, 14)
@@ -333,7 +333,7 @@ Partial Class frmEquipment_BookIn
     Me.grd.Rows = 3
     Me.grd.RowSel = 1
     Me.grd.RowSign = False
-    Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Very
+    Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Vertical
     Me.grd.SelectionLength = 0
     Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.ByRow
     Me.grd.SelectionStart = 1

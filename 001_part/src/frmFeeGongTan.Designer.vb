@@ -111,7 +111,7 @@ Partial Class frmFeeGongTan
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(210, Byte), Integer), CType(CType(220, Byte), Integer), CType(CType(240, Byte), Integer))
         Me.grd.Caption = ""
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignGeneral
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.General
         Me.grd.CaptionColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -123,15 +123,15 @@ Partial Class frmFeeGongTan
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "20|0|55|85|40||68|0|0"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.flexDeleteRow
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignCenterCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignLeftCenter
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.Red
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.Color.Black
@@ -139,12 +139,12 @@ Partial Class frmFeeGongTan
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.flexHighlightAlways
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(13, 56)
         Me.grd.LockedCell = False
-        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.flexMergeNever
+        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.Never
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
@@ -155,7 +155,7 @@ Partial Class frmFeeGongTan
         Me.grd.RowSign = False
         Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Both
         Me.grd.SelectionLength = 0
-        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.flexSelectionByRow
+        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.ByRow
         Me.grd.SelectionStart = 1
         Me.grd.SignChar_Selected = "√"
         Me.grd.SignChar_UnSelected = ""
@@ -222,7 +222,7 @@ Partial Class frmFeeGongTan
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False
@@ -243,7 +243,7 @@ Partial Class frmFeeGongTan
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -273,7 +273,7 @@ Partial Class frmFeeGongTan
         Me.cboDanYuan.BackColor = System.Drawing.Color.White
         Me.cboDanYuan.Caption = "cboDanYuan"
         Me.cboDanYuan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboDanYuan.EnterFindItem = True
         Me.cboDanYuan.EnterNullSendTab = False
         Me.cboDanYuan.EnterSendTab = False
@@ -310,7 +310,7 @@ Partial Class frmFeeGongTan
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.cboZhuang)
         Me.GroupBox1.Controls.Add(Me.Label2)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.NoBorder
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Flat
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(423, 87)
         Me.GroupBox1.Name = "GroupBox1"
@@ -331,7 +331,7 @@ Partial Class frmFeeGongTan
         Me.GroupBox2.Controls.Add(Me.Label4)
         Me.GroupBox2.Controls.Add(Me.Label5)
         Me.GroupBox2.Controls.Add(Me.Label6)
-        Me.GroupBox2.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.NoBorder
+        Me.GroupBox2.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Flat
         Me.GroupBox2.LineColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.GroupBox2.Location = New System.Drawing.Point(423, 199)
         Me.GroupBox2.Name = "GroupBox2"
@@ -365,7 +365,7 @@ Partial Class frmFeeGongTan
         Me.cboYear.BackColor = System.Drawing.Color.White
         Me.cboYear.Caption = "cboYear"
         Me.cboYear.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboYear.EnterFindItem = True
         Me.cboYear.EnterNullSendTab = False
         Me.cboYear.EnterSendTab = False
@@ -386,7 +386,7 @@ Partial Class frmFeeGongTan
         Me.cboMonth.BackColor = System.Drawing.Color.White
         Me.cboMonth.Caption = "cboMonth"
         Me.cboMonth.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboMonth.EnterFindItem = True
         Me.cboMonth.EnterNullSendTab = False
         Me.cboMonth.EnterSendTab = False
@@ -473,7 +473,7 @@ Partial Class frmFeeGongTan
         Me.cboFeeItem.BackColor = System.Drawing.Color.White
         Me.cboFeeItem.Caption = "cboFeeItem"
         Me.cboFeeItem.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeItem.EnterFindItem = True
         Me.cboFeeItem.EnterNullSendTab = False
         Me.cboFeeItem.EnterSendTab = False
@@ -572,7 +572,7 @@ Partial Class frmFeeGongTan
         Me.GroupBox3.CausesValidation = False
         Me.GroupBox3.Controls.Add(Me.rboTiHuan)
         Me.GroupBox3.Controls.Add(Me.rboLeiJi)
-        Me.GroupBox3.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.NoBorder
+        Me.GroupBox3.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Flat
         Me.GroupBox3.LineColor = System.Drawing.Color.SteelBlue
         Me.GroupBox3.Location = New System.Drawing.Point(126, -6)
         Me.GroupBox3.Name = "GroupBox3"

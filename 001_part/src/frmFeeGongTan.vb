@@ -32,11 +32,11 @@ Public Class frmFeeGongTan
     End Sub
 
     Private Sub cmdSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectAll.Click
-        Call grd.SignCharSet(-1, 0, XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSChecked)
+        Call grd.SignCharSet(-1, 0, XP_Style_Control_Library.EditGrid.SelectedEnum.Selected)
     End Sub
 
     Private Sub cmdSelectNot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectNot.Click
-        Call grd.SignCharSet(-1, 0, XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSUnChecked)
+        Call grd.SignCharSet(-1, 0, XP_Style_Control_Library.EditGrid.SelectedEnum.UnSelected)
     End Sub
 
     Private Sub grd_RowsChanged(ByVal RowCounts As Integer) Handles grd.RowsChanged
@@ -53,7 +53,7 @@ Public Class frmFeeGongTan
             Dim ii As Double = 0
             Dim FeeAmount As Double = 0
             For Currows = 1 To grd.Rows - 1
-                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSChecked Then
+                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.Selected Then
                     ' Each checked household counts as a quantity of 1, so the split is per
                     ' household, not per rate.
                     grd.CellText(Currows, grd.ToCol("计算量")) = 1
@@ -67,8 +67,8 @@ Public Class frmFeeGongTan
             ' Save is enabled.
             FeeAmount = Val(txtFee.Text) / ii
             For Currows = 1 To grd.Rows - 1
-                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSChecked Then
-                    grd.CellText(Currows, grd.ToCol("费用")) = Fun.Money(FeeAmount, Functions.MoneyDisposeEnum.basis)
+                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.Selected Then
+                    grd.CellText(Currows, grd.ToCol("费用")) = Fun.Money(FeeAmount, Functions.MoneyDisposeEnum.格式化为财务分)
                 Else
                     grd.CellText(Currows, grd.ToCol("计算量")) = ""
                     grd.CellText(Currows, grd.ToCol("费用")) = ""
@@ -82,7 +82,7 @@ Public Class frmFeeGongTan
             End If
             Tip.Tip(0, 5) = "计算完毕！共有" & ii & "个物业参与了计算。"
             Enableds(True, cmdSave, False, cmdAccount, cmdSelectAll, cmdSelectNot)
-            grd.FootNote = "公摊户数=" & ii & "(户)" & " 每户费用=" & Fun.Money(FeeAmount, Functions.MoneyDisposeEnum.Wanys) & "(元)"
+            grd.FootNote = "公摊户数=" & ii & "(户)" & " 每户费用=" & Fun.Money(FeeAmount, Functions.MoneyDisposeEnum.格式化为财务分) & "(元)"
             Focusing(cmdSave, 0)
         Catch ex As Exception
             Tip.Tip(1, 5) = ex.Message
@@ -99,9 +99,9 @@ Public Class frmFeeGongTan
                 Return False
             ElseIf cboXiaoQu.SelectedIndex < 0 Then
                 Tip.Tip(0, 5) = "小区设置不正确！"
-                ' Users below local level cannot pick an estate (it is locked at load). Without
+                ' Users below AdvancedUser cannot pick an estate (it is locked at load). Without
                 ' one, the page is locked instead of asking for a choice.
-                If UserInfo.PPD < Levels.local Then
+                If UserInfo.PPD < UserInformation.UserPopedomEnum.AdvancedUser Then
                     MsgBox(Tip.Tip(0, 0) & vbCrLf & vbCrLf & "您的权限不足,系统已经锁定当前页面！" & vbCrLf & "您需要在[小区信息设置]页面设置相应的当前小区！", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, Nothing)
                     Enableds(False, cmdRefresh, cmdSelectAll, cmdSelectNot, cmdSave, cmdAccount)
                     Focusing(cmdReturn, 0)
@@ -188,8 +188,8 @@ Public Class frmFeeGongTan
             ' Selects by text. Format "MM" gives two digits, which matches the "00" month items.
             cboYear.Text = Format(Now, "yyyy")
             cboMonth.Text = Format(Now, "MM")
-            ' Users below local level keep the current estate set at load.
-            If UserInfo.PPD < Levels.local Then
+            ' Users below AdvancedUser keep the current estate set at load.
+            If UserInfo.PPD < UserInformation.UserPopedomEnum.AdvancedUser Then
                 Tip.Tip(1, 0) = "由于您的权限不足，系统已经锁定设置(小区)、(公摊方式)栏！"
                 Enableds(False, cboXiaoQu)
             End If
@@ -226,8 +226,8 @@ Public Class frmFeeGongTan
     Private Sub cmdRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
         Try
             Dim Strings As String = "yz.xiaoqucode=" & "'" & SqlStr(cboXiaoQu.ItemData(-1)) & "'"
-            Strings = AdoNet.WhereLink(Strings, "yz.zuanghao", cboZhuang.ItemData(-1), ADO_Dot_Net.QueryTypeEnum.Equal)
-            Strings = AdoNet.WhereLink(Strings, "yz.danyuanhao", cboDanYuan.ItemData(-1), ADO_Dot_Net.QueryTypeEnum.Equal)
+            Strings = AdoNet.WhereLink(Strings, "yz.zuanghao", cboZhuang.ItemData(-1), ADO_Dot_Net.QueryTypeEnum.Exactness)
+            Strings = AdoNet.WhereLink(Strings, "yz.danyuanhao", cboDanYuan.ItemData(-1), ADO_Dot_Net.QueryTypeEnum.Exactness)
             ' Joins each household to its owner state and usage type. A household with no match in
             ' either table is left out of the grid.
             Strings &= " and yz.typecode=yt.code and yz.statcode=os.code "
@@ -268,7 +268,7 @@ Public Class frmFeeGongTan
                 ' The step follows the direction of the selection, so a range dragged upward is
                 ' inverted from the anchor row downward.
                 For i = Row To RowSel Step IIf(grd.RowSel >= grd.Row, 1, -1)
-                    grd.SignCharSet(i, -1, XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSInvert)
+                    grd.SignCharSet(i, -1, XP_Style_Control_Library.EditGrid.SelectedEnum.UnAware)
                 Next
         End Select
     End Sub
@@ -294,7 +294,7 @@ Public Class frmFeeGongTan
             Dim Adv As DataView = Adt.DataTable.DefaultView
             Dim Currows As Integer
             For Currows = 1 To grd.Rows - 1
-                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSChecked Then
+                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.Selected Then
                     Adv.RowFilter = "Ownercode='" & SqlStr(grd.CellText(Currows, grd.ToCol("OwnerCode"))) & "'"
                     If Adv.Count > 0 Then
                         ' The old fee is read here, before the delete below, so accumulate mode
@@ -313,7 +313,7 @@ Public Class frmFeeGongTan
             Conn.BeginTrans()
             For Currows = 1 To grd.Rows - 1
                 Tip.Tip(0, 0) = "正在处理数据(" & grd.CellText(Currows, grd.ToCol("姓名")) & ") ..."
-                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSChecked Then
+                If grd.SignSelectedState(Currows, -1) = XP_Style_Control_Library.EditGrid.SelectedEnum.Selected Then
                     ' Checked rows whose share is zero or blank are skipped, so no entry is
                     ' written for them.
                     If Val(grd.CellText(Currows, grd.ToCol("费用"))) <> 0 Then
@@ -340,7 +340,7 @@ Public Class frmFeeGongTan
                                                   "Values ('" & SqlStr(grd.CellText(Currows, grd.ToCol("ownercode"))) & "'," & _
                                                   "'" & SqlStr(cboFeeItem.ItemData(-1)) & "'," & _
                                                   "'" & SqlStr(cboFeeItem.Caption) & "'," & _
-                                                  "'" & Fun.Money(Val(grd.CellText(Currows, grd.ToCol("费用"))) + Val(grd.CellText(Currows, grd.ToCol("oldFee"))), Functions.MoneyDisposeEnum.Wanys) & "'," & _
+                                                  "'" & Fun.Money(Val(grd.CellText(Currows, grd.ToCol("费用"))) + Val(grd.CellText(Currows, grd.ToCol("oldFee"))), Functions.MoneyDisposeEnum.格式化为财务分) & "'," & _
                                                   "'" & SqlStr(cboXiaoQu.ItemData(-1)) & "'," & _
                                                   "'" & SqlStr(cboYear.Text) & "'," & _
                                                   "'" & SqlStr(cboMonth.Text) & "')")
@@ -392,7 +392,7 @@ Public Class frmFeeGongTan
             Dim RowSel As Integer = grd.RowSel
             Dim i As Integer
             For i = Row To RowSel Step IIf(grd.RowSel >= grd.Row, 1, -1)
-                grd.SignCharSet(i, 0, XP_Style_Control_Library.EditGrid.SelectedEnum.flexSSInvert)
+                grd.SignCharSet(i, 0, XP_Style_Control_Library.EditGrid.SelectedEnum.UnAware)
             Next
         Catch ex As Exception
             Tip.Tip(0, 0) = ex.Message

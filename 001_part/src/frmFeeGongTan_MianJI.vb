@@ -20,7 +20,7 @@ Partial Public Class frmFeeGongTan_MianJI
             Tip.Tip(0, 0) = "系统正设置计算量 ..."
             Dim RowCount As Double = 0, FeePer As Double = 0, JSL As Double = 0
             For I As Integer = 1 To grd.Rows - 1
-                If grd.SignSelectedState(I, -1) = EditGrid.SelectedEnum.Signed Then
+                If grd.SignSelectedState(I, -1) = EditGrid.SelectedEnum.Selected Then
                     ' Area is looked up by owner code and community, with quotes doubled.
                     grd.CellText(I, grd.ToCol("计算量")) = AdoNet.DataRowTo("select mianji from xiaoqu_yezhuinfo where ID='" & Replace(grd.CellText(I, grd.ToCol("ownercode")), "'", "''") & "' and xiaoqucode='" & Replace(cboXiaoQu.ItemData(-1) & "", "'", "''") & "'", 0)("mianji") & ""
                     JSL += Val(grd.CellText(I, grd.ToCol("计算量")))
@@ -45,8 +45,8 @@ Partial Public Class frmFeeGongTan_MianJI
             ' exactly to the fee.
             FeePer = Val(txtFee.Text) / JSL     '取得每平方收费额
             For I As Integer = 1 To grd.Rows - 1
-                If grd.SignSelectedState(I, -1) = EditGrid.SelectedEnum.Signed Then
-                    grd.CellText(I, grd.ToCol("费用")) = Fun.Money(FeePer * Val(grd.CellText(I, grd.ToCol("计算量"))), Functions.MoneyDisposeEnum.GS_Round)
+                If grd.SignSelectedState(I, -1) = EditGrid.SelectedEnum.Selected Then
+                    grd.CellText(I, grd.ToCol("费用")) = Fun.Money(FeePer * Val(grd.CellText(I, grd.ToCol("计算量"))), Functions.MoneyDisposeEnum.厘位四舍五入)
                 End If
             Next
 
@@ -56,7 +56,7 @@ Partial Public Class frmFeeGongTan_MianJI
             Else
                 Tip.Tip(0, 5) = "计算完毕！共有" & RowCount & "个物业参与了计算。"
                 ActiveX_Property.Enableds(True, cmdSave, False, cmdAccount, cmdSelectAll, cmdSelectNot)
-                grd.FootNote = "公摊面积=" & JSL & "(平方) 每平方费用=" & Fun.Money(FeePer, Functions.MoneyDisposeEnum.GS_Normal) & "(元)"
+                grd.FootNote = "公摊面积=" & JSL & "(平方) 每平方费用=" & Fun.Money(FeePer, Functions.MoneyDisposeEnum.格式化为财务分) & "(元)"
                 ActiveX_Property.Focusing(cmdSave, 0)
             End If
         Catch Err As Exception

@@ -93,11 +93,11 @@ Public Class frmFeeGongTan_Other
             End If
             sWhere = "xiaoqucode='" & SqlText(Me.cboXiaoQu.ItemData(-1)) & "'"
             sWhere_FeeSumTable = ""
-            sWhere = AdoNet.WhereLink(sWhere, "zuanghao", Me.cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-            sWhere = AdoNet.WhereLink(sWhere, "danyuanhao", Me.cboDanYuan.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-            sWhere_FeeSumTable = AdoNet.WhereLink(sWhere_FeeSumTable, "[year]", Me.cboYear.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-            sWhere_FeeSumTable = AdoNet.WhereLink(sWhere_FeeSumTable, "[month]", Me.cboMonth.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-            sWhere_FeeSumTable = AdoNet.WhereLink(sWhere_FeeSumTable, "code", Me.cboFeeItem.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+            sWhere = AdoNet.WhereLink(sWhere, "zuanghao", Me.cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+            sWhere = AdoNet.WhereLink(sWhere, "danyuanhao", Me.cboDanYuan.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+            sWhere_FeeSumTable = AdoNet.WhereLink(sWhere_FeeSumTable, "[year]", Me.cboYear.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+            sWhere_FeeSumTable = AdoNet.WhereLink(sWhere_FeeSumTable, "[month]", Me.cboMonth.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+            sWhere_FeeSumTable = AdoNet.WhereLink(sWhere_FeeSumTable, "code", Me.cboFeeItem.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             ' Redrawing is suspended while the grid fills. Finally turns it back on, including on
             ' every early exit.
             Me.grd.ReDraw = False
@@ -265,10 +265,10 @@ Public Class frmFeeGongTan_Other
         End If
         ' The first Enter replaces the text with its rounded money form for staff to check. Only
         ' when the text already matches that form does focus move to Save.
-        If Me.txtFee.Text = fun.Money(Me.txtFee.Text, ZalvaNor.Functions.MoneyDisposeEnum.Round) Then
+        If Me.txtFee.Text = fun.Money(Me.txtFee.Text, ZalvaNor.Functions.MoneyDisposeEnum.厘位四舍五入) Then
             Focusing(Me.cmdSave, 0)
         Else
-            Me.txtFee.Text = fun.Money(Me.txtFee.Text, ZalvaNor.Functions.MoneyDisposeEnum.Round)
+            Me.txtFee.Text = fun.Money(Me.txtFee.Text, ZalvaNor.Functions.MoneyDisposeEnum.厘位四舍五入)
             Me.txtFee.SelectAll()
         End If
     End Sub

@@ -40,7 +40,7 @@ Public Class frmFeeGongTan_ShuLiang
                         ' out of the total and the count.
                         If AdoNet.Counts("") <= 0 OrElse Val(AdoNet.RowItem("amount")) = 0 Then
                             grd.CellText(i, grd.ToCol("计算量")) = ""
-                            grd.SignCharSet(i, 0) = 2
+                            grd.SignCharSet(i, 0, 2)
                             grd.CellBackColor(i, -1) = Color.Blue
                             grd.CellForeColor(i, -1) = Color.White
                             If grd.FootNote = "" Then grd.FootNote = "兰色－实际使用量空，没有使用量。 红色－发生错误。"
@@ -50,7 +50,7 @@ Public Class frmFeeGongTan_ShuLiang
                             jju = jju + 1
                         End If
                     Catch
-                        grd.SignCharSet(i, 0) = 2
+                        grd.SignCharSet(i, 0, 2)
                         grd.CellBackColor(i, -1) = Color.Red
                         grd.CellForeColor(i, -1) = Color.White
                         If grd.FootNote = "" Then grd.FootNote = "兰色－实际使用量空，没有使用量。 红色－发生错误。"

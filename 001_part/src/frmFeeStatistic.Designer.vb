@@ -73,7 +73,7 @@ Partial Class frmFeeStatistic
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False
@@ -101,7 +101,7 @@ Partial Class frmFeeStatistic
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -129,7 +129,7 @@ Partial Class frmFeeStatistic
         Me.cboCell.BackColor = System.Drawing.Color.White
         Me.cboCell.Caption = "cboCell"
         Me.cboCell.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboCell.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboCell.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboCell.EnterFindItem = True
         Me.cboCell.EnterNullSendTab = False
         Me.cboCell.EnterSendTab = False
@@ -157,7 +157,7 @@ Partial Class frmFeeStatistic
         Me.cboFeeItem.BackColor = System.Drawing.Color.White
         Me.cboFeeItem.Caption = "cboFeeItem"
         Me.cboFeeItem.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeItem.EnterFindItem = True
         Me.cboFeeItem.EnterNullSendTab = False
         Me.cboFeeItem.EnterSendTab = False
@@ -175,7 +175,7 @@ Partial Class frmFeeStatistic
         Me.cboYear.BackColor = System.Drawing.Color.White
         Me.cboYear.Caption = "cboYear"
         Me.cboYear.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboYear.EnterFindItem = True
         Me.cboYear.EnterNullSendTab = False
         Me.cboYear.EnterSendTab = False
@@ -213,7 +213,7 @@ Partial Class frmFeeStatistic
         Me.cboMonth.BackColor = System.Drawing.Color.White
         Me.cboMonth.Caption = "cboMonth"
         Me.cboMonth.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboMonth.EnterFindItem = True
         Me.cboMonth.EnterNullSendTab = False
         Me.cboMonth.EnterSendTab = False
@@ -237,7 +237,7 @@ Partial Class frmFeeStatistic
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(210, Byte), Integer), CType(CType(220, Byte), Integer), CType(CType(240, Byte), Integer))
         Me.grd.Caption = "费用项目统计"
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleCenter
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.CaptionColor = System.Drawing.SystemColors.Highlight
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -249,15 +249,15 @@ Partial Class frmFeeStatistic
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "20|180|100"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.delAll
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentBoth
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.BottomCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleCenter
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -265,12 +265,12 @@ Partial Class frmFeeStatistic
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.flexHighlightAlways
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(20, 18)
         Me.grd.LockedCell = False
-        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.flexMergeNever
+        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.Never
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
@@ -280,7 +280,7 @@ Partial Class frmFeeStatistic
         Me.grd.RowSel = 1
         Me.grd.RowSign = False
         Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Both
-        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.flexSelectionByRow
+        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.ByRow
         Me.grd.SignChar_Selected = ""
         Me.grd.SignChar_UnSelected = ""
         Me.grd.Size = New System.Drawing.Size(304, 234)
@@ -295,7 +295,7 @@ Partial Class frmFeeStatistic
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.OnTextLeft
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdReturn.Location = New System.Drawing.Point(420, 280)
         Me.cmdReturn.Name = "cmdReturn"
@@ -310,7 +310,7 @@ Partial Class frmFeeStatistic
         Me.cmdStatistic.Enabled = False
         Me.cmdStatistic.EnterRaiseClick = True
         Me.cmdStatistic.Icon = CType(resources.GetObject("cmdStatistic.Icon"), System.Drawing.Image)
-        Me.cmdStatistic.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.OnTextLeft
+        Me.cmdStatistic.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdStatistic.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdStatistic.Location = New System.Drawing.Point(294, 280)
         Me.cmdStatistic.Name = "cmdStatistic"
@@ -325,7 +325,7 @@ Partial Class frmFeeStatistic
         Me.cmdPrint.Enabled = False
         Me.cmdPrint.EnterRaiseClick = True
         Me.cmdPrint.Icon = CType(resources.GetObject("cmdPrint.Icon"), System.Drawing.Image)
-        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.OnTextLeft
+        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrint.Location = New System.Drawing.Point(166, 280)
         Me.cmdPrint.Name = "cmdPrint"

@@ -84,8 +84,8 @@ Public Class frmFeeStatistic
             fields = "XiaoQuCode"
             ' Single quotes are doubled so the code cannot end the SQL string literal early.
             strSql = "XiaoQuCode='" & Replace(CStr(Me.cboXiaoQu.ItemData), "'", "''") & "'"
-            strSql = AdoNet.WhereLink(strSql, "[month]", Me.cboMonth.Text, ADO_Dot_Net.QueryTypeEnum.Equal)
-            strSql = AdoNet.WhereLink(strSql, "[year]", Me.cboYear.Text, ADO_Dot_Net.QueryTypeEnum.Equal)
+            strSql = AdoNet.WhereLink(strSql, "[month]", Me.cboMonth.Text, ADO_Dot_Net.QueryTypeEnum.Exactness)
+            strSql = AdoNet.WhereLink(strSql, "[year]", Me.cboYear.Text, ADO_Dot_Net.QueryTypeEnum.Exactness)
 
             '查询条件
             '-----------------------------------------------------------------------------------
@@ -97,15 +97,15 @@ Public Class frmFeeStatistic
             End If
             If Me.cboZhuang.SelectedIndex >= 0 Then
                 fields += ",zhuangcode"
-                strSql = AdoNet.WhereLink(strSql, "zhuangcode", CStr(Me.cboZhuang.ItemData), ADO_Dot_Net.QueryTypeEnum.Equal)
+                strSql = AdoNet.WhereLink(strSql, "zhuangcode", CStr(Me.cboZhuang.ItemData), ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             If Me.cboCell.SelectedIndex >= 0 Then
                 fields += ",danyuancode"
-                strSql = AdoNet.WhereLink(strSql, "danyuancode", CStr(Me.cboCell.ItemData), ADO_Dot_Net.QueryTypeEnum.Equal)
+                strSql = AdoNet.WhereLink(strSql, "danyuancode", CStr(Me.cboCell.ItemData), ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             If Me.cboFeeItem.SelectedIndex >= 0 Then
                 fields += ",feeitemcode"
-                strSql = AdoNet.WhereLink(strSql, "feeitemcode", CStr(Me.cboFeeItem.ItemData), ADO_Dot_Net.QueryTypeEnum.Equal)
+                strSql = AdoNet.WhereLink(strSql, "feeitemcode", CStr(Me.cboFeeItem.ItemData), ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             strGroupBy = fields
             strOrder = fields

@@ -180,16 +180,16 @@ Partial Class frmFee_Collect
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "45|35|75|65|209|80|70|110|0|0"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.Both
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentBoth
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 0
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.CenterCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.LeftCenter
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(0, 70, 213)
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.Color.Black
@@ -229,7 +229,7 @@ Partial Class frmFee_Collect
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False
@@ -259,7 +259,7 @@ Partial Class frmFee_Collect
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -289,7 +289,7 @@ Partial Class frmFee_Collect
         Me.cboDanYuan.BackColor = System.Drawing.Color.White
         Me.cboDanYuan.Caption = "cboDanYuan"
         Me.cboDanYuan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboDanYuan.EnterFindItem = True
         Me.cboDanYuan.EnterNullSendTab = False
         Me.cboDanYuan.EnterSendTab = False
@@ -330,7 +330,7 @@ Partial Class frmFee_Collect
         Me.cboFeeType.BackColor = System.Drawing.Color.White
         Me.cboFeeType.Caption = "cboFeeType"
         Me.cboFeeType.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeType.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboFeeType.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeType.EnterFindItem = True
         Me.cboFeeType.EnterNullSendTab = False
         Me.cboFeeType.EnterSendTab = False
@@ -352,7 +352,7 @@ Partial Class frmFee_Collect
         Me.cboGather.BackColor = System.Drawing.Color.White
         Me.cboGather.Caption = "cboGather"
         Me.cboGather.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboGather.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboGather.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboGather.EnterFindItem = True
         Me.cboGather.EnterNullSendTab = False
         Me.cboGather.EnterSendTab = False
@@ -394,7 +394,7 @@ Partial Class frmFee_Collect
         Me.cboYear.BackColor = System.Drawing.Color.White
         Me.cboYear.Caption = "cboYear"
         Me.cboYear.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboYear.EnterFindItem = True
         Me.cboYear.EnterNullSendTab = False
         Me.cboYear.EnterSendTab = False
@@ -426,7 +426,7 @@ Partial Class frmFee_Collect
         Me.cboMonth.BackColor = System.Drawing.Color.White
         Me.cboMonth.Caption = "cboMonth"
         Me.cboMonth.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboMonth.EnterFindItem = True
         Me.cboMonth.EnterNullSendTab = False
         Me.cboMonth.EnterSendTab = False

@@ -119,12 +119,12 @@ Public Class frmFee_Collect
                 sWhere = Variable.AdoNet.WhereLink(sWhere, "f.xiaoqucode", cboXiaoQu.ItemData, 1)
             End If
             If cboYear.SelectedIndex >= 0 Then
-                sWhere = Variable.AdoNet.WhereLink(sWhere, "[year]", cboYear.Text, ADO_Dot_Net.QueryTypeEnum.Equal)
+                sWhere = Variable.AdoNet.WhereLink(sWhere, "[year]", cboYear.Text, ADO_Dot_Net.QueryTypeEnum.Exactness)
             ElseIf cboYear.Text <> "" Then
                 Variable.Tip.Tip(1, 5) = "您必须正确设置年度！" : Focusing(cboYear) : Exit Sub
             End If
             If cboMonth.SelectedIndex >= 0 Then
-                sWhere = Variable.AdoNet.WhereLink(sWhere, "[month]", cboMonth.Text, ADO_Dot_Net.QueryTypeEnum.Equal)
+                sWhere = Variable.AdoNet.WhereLink(sWhere, "[month]", cboMonth.Text, ADO_Dot_Net.QueryTypeEnum.Exactness)
             ElseIf cboMonth.Text <> "" Then
                 Variable.Tip.Tip(1, 5) = "您必须正确设置月份！" : Focusing(cboMonth) : Exit Sub
             End If
@@ -268,7 +268,7 @@ Public Class frmFee_Collect
             End If
         Next
         grd.FootNote = ("户数：" & jishu & "(户)   金额合计：" & _
-            Variable.Fun.Money(grd.SumValue(grd.ToCol("金额"), 1, 1), Functions.MoneyDisposeEnum.None) & "(元)")
+            Variable.Fun.Money(grd.SumValue(grd.ToCol("金额"), 1, 1), Functions.MoneyDisposeEnum.格式化为财务分) & "(元)")
     End Sub
 
     Private Sub cmdPRV_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPRV.Click
@@ -336,6 +336,6 @@ Public Class frmFee_Collect
     Private Sub grd_SelChanged(ByVal Row As Integer, ByVal Col As Integer, ByVal RowSel As Integer, ByVal ColSel As Integer) Handles grd.SelChanged
         ' A subtotal is shown only when the selection spans more than one row.
         If Row = RowSel Then Exit Sub
-        Variable.Tip.Tip(0, 0) = "金额小计：" & Variable.Fun.Money(grd.SumValue(grd.ToCol("金额"), 1, 2), Functions.MoneyDisposeEnum.None) & "(元)"
+        Variable.Tip.Tip(0, 0) = "金额小计：" & Variable.Fun.Money(grd.SumValue(grd.ToCol("金额"), 1, 2), Functions.MoneyDisposeEnum.格式化为财务分) & "(元)"
     End Sub
 End Class

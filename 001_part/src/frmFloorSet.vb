@@ -101,9 +101,9 @@ Public Class frmFloorSet
         Try
             ' A floor is identified by code, community and building together, so the same code may
             ' repeat in other buildings.
-            Dim strWhere As String = AdoNet.WhereLink("", "Code", txtCode.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-            strWhere = AdoNet.WhereLink(strWhere, "XiaoQuCode", cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-            strWhere = AdoNet.WhereLink(strWhere, "zhuang", cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+            Dim strWhere As String = AdoNet.WhereLink("", "Code", txtCode.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+            strWhere = AdoNet.WhereLink(strWhere, "XiaoQuCode", cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+            strWhere = AdoNet.WhereLink(strWhere, "zhuang", cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             If isAdd Then
                 If AdoNet.DataTableTo("Select * From Property_Floor Where " & strWhere).Rows.Count > 0 Then
                     Tip.Tip(1, 5) = "编码重复！"
@@ -134,9 +134,9 @@ Public Class frmFloorSet
     Public Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         ' Only an explicit No cancels the delete.
         If MsgBox("你确定要删除【" & txtCaption.Text & "】吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
-        Dim strWhere As String = AdoNet.WhereLink("", "Code", txtCode.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-        strWhere = AdoNet.WhereLink(strWhere, "XiaoQuCode", cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
-        strWhere = AdoNet.WhereLink(strWhere, "zhuang", cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+        Dim strWhere As String = AdoNet.WhereLink("", "Code", txtCode.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+        strWhere = AdoNet.WhereLink(strWhere, "XiaoQuCode", cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
+        strWhere = AdoNet.WhereLink(strWhere, "zhuang", cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
         AdoNet.CommandTo("Delete From Property_Floor Where " & strWhere)
         grd.RemoveRow(-1, -1)
 

@@ -73,7 +73,7 @@ Partial Public Class frmItemChargePrint
         Me.cboBill.BackColor = System.Drawing.Color.White
         Me.cboBill.Caption = "cboBill"
         Me.cboBill.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboBill.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboBill.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboBill.EnterFindItem = True
         Me.cboBill.EnterNullSendTab = False
         Me.cboBill.EnterSendTab = False
@@ -94,7 +94,7 @@ Partial Public Class frmItemChargePrint
         Me.cmdPrint.Enabled = False
         Me.cmdPrint.EnterRaiseClick = False
         Me.cmdPrint.Icon = CType(resources.GetObject("cmdPrint.Icon"), System.Drawing.Image)
-        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.alClientLeft
+        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrint.Location = New System.Drawing.Point(278, 278)
         Me.cmdPrint.Name = "cmdPrint"
@@ -109,7 +109,7 @@ Partial Public Class frmItemChargePrint
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.alClientLeft
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdReturn.Location = New System.Drawing.Point(388, 278)
         Me.cmdReturn.Name = "cmdReturn"
@@ -150,7 +150,7 @@ Partial Public Class frmItemChargePrint
         Me.Button1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Button1.EnterRaiseClick = True
         Me.Button1.Icon = CType(resources.GetObject("Button1.Icon"), System.Drawing.Image)
-        Me.Button1.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.alClientLeft
+        Me.Button1.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.Button1.IconSize = New System.Drawing.Size(16, 16)
         Me.Button1.Location = New System.Drawing.Point(168, 278)
         Me.Button1.Name = "Button1"
@@ -184,7 +184,7 @@ Partial Public Class frmItemChargePrint
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.Caption = ""
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignGeneral
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.General
         Me.grd.CaptionColor = System.Drawing.SystemColors.Desktop
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -196,15 +196,15 @@ Partial Public Class frmItemChargePrint
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "30|40|30|0|117|55|55|55|30|55||"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.flexDeleteRow
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignCenterCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignLeftCenter
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -212,22 +212,22 @@ Partial Public Class frmItemChargePrint
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.flexHighlightAlways
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(21, 126)
         Me.grd.LockedCell = False
-        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.flexMergeNever
+        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.Never
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
-        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.flexResizeColumns
+        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.Columns
         Me.grd.Row = 1
         Me.grd.Rows = 3
         Me.grd.RowSel = 1
         Me.grd.RowSign = True
-        Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.flexScrollBarBoth
-        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.flexSelectionByRow
+        Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Both
+        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.ByRow
         Me.grd.SignChar_Selected = ""
         Me.grd.SignChar_UnSelected = ""
         Me.grd.Size = New System.Drawing.Size(472, 125)
@@ -249,7 +249,7 @@ Partial Public Class frmItemChargePrint
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.Label4)
         Me.GroupBox1.Controls.Add(Me.Label5)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Normal
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(21, 69)
         Me.GroupBox1.Name = "GroupBox1"
@@ -302,7 +302,7 @@ Partial Public Class frmItemChargePrint
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.Enabled = False
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False

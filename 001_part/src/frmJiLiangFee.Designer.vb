@@ -108,7 +108,7 @@ Partial Class frmJiLiangFee
         Me.cboFeeItem.BackColor = System.Drawing.Color.White
         Me.cboFeeItem.Caption = "cboFeeItem"
         Me.cboFeeItem.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeItem.EnterFindItem = True
         Me.cboFeeItem.EnterNullSendTab = False
         Me.cboFeeItem.EnterSendTab = True
@@ -403,7 +403,7 @@ Partial Class frmJiLiangFee
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.Caption = "需要录入的物业"
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.CaptionColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -415,15 +415,15 @@ Partial Class frmJiLiangFee
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "30|40|0|0|72|52|52|52||0|0"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.Rows
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.All
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.General
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -431,12 +431,12 @@ Partial Class frmJiLiangFee
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Line
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(12, 12)
         Me.grd.LockedCell = False
-        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.None
+        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.Never
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
@@ -466,7 +466,7 @@ Partial Class frmJiLiangFee
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdReturn.Location = New System.Drawing.Point(286, 4)
         Me.cmdReturn.Name = "cmdReturn"
@@ -482,7 +482,7 @@ Partial Class frmJiLiangFee
         Me.cmdOK.EnterRaiseClick = True
         Me.cmdOK.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdOK.Icon = CType(resources.GetObject("cmdOK.Icon"), System.Drawing.Image)
-        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdOK.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdOK.Location = New System.Drawing.Point(4, 4)
         Me.cmdOK.Name = "cmdOK"
@@ -498,7 +498,7 @@ Partial Class frmJiLiangFee
         Me.cmdStart.EnterRaiseClick = True
         Me.cmdStart.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdStart.Icon = CType(resources.GetObject("cmdStart.Icon"), System.Drawing.Image)
-        Me.cmdStart.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdStart.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdStart.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdStart.Location = New System.Drawing.Point(98, 4)
         Me.cmdStart.Name = "cmdStart"
@@ -513,7 +513,7 @@ Partial Class frmJiLiangFee
         Me.cmdRefresh.EnterRaiseClick = True
         Me.cmdRefresh.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdRefresh.Icon = CType(resources.GetObject("cmdRefresh.Icon"), System.Drawing.Image)
-        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdRefresh.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdRefresh.Location = New System.Drawing.Point(192, 4)
         Me.cmdRefresh.Name = "cmdRefresh"
@@ -648,7 +648,7 @@ Partial Class frmJiLiangFee
         Me.cmdINext.EnterRaiseClick = True
         Me.cmdINext.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdINext.Icon = Nothing
-        Me.cmdINext.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdINext.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdINext.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdINext.Location = New System.Drawing.Point(238, 48)
         Me.cmdINext.Name = "cmdINext"
@@ -664,7 +664,7 @@ Partial Class frmJiLiangFee
         Me.cmdInPut.EnterRaiseClick = True
         Me.cmdInPut.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdInPut.Icon = Nothing
-        Me.cmdInPut.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdInPut.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdInPut.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdInPut.Location = New System.Drawing.Point(238, 108)
         Me.cmdInPut.Name = "cmdInPut"
@@ -680,7 +680,7 @@ Partial Class frmJiLiangFee
         Me.cmdIOK.EnterRaiseClick = True
         Me.cmdIOK.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdIOK.Icon = Nothing
-        Me.cmdIOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdIOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdIOK.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdIOK.Location = New System.Drawing.Point(238, 18)
         Me.cmdIOK.Name = "cmdIOK"
@@ -696,7 +696,7 @@ Partial Class frmJiLiangFee
         Me.cmdICancel.EnterRaiseClick = True
         Me.cmdICancel.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdICancel.Icon = Nothing
-        Me.cmdICancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.IconAlignmentNear
+        Me.cmdICancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdICancel.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdICancel.Location = New System.Drawing.Point(238, 78)
         Me.cmdICancel.Name = "cmdICancel"

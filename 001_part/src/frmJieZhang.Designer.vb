@@ -89,7 +89,7 @@ Partial Class frmJieZhang
         Me.cboOperator.BackColor = System.Drawing.Color.White
         Me.cboOperator.Caption = "cboOperator"
         Me.cboOperator.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboOperator.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboOperator.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboOperator.EnterFindItem = True
         Me.cboOperator.EnterNullSendTab = False
         Me.cboOperator.EnterSendTab = True
@@ -138,7 +138,7 @@ Partial Class frmJieZhang
         Me.GroupBox1.Controls.Add(Me.pgb)
         Me.GroupBox1.Controls.Add(Me.Label13)
         Me.GroupBox1.Controls.Add(Me.lblTuiFei)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XP
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(172, Byte), CType(168, Byte), CType(153, Byte))
         Me.GroupBox1.Location = New System.Drawing.Point(28, 52)
         Me.GroupBox1.Name = "GroupBox1"

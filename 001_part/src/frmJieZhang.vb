@@ -7,7 +7,7 @@ Public Class frmJieZhang
     ''' Supplies the slip number. The settlement insert takes it with GetSeed, and the failure path
     ''' calls ResetSeed after rolling back.
     ''' </summary>
-    Private app As New ZalvaNor.SeedNumber("物业收费系统_单机版_操作员结帐单收据号", ApCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum._4, "0000")
+    Private app As New ZalvaNor.SeedNumber("物业收费系统_单机版_操作员结帐单收据号", ApCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Years, "0000")
     ''' <summary>
     ''' Set only inside the settlement transaction. Printing is enabled only after a successful
     ''' settlement, so the slip always has a date to show.

@@ -127,7 +127,7 @@ Partial Class frmJieZhangPrint
         Me.GroupBox1.Controls.Add(Me.Label15)
         Me.GroupBox1.Controls.Add(Me.lblTuiFei)
         Me.GroupBox1.Controls.Add(Me.pgb)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.ClearType
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(13, 38)
         Me.GroupBox1.Name = "GroupBox1"
@@ -375,7 +375,7 @@ Partial Class frmJieZhangPrint
         Me.cmdRefresh.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdRefresh.EnterRaiseClick = True
         Me.cmdRefresh.Icon = CType(resources.GetObject("cmdRefresh.Icon"), System.Drawing.Image)
-        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdRefresh.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdRefresh.Location = New System.Drawing.Point(350, 14)
         Me.cmdRefresh.Name = "cmdRefresh"
@@ -390,7 +390,7 @@ Partial Class frmJieZhangPrint
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdReturn.Location = New System.Drawing.Point(460, 14)
         Me.cmdReturn.Name = "cmdReturn"
@@ -406,7 +406,7 @@ Partial Class frmJieZhangPrint
         Me.cmdPrint.Enabled = False
         Me.cmdPrint.EnterRaiseClick = False
         Me.cmdPrint.Icon = CType(resources.GetObject("cmdPrint.Icon"), System.Drawing.Image)
-        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrint.Location = New System.Drawing.Point(240, 14)
         Me.cmdPrint.Name = "cmdPrint"
@@ -418,7 +418,7 @@ Partial Class frmJieZhangPrint
         Me.cboOperator.BackColor = System.Drawing.Color.White
         Me.cboOperator.Caption = "cboOperator"
         Me.cboOperator.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboOperator.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.ComboList
+        Me.cboOperator.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboOperator.EnterFindItem = True
         Me.cboOperator.EnterNullSendTab = False
         Me.cboOperator.EnterSendTab = True
@@ -463,7 +463,7 @@ Partial Class frmJieZhangPrint
         Me.cboReceipt.BackColor = System.Drawing.Color.White
         Me.cboReceipt.Caption = "cboOperator"
         Me.cboReceipt.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboReceipt.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.ComboList
+        Me.cboReceipt.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboReceipt.EnterFindItem = True
         Me.cboReceipt.EnterNullSendTab = False
         Me.cboReceipt.EnterSendTab = True

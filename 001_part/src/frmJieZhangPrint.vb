@@ -28,9 +28,9 @@ Public Class frmJieZhangPrint
     Private Sub frmJieZhangPrint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call InitText()
-            Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Short_Date_And_Long_Time) = Now()
+            Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Morning) = Now()
             Me.cboReceipt.Clear()
-            Me.cboOperator.DataSource("unm", "uid", "|", "", True, AdoNet.DataTableTo("select * from operator where (pope<=5) or (pope is null) order by uid"))
+            Me.cboOperator.DataSource("unm", "uid", "|", "", True) = AdoNet.DataTableTo("select * from operator where (pope<=5) or (pope is null) order by uid")
             Me.cboOperator.DataToItem(UserInfo.UID, Nothing, True)
             ' Only users with PPD above 3 may pick another cashier. Everyone else is kept on their
             ' own UID, preselected above.
@@ -47,9 +47,9 @@ Public Class frmJieZhangPrint
         ' Any date change clears the totals and disables Print before reloading receipt numbers,
         ' so a slip can't print stale figures. Single quotes in the cashier code are doubled to
         ' stay inside the SQL string.
-        Me.cboReceipt.DataSource("receiptno", "", "", "", True, adQuery.DataTableTo( _
+        Me.cboReceipt.DataSource("receiptno", "", "", "", True) = adQuery.DataTableTo( _
             "SELECT * FROM OperatorJieZhang " & _
-        "WHERE (OperatorCode = '" & Replace(Me.cboOperator.ItemData(-1) & "", "'", "''") & "') and (daytime between #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Short_Date_And_Long_Time) & "# and #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Long_Time) & "#) Order By receiptno Desc"))
+        "WHERE (OperatorCode = '" & Replace(Me.cboOperator.ItemData(-1) & "", "'", "''") & "') and (daytime between #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Morning) & "# and #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Night) & "#) Order By receiptno Desc")
     End Sub
 
     Private Sub cboReceipt_SelectedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboReceipt.SelectedChanged
@@ -63,13 +63,13 @@ Public Class frmJieZhangPrint
             ' The lookup filters on cashier and date as well as receipt number, so a number from
             ' another cashier or day finds nothing here.
             adQuery.DataTableTo("SELECT * FROM OperatorJieZhang " & _
-                    "WHERE (OperatorCode = '" & Replace(Me.cboOperator.ItemData(-1) & "", "'", "''") & "') and (daytime between #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Short_Date_And_Long_Time) & "# and #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Long_Time) & "#) And (receiptno='" & Replace(Me.cboReceipt.Text & "", "'", "''") & "')")
+                    "WHERE (OperatorCode = '" & Replace(Me.cboOperator.ItemData(-1) & "", "'", "''") & "') and (daytime between #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Morning) & "# and #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Night) & "#) And (receiptno='" & Replace(Me.cboReceipt.Text & "", "'", "''") & "')")
             With adQuery
-                Me.lblYuCun.Text = Fun.Money(.RowItem("yuchunjine"), Functions.MoneyDisposeEnum.Normal)
-                Me.lblTuiKuan.Text = Fun.Money(.RowItem("tuikuanjine"), Functions.MoneyDisposeEnum.Normal)
-                Me.lblXianJin.Text = Fun.Money(.RowItem("xianjinjine"), Functions.MoneyDisposeEnum.Normal)
-                Me.lblTuiFei.Text = Fun.Money(.RowItem("tuifeijine"), Functions.MoneyDisposeEnum.Normal)
-                Me.lblShiShou.Text = Fun.Money(.RowItem("shishoujine"), Functions.MoneyDisposeEnum.Normal)
+                Me.lblYuCun.Text = Fun.Money(.RowItem("yuchunjine"), Functions.MoneyDisposeEnum.格式化为财务分)
+                Me.lblTuiKuan.Text = Fun.Money(.RowItem("tuikuanjine"), Functions.MoneyDisposeEnum.格式化为财务分)
+                Me.lblXianJin.Text = Fun.Money(.RowItem("xianjinjine"), Functions.MoneyDisposeEnum.格式化为财务分)
+                Me.lblTuiFei.Text = Fun.Money(.RowItem("tuifeijine"), Functions.MoneyDisposeEnum.格式化为财务分)
+                Me.lblShiShou.Text = Fun.Money(.RowItem("shishoujine"), Functions.MoneyDisposeEnum.格式化为财务分)
                 ' Count fields go through Val and are shown as plain numbers, not money.
                 Me.lblYouXiaoFee.Text = Val(.RowItem("feiyongyouxiaoshu"))
                 Me.lblZhuoFeiFee.Text = Val(.RowItem("feiyongzhuofeishu"))
@@ -94,9 +94,9 @@ Public Class frmJieZhangPrint
             ActiveX_Property.Enableds(False, Me.cmdPrint)
         Else
             Call ActiveX_Property.Enableds(True, Me.cmdPrint)
-            Me.cboReceipt.DataSource("receiptno", "", "", "", True, adQuery.DataTableTo( _
+            Me.cboReceipt.DataSource("receiptno", "", "", "", True) = adQuery.DataTableTo( _
             "SELECT * FROM OperatorJieZhang " & _
-        "WHERE (OperatorCode = '" & Replace(Me.cboOperator.ItemData(-1) & "", "'", "''") & "') and (daytime between #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Short_Date_And_Long_Time) & "# and #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Long_Time) & "#)"))
+        "WHERE (OperatorCode = '" & Replace(Me.cboOperator.ItemData(-1) & "", "'", "''") & "') and (daytime between #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Morning) & "# and #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Night) & "#)")
         End If
     End Sub
 
@@ -125,7 +125,7 @@ Public Class frmJieZhangPrint
                 CType(.ReportObjects("Text22"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = Me.lblYuChunMoney.Text
                 CType(.ReportObjects("Text21"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = Me.lblTuiFeiMoney.Text
                 CType(.ReportObjects("Text19"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = Me.cboOperator.Text & "(" & Me.cboOperator.ItemData(-1) & ")"
-                CType(.ReportObjects("Text33"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "结帐日期：" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Short_Date_And_Long_Time)
+                CType(.ReportObjects("Text33"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "结帐日期：" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Morning)
             End With
             ' Click opens a preview window. The Enter key handler at 626 prints without a preview.
             Dim frm As New frmPrintView(rpt)
@@ -164,7 +164,7 @@ Public Class frmJieZhangPrint
                     CType(.ReportObjects("Text22"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = Me.lblYuChunMoney.Text
                     CType(.ReportObjects("Text21"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = Me.lblTuiFeiMoney.Text
                     CType(.ReportObjects("Text19"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = Me.cboOperator.Text & "(" & Me.cboOperator.ItemData(-1) & ")"
-                    CType(.ReportObjects("Text33"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "结帐日期：" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Short_Date_And_Long_Time)
+                    CType(.ReportObjects("Text33"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "结帐日期：" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Morning)
                 End With
                 Dim frm As New frmPrintView(rpt)
                 frm.Print()

@@ -132,7 +132,7 @@ Partial Class frmOtherFee
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = Nothing
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.vbLeft
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdReturn.Location = New System.Drawing.Point(517, 359)
         Me.cmdReturn.Name = "cmdReturn"
@@ -172,7 +172,7 @@ Partial Class frmOtherFee
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = True
@@ -198,7 +198,7 @@ Partial Class frmOtherFee
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = True
@@ -233,7 +233,7 @@ Partial Class frmOtherFee
         Me.cboDanYuan.BackColor = System.Drawing.Color.White
         Me.cboDanYuan.Caption = "cboDanYuan"
         Me.cboDanYuan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboDanYuan.EnterFindItem = True
         Me.cboDanYuan.EnterNullSendTab = False
         Me.cboDanYuan.EnterSendTab = True
@@ -316,7 +316,7 @@ Partial Class frmOtherFee
         Me.cboFeeItem.BackColor = System.Drawing.Color.White
         Me.cboFeeItem.Caption = "cboFeeItem"
         Me.cboFeeItem.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeItem.EnterFindItem = True
         Me.cboFeeItem.EnterNullSendTab = False
         Me.cboFeeItem.EnterSendTab = True
@@ -379,7 +379,7 @@ Partial Class frmOtherFee
         Me.cboMonth.BackColor = System.Drawing.Color.White
         Me.cboMonth.Caption = "cboMonth"
         Me.cboMonth.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboMonth.EnterFindItem = True
         Me.cboMonth.EnterNullSendTab = False
         Me.cboMonth.EnterSendTab = True
@@ -396,7 +396,7 @@ Partial Class frmOtherFee
         Me.cboYear.BackColor = System.Drawing.Color.White
         Me.cboYear.Caption = "cboYear"
         Me.cboYear.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboYear.EnterFindItem = True
         Me.cboYear.EnterNullSendTab = False
         Me.cboYear.EnterSendTab = True
@@ -419,7 +419,7 @@ Partial Class frmOtherFee
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(169, Byte), CType(197, Byte), CType(239, Byte))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(210, Byte), CType(220, Byte), CType(240, Byte))
         Me.grd.Caption = ""
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignCenterCenter
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.CaptionColor = System.Drawing.Color.FromArgb(CType(0, Byte), CType(70, Byte), CType(213, Byte))
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -431,15 +431,15 @@ Partial Class frmOtherFee
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "15|50|50|72"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.flexDeleteRow
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignLeftCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignLeftTop
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(0, Byte), CType(70, Byte), CType(213, Byte))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -447,22 +447,22 @@ Partial Class frmOtherFee
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(192, Byte), CType(255, Byte))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.flexHighlightWithFocus
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.WithFocus
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(15, 61)
         Me.grd.LockedCell = False
-        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.flexMergeNever
+        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.Never
         Me.grd.MulSelect = False
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
-        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.flexResizeColumns
+        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.Columns
         Me.grd.Row = 1
         Me.grd.Rows = 3
         Me.grd.RowSel = 1
         Me.grd.RowSign = False
-        Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.flexScrollBoth
-        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.flexSelectionByRow
+        Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Both
+        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.ByRow
         Me.grd.SignChar_Selected = ""
         Me.grd.SignChar_UnSelected = ""
         Me.grd.Size = New System.Drawing.Size(191, 267)
@@ -486,7 +486,7 @@ Partial Class frmOtherFee
         Me.GroupBox1.Controls.Add(Me.cboZhuang)
         Me.GroupBox1.Controls.Add(Me.Label9)
         Me.GroupBox1.Controls.Add(Me.cboMonth)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.VS2003
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Standard
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(172, Byte), CType(168, Byte), CType(153, Byte))
         Me.GroupBox1.Location = New System.Drawing.Point(220, 55)
         Me.GroupBox1.Name = "GroupBox1"
@@ -512,7 +512,7 @@ Partial Class frmOtherFee
         Me.GroupBox2.Controls.Add(Me.Label5)
         Me.GroupBox2.Controls.Add(Me.txtName)
         Me.GroupBox2.Enabled = False
-        Me.GroupBox2.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.VS2003
+        Me.GroupBox2.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Standard
         Me.GroupBox2.LineColor = System.Drawing.Color.FromArgb(CType(172, Byte), CType(168, Byte), CType(153, Byte))
         Me.GroupBox2.Location = New System.Drawing.Point(220, 201)
         Me.GroupBox2.Name = "GroupBox2"
@@ -540,7 +540,7 @@ Partial Class frmOtherFee
         Me.cmdAdd.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdAdd.EnterRaiseClick = True
         Me.cmdAdd.Icon = Nothing
-        Me.cmdAdd.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.vbLeft
+        Me.cmdAdd.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdAdd.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdAdd.Location = New System.Drawing.Point(309, 359)
         Me.cmdAdd.Name = "cmdAdd"
@@ -555,7 +555,7 @@ Partial Class frmOtherFee
         Me.cmdCancel.Enabled = False
         Me.cmdCancel.EnterRaiseClick = True
         Me.cmdCancel.Icon = Nothing
-        Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.vbLeft
+        Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdCancel.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdCancel.Location = New System.Drawing.Point(413, 359)
         Me.cmdCancel.Name = "cmdCancel"
@@ -570,7 +570,7 @@ Partial Class frmOtherFee
         Me.cmdOK.Enabled = False
         Me.cmdOK.EnterRaiseClick = True
         Me.cmdOK.Icon = Nothing
-        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.vbLeft
+        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdOK.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdOK.Location = New System.Drawing.Point(205, 359)
         Me.cmdOK.Name = "cmdOK"
@@ -584,7 +584,7 @@ Partial Class frmOtherFee
         Me.cmdRefresh.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdRefresh.EnterRaiseClick = True
         Me.cmdRefresh.Icon = Nothing
-        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.vbLeft
+        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdRefresh.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdRefresh.Location = New System.Drawing.Point(68, 359)
         Me.cmdRefresh.Name = "cmdRefresh"

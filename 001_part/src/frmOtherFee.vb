@@ -59,7 +59,7 @@ Public Class frmOtherFee
 
             ' Users with PPD below 3 stay on the current complex.
             If UserInfo.PPD < 3 Then
-                Tip.Tip(1, , "由于您的权限不足，系统已经锁定设置小区栏！")
+                Tip.Tip(1) = "由于您的权限不足，系统已经锁定设置小区栏！"
                 cboXiaoQu.Enabled = False
             End If
 
@@ -85,7 +85,7 @@ Public Class frmOtherFee
             cboFeeItem.Text = apFeeItem.Parameter()
 
         Catch ex As Exception
-            Tip.Tip(1, 5, "页面启动时发生错误！")
+            Tip.Tip(1, 5) = "页面启动时发生错误！"
             Err.Disposal(ex, True, UserInfo.UID & " " & UserInfo.UNM)
         End Try
     End Sub
@@ -146,7 +146,7 @@ Public Class frmOtherFee
             Enableds(False, cmdOK, cmdCancel, True, cmdReturn, cmdRefresh)
             Enableds(False, GroupBox2, True, GroupBox1)
         Catch ex As Exception
-            Tip.Tip(1, 5, "刷新时发生错误！" & ex.Message)
+            Tip.Tip(1, 5) = "刷新时发生错误！" & ex.Message
         End Try
     End Sub
 
@@ -173,7 +173,7 @@ Public Class frmOtherFee
                 End If
             End With
         Catch ex As Exception
-            Tip.Tip(, , ex.Message)
+            Tip.Tip() = ex.Message
         End Try
     End Sub
 
@@ -185,7 +185,7 @@ Public Class frmOtherFee
             Enableds(True, cmdOK, cmdCancel, GroupBox2)
             Focusing(txtFang)
         Catch ex As Exception
-            Tip.Tip(, , ex.Message)
+            Tip.Tip() = ex.Message
         End Try
     End Sub
 
@@ -195,7 +195,7 @@ Public Class frmOtherFee
             Enableds(False, cmdOK, cmdCancel, GroupBox2)
             Focusing(grd)
         Catch ex As Exception
-            Tip.Tip(, , ex.Message)
+            Tip.Tip() = ex.Message
         End Try
     End Sub
 
@@ -206,19 +206,19 @@ Public Class frmOtherFee
             Dim sSQL As String
             ' This fails only when nothing is selected and the text is also empty.
             If cboFeeItem.SelectedIndex < 0 AndAlso cboFeeItem.Text = "" Then
-                Tip.Tip(1, 5, "没有设置费用项目！")
+                Tip.Tip(1, 5) = "没有设置费用项目！"
                 MsgBox(Tip.Tip & vbNewLine & vbNewLine _
                        & "你一定要设置【费用项目】栏！", 48)
                 Focusing(cboFeeItem)
                 Exit Sub
             ElseIf Val(txtJinE.Text) = 0 Then
-                Tip.Tip(1, 5, "没有设置发生的金额！")
+                Tip.Tip(1, 5) = "没有设置发生的金额！"
                 MsgBox(Tip.Tip & vbNewLine & vbNewLine _
                         & "你一定要设置【发生金额】栏！", 48)
                 Focusing(txtJinE)
                 Exit Sub
             ElseIf Trim(txtDangHao.Text) = "" OrElse AdoNet.DataTableTo("select ID from xiaoqu_yezhuinfo where ID='" & Replace(txtDangHao.Text, "'", "''") & "'").Rows.Count <= 0 Then
-                Tip.Tip(1, 5, "设置的档号不正确！")
+                Tip.Tip(1, 5) = "设置的档号不正确！"
                 MsgBox(Tip.Tip & vbNewLine & vbNewLine _
                         & "一定要正确设置【档号】或者【房号】，并且按回车！", 48)
                 Focusing(txtDangHao)
@@ -272,12 +272,12 @@ Public Class frmOtherFee
             Me.Enabled = True
             Enableds(True, grd, GroupBox1, cmdAdd, cmdRefresh, cmdReturn)
             Enableds(False, cmdOK, cmdCancel, GroupBox2)
-            Tip.Tip(, , "保持数据成功...")
+            Tip.Tip() = "保持数据成功..."
             Focusing(cmdAdd)
         Catch ex As Exception
             ' Any failure after BeginTrans undoes the delete and the insert together.
             adExcute.RollbackTrans()
-            Tip.Tip(1, 5, "保存(" & txtName.Text & ")数据时发生错误！")
+            Tip.Tip(1, 5) = "保存(" & txtName.Text & ")数据时发生错误！"
             Err.Disposal(ex, True, UserInfo.UID)
         Finally
             Me.Enabled = True
@@ -293,7 +293,7 @@ Public Class frmOtherFee
                     cmdAdd_Click(cmdAdd, New System.EventArgs)
             End Select
         Catch ex As Exception
-            Tip.Tip(, , ex.Message)
+            Tip.Tip() = ex.Message
             Err.Disposal(ex)
         End Try
     End Sub
@@ -308,21 +308,21 @@ Public Class frmOtherFee
                     Exit Sub
                 ElseIf adXiaoQu.FilterDataTable("code='" & txtFang.Text & "'").Rows.Count <= 0 Then
                     e.Handled = True
-                    Tip.Tip(1, 5, "输入得房号不正确！")
+                    Tip.Tip(1, 5) = "输入得房号不正确！"
                     Focusing(txtFang)
                 ElseIf adXiaoQu.Counts = 1 Then
                     txtDangHao.Text = adXiaoQu.RowItem("ID")
                     txtName.Text = adXiaoQu.RowItem("name")
                 Else
                     e.Handled = True
-                    Tip.Tip(, 5, "输入得房号有多个结果，请选择...")
+                    Tip.Tip(, 5) = "输入得房号有多个结果，请选择..."
                     grd.DataSource(False, True, False, False) = adXiaoQu.DataTable
                     grd.Enabled = True
                     Focusing(grd)
                 End If
             End If
         Catch ex As Exception
-            Tip.Tip(1, 5, ex.Message)
+            Tip.Tip(1, 5) = ex.Message
         End Try
     End Sub
 
@@ -335,7 +335,7 @@ Public Class frmOtherFee
                     e.Handled = True
                     Exit Sub
                 ElseIf adXiaoQu.FilterDataTable("ID=" & txtDangHao.Text).Rows.Count <= 0 Then
-                    Tip.Tip(, 5, "在(" & cboXiaoQu.Text & ")小区没有档号为" & txtDangHao.Text & "的业主！")
+                    Tip.Tip(, 5) = "在(" & cboXiaoQu.Text & ")小区没有档号为" & txtDangHao.Text & "的业主！"
                     e.Handled = True
                     Focusing(txtDangHao)
                 Else
@@ -344,7 +344,7 @@ Public Class frmOtherFee
                 End If
             End If
         Catch ex As Exception
-            Tip.Tip(1, 5, ex.Message)
+            Tip.Tip(1, 5) = ex.Message
         End Try
     End Sub
 
@@ -359,7 +359,7 @@ Public Class frmOtherFee
                 End If
             End If
         Catch ex As Exception
-            Tip.Tip(1, 5, ex.Message)
+            Tip.Tip(1, 5) = ex.Message
         End Try
     End Sub
 End Class

@@ -80,7 +80,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdReturn.Location = New System.Drawing.Point(484, 10)
         Me.cmdReturn.Name = "cmdReturn"
@@ -94,7 +94,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cmdQuery.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdQuery.EnterRaiseClick = True
         Me.cmdQuery.Icon = CType(resources.GetObject("cmdQuery.Icon"), System.Drawing.Image)
-        Me.cmdQuery.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdQuery.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdQuery.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdQuery.Location = New System.Drawing.Point(374, 10)
         Me.cmdQuery.Name = "cmdQuery"
@@ -109,7 +109,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cmdPrint.Enabled = False
         Me.cmdPrint.EnterRaiseClick = True
         Me.cmdPrint.Icon = CType(resources.GetObject("cmdPrint.Icon"), System.Drawing.Image)
-        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrint.Location = New System.Drawing.Point(264, 10)
         Me.cmdPrint.Name = "cmdPrint"
@@ -124,7 +124,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cmdPrintSelect.Enabled = False
         Me.cmdPrintSelect.EnterRaiseClick = True
         Me.cmdPrintSelect.Icon = Nothing
-        Me.cmdPrintSelect.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdPrintSelect.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrintSelect.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrintSelect.Location = New System.Drawing.Point(147, 10)
         Me.cmdPrintSelect.Name = "cmdPrintSelect"
@@ -139,7 +139,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cmdPrintAll.Enabled = False
         Me.cmdPrintAll.EnterRaiseClick = True
         Me.cmdPrintAll.Icon = Nothing
-        Me.cmdPrintAll.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdPrintAll.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrintAll.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrintAll.Location = New System.Drawing.Point(30, 10)
         Me.cmdPrintAll.Name = "cmdPrintAll"
@@ -171,15 +171,15 @@ Partial Class frmQianFeiHuiZhong
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "40|91|80|80|100|100|100"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.DeleteRowOnly
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = CType(1, Short)
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = CType(1, Short)
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleLeft
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -187,7 +187,7 @@ Partial Class frmQianFeiHuiZhong
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.LostFocusNoHide1
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = CType(1, Short)
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(10, 90)
@@ -224,7 +224,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Normal
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False
@@ -241,7 +241,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Normal
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -276,7 +276,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cboDanYuan.BackColor = System.Drawing.Color.White
         Me.cboDanYuan.Caption = "cboDanYuan"
         Me.cboDanYuan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Normal
+        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboDanYuan.EnterFindItem = True
         Me.cboDanYuan.EnterNullSendTab = False
         Me.cboDanYuan.EnterSendTab = False
@@ -302,7 +302,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cboFloor.BackColor = System.Drawing.Color.White
         Me.cboFloor.Caption = "cboFloor"
         Me.cboFloor.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFloor.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Normal
+        Me.cboFloor.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboFloor.EnterFindItem = True
         Me.cboFloor.EnterNullSendTab = False
         Me.cboFloor.EnterSendTab = False
@@ -328,7 +328,7 @@ Partial Class frmQianFeiHuiZhong
         Me.cboQueryType.BackColor = System.Drawing.Color.White
         Me.cboQueryType.Caption = "cboQueryType"
         Me.cboQueryType.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboQueryType.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.List
+        Me.cboQueryType.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboQueryType.EnterFindItem = True
         Me.cboQueryType.EnterNullSendTab = False
         Me.cboQueryType.EnterSendTab = False
@@ -388,15 +388,15 @@ Partial Class frmQianFeiHuiZhong
         Me.grdDisplay.ColSign = False
         Me.grdDisplay.ColumnWidth_Design = "35|30|30|80|40|50|50"
         Me.grdDisplay.DeleteCell = True
-        Me.grdDisplay.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.DeleteRowOnly
+        Me.grdDisplay.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grdDisplay.EditMode = False
         Me.grdDisplay.EmptySetSign = False
         Me.grdDisplay.FixedCols = CType(0, Short)
-        Me.grdDisplay.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleCenter
+        Me.grdDisplay.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grdDisplay.FixedRows = CType(1, Short)
         Me.grdDisplay.FlatManner = True
         Me.grdDisplay.FootNote = ""
-        Me.grdDisplay.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleLeft
+        Me.grdDisplay.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grdDisplay.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grdDisplay.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grdDisplay.ForeColorFixed = System.Drawing.Color.White
@@ -404,7 +404,7 @@ Partial Class frmQianFeiHuiZhong
         Me.grdDisplay.GridBackColor = System.Drawing.SystemColors.Window
         Me.grdDisplay.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grdDisplay.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grdDisplay.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.LostFocusAndHide2
+        Me.grdDisplay.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.WithFocus
         Me.grdDisplay.LeftCol = CType(0, Short)
         Me.grdDisplay.LetAlone = False
         Me.grdDisplay.Location = New System.Drawing.Point(126, 176)

@@ -154,36 +154,36 @@ Public Class frmQianFeiHuiZhong
             ' matches no item stops the query. The unit and floor boxes follow the same rule.
             If cboZhuang.SelectedIndex < 0 Then
                 If Trim(cboZhuang.Text) = "" Then
-                    allWam = AdoNet.WhereLink(allWam, "zhuangcode", "", ZalvaNor.ADO_Dot_Net.QueryTypeEnum.NotEqual)
+                    allWam = AdoNet.WhereLink(allWam, "zhuangcode<>''")
                 Else
                     Tip.Tip(1, 5) = "您必须正确设置楼幢！"
                     ActiveX_Property.Focusing(cboZhuang, 0)
                     Exit Sub
                 End If
             Else
-                allWam = AdoNet.WhereLink(allWam, "zhuangcode", CStr(cboZhuang.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                allWam = AdoNet.WhereLink(allWam, "zhuangcode", CStr(cboZhuang.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             If cboDanYuan.SelectedIndex < 0 Then
                 If Trim(cboDanYuan.Text) = "" Then
-                    allWam = AdoNet.WhereLink(allWam, "cellcode", "", ZalvaNor.ADO_Dot_Net.QueryTypeEnum.NotEqual)
+                    allWam = AdoNet.WhereLink(allWam, "cellcode<>''")
                 Else
                     Tip.Tip(1, 5) = "您必须正确设置单元！"
                     ActiveX_Property.Focusing(cboDanYuan, 0)
                     Exit Sub
                 End If
             Else
-                allWam = AdoNet.WhereLink(allWam, "cellcode", CStr(cboDanYuan.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                allWam = AdoNet.WhereLink(allWam, "cellcode", CStr(cboDanYuan.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             If cboFloor.SelectedIndex < 0 Then
                 If Trim(cboFloor.Text) = "" Then
-                    allWam = AdoNet.WhereLink(allWam, "floorcode", "", ZalvaNor.ADO_Dot_Net.QueryTypeEnum.NotEqual)
+                    allWam = AdoNet.WhereLink(allWam, "floorcode<>''")
                 Else
                     Tip.Tip(1, 5) = "您必须正确设置楼层！"
                     ActiveX_Property.Focusing(cboFloor, 0)
                     Exit Sub
                 End If
             Else
-                allWam = AdoNet.WhereLink(allWam, "floorcode", CStr(cboFloor.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                allWam = AdoNet.WhereLink(allWam, "floorcode", CStr(cboFloor.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             ' With no conditions at all, the whole table is shown.
             If Trim(allWam) = "" Then

@@ -17,11 +17,11 @@ Public Class frmQuery_ZhangHu
             For I = 1 To RowCounts - 1
                 ' Each balance cell is rewritten in its formatted form, and the total is summed
                 ' from that formatted text.
-                strMoney = Fun.Money(grd.CellText(I, grd.ToCol("帐户余额")), Functions.MoneyDisposeEnum.Subsection)
+                strMoney = Fun.Money(grd.CellText(I, grd.ToCol("帐户余额")), Functions.MoneyDisposeEnum.格式化为财务分)
                 grd.CellText(I, grd.ToCol("帐户余额")) = strMoney
                 MoneyValue += Val(strMoney)
             Next
-            lblMoney.Text = "余额合计:" & Fun.Money(MoneyValue, Functions.MoneyDisposeEnum.Subsection)
+            lblMoney.Text = "余额合计:" & Fun.Money(MoneyValue, Functions.MoneyDisposeEnum.格式化为财务分)
             lblHu.Text = "总户数:" & (RowCounts - 1) & "(户)"
             cmdPrint.Enabled = True
             lblHu.Visible = True
@@ -31,19 +31,19 @@ Public Class frmQuery_ZhangHu
     Private Sub frmQuery_ZhangHu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Tip.Tip(0, 0) = "加载数据..."
         grd.Rows = 1
-        grd.Alignment(-1) = EditGrid.TypeAlignment.MiddleCenter
-        grd.Alignment(grd.ToCol("帐户余额")) = EditGrid.TypeAlignment.MiddleRight
+        grd.Alignment(-1) = EditGrid.TypeAlignment.Center_Center
+        grd.Alignment(grd.ToCol("帐户余额")) = EditGrid.TypeAlignment.Right_Center
         ' Returns one row per owner, whose balance is the sum of all that owner's Owner_Account
         ' entries; single quotes in the community code are doubled before it goes into the SQL.
         adQuery.DataTableTo("SELECT qci.building,qci.Cell,qci.id as OwnerCode,qci.RoomCode,qci.Name,       sum(Oa.Balance) as balance FROM Query_CommunityInfo as QCI,Owner_Account as OA Where qci.id=OA.code and qci.Communitycode ='" & Replace(CurrentXiaoQuCode, "'", "''") & "' Group By qci.communitycode,qci.buildingcode,qci.cellcode,qci.floorcode,qci.roomcode,qci.building,qci.cell,qci.floor,qci.id,qci.name ORDER BY qci.communitycode,qci.buildingcode,qci.cellcode,qci.Floorcode,qci.roomCode")
         With frmF
             ' The community code filter is offered only when PPD is above 3.
-            If UserInfo.PPD > 3 Then .NewItem("小区编码", "qci.communitycode", frmFind.FieldsType.文本)
-            .NewItem("幢栋编码", "qci.buildingcode", frmFind.FieldsType.文本)
-            .NewItem("单元编码", "qci.cellcode", frmFind.FieldsType.文本)
-            .NewItem("楼层编码", "qci.floorcode", frmFind.FieldsType.文本)
-            .NewItem("房间编号", "qci.roomcode", frmFind.FieldsType.文本)
-            .NewItem("业主姓名", "qci.name", frmFind.FieldsType.文本)
+            If UserInfo.PPD > 3 Then .NewItem("小区编码", "qci.communitycode", frmFind.FieldsType.Strings)
+            .NewItem("幢栋编码", "qci.buildingcode", frmFind.FieldsType.Strings)
+            .NewItem("单元编码", "qci.cellcode", frmFind.FieldsType.Strings)
+            .NewItem("楼层编码", "qci.floorcode", frmFind.FieldsType.Strings)
+            .NewItem("房间编号", "qci.roomcode", frmFind.FieldsType.Strings)
+            .NewItem("业主姓名", "qci.name", frmFind.FieldsType.Strings)
         End With
         Tip.Tip(0, 5) = "加载数据完毕！"
     End Sub
@@ -51,10 +51,10 @@ Public Class frmQuery_ZhangHu
     Private Sub cmdQuery_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdQuery.Click
         frmF.ShowDialog()
         Select Case frmF.ReturnType
-            Case frmFind.Type.取消
-            Case frmFind.Type.查询
+            Case frmFind.Type.Cancel
+            Case frmFind.Type.All
                 grd.DataSource(False, True, False, False) = adQuery.ReLoad("")
-            Case frmFind.Type.定位
+            Case frmFind.Type.OK
                 ' Reloads first so the filter runs on freshly loaded data rather than on an
                 ' earlier filtered result.
                 adQuery.ReLoad("")
@@ -112,7 +112,7 @@ Public Class frmQuery_ZhangHu
     Private Sub grd_SelChanged(ByVal Row As Integer, ByVal Col As Integer, ByVal RowSel As Integer, ByVal ColSel As Integer) Handles grd.SelChanged
         ' The total is shown only when the selection spans more than one row.
         If Row <> RowSel Then
-            Tip.Tip(0, 0) = "帐户余额合计：" & Fun.Money(grd.SumValue(grd.ToCol("帐户余额"), EditGrid.RowCol.Col, EditGrid.SumType.TotalSum), Functions.MoneyDisposeEnum.Subsection)
+            Tip.Tip(0, 0) = "帐户余额合计：" & Fun.Money(grd.SumValue(grd.ToCol("帐户余额"), EditGrid.RowCol.Col, EditGrid.SumType.SelChanged), Functions.MoneyDisposeEnum.格式化为财务分)
         End If
     End Sub
 

@@ -78,7 +78,7 @@ Partial Class frmTJzhanghu
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdReturn.Location = New System.Drawing.Point(516, 12)
         Me.cmdReturn.Name = "cmdReturn"
@@ -93,7 +93,7 @@ Partial Class frmTJzhanghu
         Me.cmdRefresh.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdRefresh.EnterRaiseClick = True
         Me.cmdRefresh.Icon = CType(resources.GetObject("cmdRefresh.Icon"), System.Drawing.Image)
-        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdRefresh.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdRefresh.Location = New System.Drawing.Point(412, 12)
         Me.cmdRefresh.Name = "cmdRefresh"
@@ -108,7 +108,7 @@ Partial Class frmTJzhanghu
         Me.cmdPrint.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdPrint.EnterRaiseClick = True
         Me.cmdPrint.Icon = CType(resources.GetObject("cmdPrint.Icon"), System.Drawing.Image)
-        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrint.Location = New System.Drawing.Point(308, 12)
         Me.cmdPrint.Name = "cmdPrint"
@@ -162,7 +162,7 @@ Partial Class frmTJzhanghu
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(169, Byte), CType(197, Byte), CType(239, Byte))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(210, Byte), CType(220, Byte), CType(240, Byte))
         Me.grd.Caption = ""
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleLeft
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.CaptionColor = System.Drawing.Color.FromArgb(CType(0, Byte), CType(70, Byte), CType(213, Byte))
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -178,11 +178,11 @@ Partial Class frmTJzhanghu
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.BottomCenter
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(0, Byte), CType(70, Byte), CType(213, Byte))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -190,12 +190,12 @@ Partial Class frmTJzhanghu
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(192, Byte), CType(192, Byte), CType(255, Byte))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Normal
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(18, 20)
         Me.grd.LockedCell = False
-        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.None
+        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.Never
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
@@ -206,7 +206,7 @@ Partial Class frmTJzhanghu
         Me.grd.RowSign = False
         Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Both
         Me.grd.SelectionLength = 0
-        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.Simple
+        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.Free
         Me.grd.SelectionStart = 1
         Me.grd.SignChar_Selected = ""
         Me.grd.SignChar_UnSelected = ""

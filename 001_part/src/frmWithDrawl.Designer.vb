@@ -181,15 +181,15 @@ Partial Class frmWithDrawl
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "30|40|30|0|147|55|55|55|50|55||"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.Delete
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.MiddleLeft
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -197,7 +197,7 @@ Partial Class frmWithDrawl
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.NoFocusHighLight
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(36, 128)
@@ -206,14 +206,14 @@ Partial Class frmWithDrawl
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
-        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.FreeUpDownLeftRight
+        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.Both
         Me.grd.Row = 1
         Me.grd.Rows = 3
         Me.grd.RowSel = 1
         Me.grd.RowSign = True
         Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Both
         Me.grd.SelectionLength = 0
-        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.Cell
+        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.Free
         Me.grd.SelectionStart = 1
         Me.grd.SignChar_Selected = ""
         Me.grd.SignChar_UnSelected = ""
@@ -229,7 +229,7 @@ Partial Class frmWithDrawl
         Me.cboBill.BackColor = System.Drawing.Color.White
         Me.cboBill.Caption = "cboBill"
         Me.cboBill.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboBill.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Style_DropDownList
+        Me.cboBill.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboBill.EnterFindItem = True
         Me.cboBill.EnterNullSendTab = False
         Me.cboBill.EnterSendTab = False
@@ -295,7 +295,7 @@ Partial Class frmWithDrawl
         Me.GroupBox1.Controls.Add(Me.Label9)
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.Label7)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.All
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(36, 42)
         Me.GroupBox1.Name = "GroupBox1"
@@ -308,7 +308,7 @@ Partial Class frmWithDrawl
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Style_DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.Enabled = False
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False

@@ -3,7 +3,9 @@ Imports App_Class_Library
 Imports ZalvaNor
 
 Public Class frmWithDrawl
-
+    Public Sub New()
+        InitializeComponent()
+    End Sub
 
     Private Sub cmdReturn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdReturn.Click
         Me.Close()
@@ -37,8 +39,8 @@ Public Class frmWithDrawl
         End If
     End Sub
 
-    Dim snAccount As New ZalvaNor.SeedNumber("资金帐户序号", ApCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.SeedNumber, "0000")
-    Dim tmpNo As New ZalvaNor.SeedNumber("物业退费收据号", ApCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.SeedNumber, "0000")
+    Dim snAccount As New ZalvaNor.SeedNumber("资金帐户序号", ApCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Days, "0000")
+    Dim tmpNo As New ZalvaNor.SeedNumber("物业退费收据号", ApCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Days, "0000")
     Dim receiptno_shoufei, receiptno_yufukuan As String
     Dim adRefresh As New ADO_Dot_Net(ApCls.ConnectString)
     Dim Ad As New ADO_Dot_Net(ApCls.ConnectString)
@@ -240,7 +242,7 @@ Public Class frmWithDrawl
         Else
             ' The range runs from the chosen date to a second form of the same date. The #
             ' delimiters make them date literals in the query.
-            _sqlexpress = "where IsReturn<>'1' and daytime between #" & dtp.Value & "# And #" & dtp.Value(XP_Style_Control_Library.DatePicker.FormatEnum.DateYouBin) & "#"
+            _sqlexpress = "where IsReturn<>'1' and daytime between #" & dtp.Value & "# And #" & dtp.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Night) & "#"
         End If
         sql = "select receiptno from feesumtable_pri " & _sqlexpress & " Order by receiptno desc"
         Me.cboBill.DataSource("receiptno", "", "", "", True) = Me.adRefresh.DataTableTo(sql)

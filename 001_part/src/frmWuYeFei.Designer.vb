@@ -76,7 +76,7 @@ Partial Class frmWuYeFei
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdReturn.Icon = CType(resources.GetObject("cmdReturn.Icon"), System.Drawing.Image)
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleRight
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
         Me.cmdReturn.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdReturn.Location = New System.Drawing.Point(472, 316)
         Me.cmdReturn.Name = "cmdReturn"
@@ -88,7 +88,7 @@ Partial Class frmWuYeFei
         Me.cboDanyuan.BackColor = System.Drawing.Color.White
         Me.cboDanyuan.Caption = "cboDanyuan"
         Me.cboDanyuan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboDanyuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownListAndEdit
+        Me.cboDanyuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboDanyuan.EnterFindItem = True
         Me.cboDanyuan.EnterNullSendTab = False
         Me.cboDanyuan.EnterSendTab = False
@@ -106,7 +106,7 @@ Partial Class frmWuYeFei
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownListAndEdit
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -192,7 +192,7 @@ Partial Class frmWuYeFei
         Me.cmdOK.EnterRaiseClick = True
         Me.cmdOK.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdOK.Icon = CType(resources.GetObject("cmdOK.Icon"), System.Drawing.Image)
-        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleRight
+        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
         Me.cmdOK.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdOK.Location = New System.Drawing.Point(184, 316)
         Me.cmdOK.Name = "cmdOK"
@@ -208,7 +208,7 @@ Partial Class frmWuYeFei
         Me.cmdStart.EnterRaiseClick = False
         Me.cmdStart.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdStart.Icon = CType(resources.GetObject("cmdStart.Icon"), System.Drawing.Image)
-        Me.cmdStart.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleRight
+        Me.cmdStart.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
         Me.cmdStart.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdStart.Location = New System.Drawing.Point(280, 316)
         Me.cmdStart.Name = "cmdStart"
@@ -220,7 +220,7 @@ Partial Class frmWuYeFei
         Me.cboYear.BackColor = System.Drawing.Color.White
         Me.cboYear.Caption = "cboYear"
         Me.cboYear.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownListAndEdit
+        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboYear.EnterFindItem = True
         Me.cboYear.EnterNullSendTab = False
         Me.cboYear.EnterSendTab = False
@@ -247,7 +247,7 @@ Partial Class frmWuYeFei
         Me.cboMonth.BackColor = System.Drawing.Color.White
         Me.cboMonth.Caption = "cboMonth"
         Me.cboMonth.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownListAndEdit
+        Me.cboMonth.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboMonth.EnterFindItem = True
         Me.cboMonth.EnterNullSendTab = False
         Me.cboMonth.EnterSendTab = False
@@ -265,7 +265,7 @@ Partial Class frmWuYeFei
         Me.cboFeeRate.BackColor = System.Drawing.Color.White
         Me.cboFeeRate.Caption = "cboFeeRate"
         Me.cboFeeRate.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeRate.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownListAndEdit
+        Me.cboFeeRate.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboFeeRate.EnterFindItem = True
         Me.cboFeeRate.EnterNullSendTab = False
         Me.cboFeeRate.EnterSendTab = False
@@ -292,7 +292,7 @@ Partial Class frmWuYeFei
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownListAndEdit
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDown
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False
@@ -316,7 +316,7 @@ Partial Class frmWuYeFei
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.Caption = "需要计算的物业"
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignLeftCenter
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.CaptionColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -328,15 +328,15 @@ Partial Class frmWuYeFei
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "30|50|0|0|102|||0"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.flexDeleteRow
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignCenterCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.flexAlignLeftCenter
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -344,22 +344,22 @@ Partial Class frmWuYeFei
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.flexHighlightAlways
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(12, 8)
         Me.grd.LockedCell = False
-        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.flexMergeNever
+        Me.grd.MergeCells = XP_Style_Control_Library.EditGrid.MergeCellsEnum.Never
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
-        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.flexResizeColumns
+        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.Columns
         Me.grd.Row = 1
         Me.grd.Rows = 3
         Me.grd.RowSel = 1
         Me.grd.RowSign = True
-        Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.flexScrollBarBoth
-        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.flexSelectionByRow
+        Me.grd.ScrollBar = XP_Style_Control_Library.EditGrid.typeScrollBar.Both
+        Me.grd.SelectionMode = XP_Style_Control_Library.EditGrid.typeSelectionMode.ByRow
         Me.grd.SignChar_Selected = ""
         Me.grd.SignChar_UnSelected = ""
         Me.grd.Size = New System.Drawing.Size(306, 284)
@@ -380,7 +380,7 @@ Partial Class frmWuYeFei
         Me.GroupBox1.Controls.Add(Me.cboXiaoQu)
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Controls.Add(Me.cboZhuang)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XP
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(342, 60)
         Me.GroupBox1.Name = "GroupBox1"
@@ -404,7 +404,7 @@ Partial Class frmWuYeFei
         Me.GroupBox2.Controls.Add(Me.Label6)
         Me.GroupBox2.Controls.Add(Me.Label8)
         Me.GroupBox2.Controls.Add(Me.Label9)
-        Me.GroupBox2.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XP
+        Me.GroupBox2.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox2.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox2.Location = New System.Drawing.Point(342, 164)
         Me.GroupBox2.Name = "GroupBox2"
@@ -421,7 +421,7 @@ Partial Class frmWuYeFei
         Me.cmdRefresh.EnterRaiseClick = True
         Me.cmdRefresh.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.cmdRefresh.Icon = CType(resources.GetObject("cmdRefresh.Icon"), System.Drawing.Image)
-        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleRight
+        Me.cmdRefresh.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Right
         Me.cmdRefresh.IconSize = New System.Drawing.Size(20, 20)
         Me.cmdRefresh.Location = New System.Drawing.Point(376, 316)
         Me.cmdRefresh.Name = "cmdRefresh"
@@ -433,7 +433,7 @@ Partial Class frmWuYeFei
         Me.cboFeeItem.BackColor = System.Drawing.Color.White
         Me.cboFeeItem.Caption = "cboFeeItem"
         Me.cboFeeItem.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownListOnly
+        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeItem.EnterFindItem = True
         Me.cboFeeItem.EnterNullSendTab = False
         Me.cboFeeItem.EnterSendTab = True

@@ -56,9 +56,9 @@ Public Class frmYeZhuInfo
                 cmdRefresh.Enabled = False
                 Exit Sub
             End If
-            Where = Variable.AdoNet.WhereLink(Where, "XiaoQu_YeZhuInfo.xiaoqucode", cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+            Where = Variable.AdoNet.WhereLink(Where, "XiaoQu_YeZhuInfo.xiaoqucode", cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             If cboZhuang.SelectedIndex >= 0 Then
-                Where = Variable.AdoNet.WhereLink(Where, "XiaoQu_YeZhuInfo.zuanghao", cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                Where = Variable.AdoNet.WhereLink(Where, "XiaoQu_YeZhuInfo.zuanghao", cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             ElseIf cboZhuang.Text <> "" Then
                 cboDanYuan.Clear()
                 grd.Rows = 1
@@ -66,7 +66,7 @@ Public Class frmYeZhuInfo
                 Exit Sub
             End If
             If cboDanYuan.SelectedIndex >= 0 Then
-                Where = Variable.AdoNet.WhereLink(Where, "XiaoQu_YeZhuInfo.danyuanhao", cboDanYuan.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                Where = Variable.AdoNet.WhereLink(Where, "XiaoQu_YeZhuInfo.danyuanhao", cboDanYuan.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             ElseIf cboDanYuan.Text <> "" Then
                 grd.Rows = 1
                 cmdRefresh.Enabled = False

@@ -264,7 +264,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboHuXing.BackColor = System.Drawing.Color.White
         Me.cboHuXing.Caption = "cboHuXing"
         Me.cboHuXing.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboHuXing.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboHuXing.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboHuXing.Enabled = False
         Me.cboHuXing.EnterFindItem = True
         Me.cboHuXing.EnterNullSendTab = True
@@ -292,7 +292,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboMianJI.BackColor = System.Drawing.Color.White
         Me.cboMianJI.Caption = "cboMianJI"
         Me.cboMianJI.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboMianJI.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboMianJI.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboMianJI.Enabled = False
         Me.cboMianJI.EnterFindItem = True
         Me.cboMianJI.EnterNullSendTab = True
@@ -370,7 +370,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboSex.BackColor = System.Drawing.Color.White
         Me.cboSex.Caption = "cboSex"
         Me.cboSex.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboSex.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboSex.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboSex.Enabled = False
         Me.cboSex.EnterFindItem = True
         Me.cboSex.EnterNullSendTab = True
@@ -397,7 +397,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboFolk.BackColor = System.Drawing.Color.White
         Me.cboFolk.Caption = "cboFolk"
         Me.cboFolk.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFolk.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboFolk.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFolk.Enabled = False
         Me.cboFolk.EnterFindItem = True
         Me.cboFolk.EnterNullSendTab = True
@@ -502,7 +502,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboZuangHao.BackColor = System.Drawing.Color.White
         Me.cboZuangHao.Caption = "cboZuangHao"
         Me.cboZuangHao.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZuangHao.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboZuangHao.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZuangHao.Enabled = False
         Me.cboZuangHao.EnterFindItem = True
         Me.cboZuangHao.EnterNullSendTab = False
@@ -530,7 +530,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cbodanyuanhao.BackColor = System.Drawing.Color.White
         Me.cbodanyuanhao.Caption = "cbodanyuanhao"
         Me.cbodanyuanhao.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cbodanyuanhao.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cbodanyuanhao.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cbodanyuanhao.Enabled = False
         Me.cbodanyuanhao.EnterFindItem = True
         Me.cbodanyuanhao.EnterNullSendTab = False
@@ -572,7 +572,7 @@ Partial Class frmYeZuInfo_InPut
         Me.GroupBox1.Controls.Add(Me.cboType)
         Me.GroupBox1.Controls.Add(Me.Label11)
         Me.GroupBox1.Controls.Add(Me.Label12)
-        Me.GroupBox1.FlatStyle = CType((XP_Style_Control_Library.GroupBox.DrawStyle.Left Or (XP_Style_Control_Library.GroupBox.DrawStyle.Top Or (XP_Style_Control_Library.GroupBox.DrawStyle.Right Or XP_Style_Control_Library.GroupBox.DrawStyle.Bottom))), XP_Style_Control_Library.GroupBox.FlatStyleEnum)
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(208, 66)
         Me.GroupBox1.Name = "GroupBox1"
@@ -586,7 +586,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboStat.BackColor = System.Drawing.Color.White
         Me.cboStat.Caption = "cboStat"
         Me.cboStat.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboStat.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboStat.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboStat.Enabled = False
         Me.cboStat.EnterFindItem = True
         Me.cboStat.EnterNullSendTab = False
@@ -615,7 +615,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboFloor.BackColor = System.Drawing.Color.White
         Me.cboFloor.Caption = "cboFloor"
         Me.cboFloor.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFloor.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboFloor.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFloor.Enabled = False
         Me.cboFloor.EnterFindItem = True
         Me.cboFloor.EnterNullSendTab = True
@@ -653,7 +653,7 @@ Partial Class frmYeZuInfo_InPut
         Me.cboType.BackColor = System.Drawing.Color.White
         Me.cboType.Caption = "cboType"
         Me.cboType.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboType.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.Static
+        Me.cboType.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboType.Enabled = False
         Me.cboType.EnterFindItem = True
         Me.cboType.EnterNullSendTab = False
@@ -705,7 +705,7 @@ Partial Class frmYeZuInfo_InPut
         Me.GroupBox2.Controls.Add(Me.Label14)
         Me.GroupBox2.Controls.Add(Me.Label13)
         Me.GroupBox2.Controls.Add(Me.Label9)
-        Me.GroupBox2.FlatStyle = CType((XP_Style_Control_Library.GroupBox.DrawStyle.Left Or (XP_Style_Control_Library.GroupBox.DrawStyle.Top Or (XP_Style_Control_Library.GroupBox.DrawStyle.Right Or XP_Style_Control_Library.GroupBox.DrawStyle.Bottom))), XP_Style_Control_Library.GroupBox.FlatStyleEnum)
+        Me.GroupBox2.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox2.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox2.Location = New System.Drawing.Point(208, 220)
         Me.GroupBox2.Name = "GroupBox2"

@@ -191,8 +191,8 @@ Public Class frmYeZuInfo_InPut
                                 "Values ('" & Val(txtNo.Text) & "','" & CurrentXiaoQuCode & "','" & SqlText(txtCode.Text) & "','" & cboHuXing.ItemData(-1) & "','" & _
                                         SqlText(cboMianJI.Text) & "','" & cboType.ItemData(-1) & "','" & _
                                         cboStat.ItemData(-1) & "','" & cboZuangHao.ItemData(-1) & "','" & cbodanyuanhao.ItemData(-1) & "','" & _
-                                        SqlText(txtName.Text) & "','" & SqlText(cboSex.Text) & "','" & SqlText(cboFolk.Text) & "','" & dtpBirthDay.Value(DatePicker.FormatEnum.DateS) & "','" & _
-                                        SqlText(txtTel.Text) & "','" & SqlText(txtWorkUnit.Text) & "','" & dtpInDay.Value(DatePicker.FormatEnum.DateS) & "','" & cboFloor.ItemData(-1) & "')")
+                                        SqlText(txtName.Text) & "','" & SqlText(cboSex.Text) & "','" & SqlText(cboFolk.Text) & "','" & dtpBirthDay.Value(DatePicker.FormatEnum.Short) & "','" & _
+                                        SqlText(txtTel.Text) & "','" & SqlText(txtWorkUnit.Text) & "','" & dtpInDay.Value(DatePicker.FormatEnum.Short) & "','" & cboFloor.ItemData(-1) & "')")
 
                 tvText = New String() {cboZuangHao.Text, cbodanyuanhao.Text, txtName.Text}
                 tv.AddItem(tvText, txtNo.Text)
@@ -202,9 +202,9 @@ Public Class frmYeZuInfo_InPut
                             "Set xiaoqucode='" & CurrentXiaoQuCode & "',code='" & SqlText(txtCode.Text) & "',huxing='" & cboHuXing.ItemData(-1) & _
                             "',mianji='" & SqlText(cboMianJI.Text) & "',typecode='" & cboType.ItemData(-1) & _
                             "',statcode='" & cboStat.ItemData(-1) & "',zuanghao='" & cboZuangHao.ItemData(-1) & "',danyuanhao='" & cbodanyuanhao.ItemData(-1) & "',name='" & SqlText(txtName.Text) & "',sex='" & SqlText(cboSex.Text) & _
-                            "',folk='" & SqlText(cboFolk.Text) & "',birthday='" & dtpBirthDay.Value(DatePicker.FormatEnum.DateS) & _
+                            "',folk='" & SqlText(cboFolk.Text) & "',birthday='" & dtpBirthDay.Value(DatePicker.FormatEnum.Short) & _
                             "',tel='" & SqlText(txtTel.Text) & _
-                            "',ruzhuday='" & dtpInDay.Value(DatePicker.FormatEnum.DateS) & "',floor='" & cboFloor.ItemData(-1) & _
+                            "',ruzhuday='" & dtpInDay.Value(DatePicker.FormatEnum.Short) & "',floor='" & cboFloor.ItemData(-1) & _
                             "',workunit='" & SqlText(txtWorkUnit.Text) & _
                             "' Where ID='" & SqlText(txtNo.Text) & "'")
 
@@ -286,10 +286,10 @@ Public Class frmYeZuInfo_InPut
                     txtName.Text = .RowItem("name")
                     cboSex.Text = .RowItem("sex")
                     cboFolk.DataToItem(.RowItem("folk"), Nothing, True)
-                    dtpBirthDay.Value(DatePicker.FormatEnum.DateS) = .RowItem("birthday")
+                    dtpBirthDay.Value(DatePicker.FormatEnum.Short) = .RowItem("birthday")
                     txtTel.Text = .RowItem("tel")
                     txtWorkUnit.Text = .RowItem("workunit")
-                    dtpInDay.Value(DatePicker.FormatEnum.DateS) = .RowItem("ruzhuday")
+                    dtpInDay.Value(DatePicker.FormatEnum.Short) = .RowItem("ruzhuday")
 
                     Enableds(True, btnDelete, btnEdit)
 

@@ -99,7 +99,7 @@ Partial Class frmYeZuInfo_Search
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = Nothing
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left_Mid
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(24, 24)
         Me.cmdReturn.Location = New System.Drawing.Point(514, 336)
         Me.cmdReturn.Name = "cmdReturn"
@@ -120,7 +120,7 @@ Partial Class frmYeZuInfo_Search
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.Caption = ""
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.lc
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.CaptionColor = System.Drawing.Color.Empty
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -132,15 +132,15 @@ Partial Class frmYeZuInfo_Search
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "40||50||100||70|70|120|100|100"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.Empty
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.None
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.cc
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.lt
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -148,7 +148,7 @@ Partial Class frmYeZuInfo_Search
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Only_Focused
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.WithFocus
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(14, 14)
@@ -157,7 +157,7 @@ Partial Class frmYeZuInfo_Search
         Me.grd.MulSelect = True
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
-        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.NoneAll
+        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.None
         Me.grd.Row = 1
         Me.grd.Rows = 3
         Me.grd.RowSel = 1
@@ -201,7 +201,7 @@ Partial Class frmYeZuInfo_Search
         Me.GroupBox1.Controls.Add(Me.Label5)
         Me.GroupBox1.Controls.Add(Me.txtCode)
         Me.GroupBox1.Controls.Add(Me.Label6)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.BothRadialGradient
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.XpStyle
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(14, 238)
         Me.GroupBox1.Name = "GroupBox1"
@@ -234,7 +234,7 @@ Partial Class frmYeZuInfo_Search
         Me.cboZuangDong.BackColor = System.Drawing.Color.White
         Me.cboZuangDong.Caption = "cboZuangDong"
         Me.cboZuangDong.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZuangDong.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboZuangDong.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZuangDong.EnterFindItem = True
         Me.cboZuangDong.EnterNullSendTab = False
         Me.cboZuangDong.EnterSendTab = True
@@ -269,7 +269,7 @@ Partial Class frmYeZuInfo_Search
         Me.cboDanYuan.BackColor = System.Drawing.Color.White
         Me.cboDanYuan.Caption = "cboDanYuan"
         Me.cboDanYuan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboDanYuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboDanYuan.EnterFindItem = True
         Me.cboDanYuan.EnterNullSendTab = False
         Me.cboDanYuan.EnterSendTab = True
@@ -295,7 +295,7 @@ Partial Class frmYeZuInfo_Search
         Me.cboHuXing.BackColor = System.Drawing.Color.White
         Me.cboHuXing.Caption = "cboHuXing"
         Me.cboHuXing.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboHuXing.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboHuXing.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboHuXing.EnterFindItem = True
         Me.cboHuXing.EnterNullSendTab = False
         Me.cboHuXing.EnterSendTab = True
@@ -352,7 +352,7 @@ Partial Class frmYeZuInfo_Search
         Me.cmbSearch.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmbSearch.EnterRaiseClick = True
         Me.cmbSearch.Icon = Nothing
-        Me.cmbSearch.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left_Mid
+        Me.cmbSearch.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmbSearch.IconSize = New System.Drawing.Size(24, 24)
         Me.cmbSearch.Location = New System.Drawing.Point(386, 336)
         Me.cmbSearch.Name = "cmbSearch"
@@ -367,7 +367,7 @@ Partial Class frmYeZuInfo_Search
         Me.cmdInput.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdInput.EnterRaiseClick = True
         Me.cmdInput.Icon = Nothing
-        Me.cmdInput.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left_Mid
+        Me.cmdInput.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdInput.IconSize = New System.Drawing.Size(24, 24)
         Me.cmdInput.Location = New System.Drawing.Point(258, 336)
         Me.cmdInput.Name = "cmdInput"

@@ -33,32 +33,32 @@ Public Class frmYeZuInfo_Search
             Dim strWhere As String = ""
             ' The file number filter applies only when Val gives a positive number, so empty, "0"
             ' or non-numeric input is ignored.
-            If Val(txtNo.Text) > 0 Then strWhere = Variable.AdoNet.WhereLink(strWhere, "id", txtNo.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
-            If txtName.Text <> "" Then strWhere = Variable.AdoNet.WhereLink(strWhere, "name", txtName.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
-            If txtCode.Text <> "" Then strWhere = Variable.AdoNet.WhereLink(strWhere, "roomcode", txtCode.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
+            If Val(txtNo.Text) > 0 Then strWhere = Variable.AdoNet.WhereLink(strWhere, "id", txtNo.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
+            If txtName.Text <> "" Then strWhere = Variable.AdoNet.WhereLink(strWhere, "name", txtName.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
+            If txtCode.Text <> "" Then strWhere = Variable.AdoNet.WhereLink(strWhere, "roomcode", txtCode.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
 
             ' With an item selected, the filter uses that item's code; with none selected, the
             ' box's shown text is passed instead.
             If cboHuXing.SelectedIndex >= 0 Then
-                strWhere = Variable.AdoNet.WhereLink(strWhere, "DoorShapeCode", CStr(cboHuXing.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
+                strWhere = Variable.AdoNet.WhereLink(strWhere, "DoorShapeCode", CStr(cboHuXing.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
             Else
-                strWhere = Variable.AdoNet.WhereLink(strWhere, "DoorShapeCode", cboHuXing.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
+                strWhere = Variable.AdoNet.WhereLink(strWhere, "DoorShapeCode", cboHuXing.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
             End If
 
             If cboZuangDong.SelectedIndex >= 0 Then
-                strWhere = Variable.AdoNet.WhereLink(strWhere, "BuildingCode", CStr(cboZuangDong.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
+                strWhere = Variable.AdoNet.WhereLink(strWhere, "BuildingCode", CStr(cboZuangDong.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
             Else
-                strWhere = Variable.AdoNet.WhereLink(strWhere, "BuildingCode", cboZuangDong.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
+                strWhere = Variable.AdoNet.WhereLink(strWhere, "BuildingCode", cboZuangDong.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
             End If
 
             If cboDanYuan.SelectedIndex >= 0 Then
-                strWhere = Variable.AdoNet.WhereLink(strWhere, "cellcode", CStr(cboDanYuan.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
+                strWhere = Variable.AdoNet.WhereLink(strWhere, "cellcode", CStr(cboDanYuan.ItemData(-1)), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
             Else
-                strWhere = Variable.AdoNet.WhereLink(strWhere, "cellcode", cboDanYuan.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.[Like])
+                strWhere = Variable.AdoNet.WhereLink(strWhere, "cellcode", cboDanYuan.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Matching)
             End If
 
             ' Every search is limited to the current estate, whatever other filters are set.
-            strWhere = Variable.AdoNet.WhereLink(strWhere, "CommunityCode", Variable.CurrentXiaoQuCode, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+            strWhere = Variable.AdoNet.WhereLink(strWhere, "CommunityCode", Variable.CurrentXiaoQuCode, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
 
             If strWhere <> "" Then strWhere = "Where " & strWhere
 

@@ -83,7 +83,7 @@ Partial Class frmYearGraph
         Me.cboYear.BackColor = System.Drawing.Color.White
         Me.cboYear.Caption = "cboYear"
         Me.cboYear.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.pDropDownList
+        Me.cboYear.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboYear.EnterFindItem = True
         Me.cboYear.EnterNullSendTab = False
         Me.cboYear.EnterSendTab = False
@@ -105,7 +105,7 @@ Partial Class frmYearGraph
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.pDropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False
@@ -137,7 +137,7 @@ Partial Class frmYearGraph
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.pDropDownList
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -169,7 +169,7 @@ Partial Class frmYearGraph
         Me.cboFeeItem.BackColor = System.Drawing.Color.White
         Me.cboFeeItem.Caption = "cboFeeItem"
         Me.cboFeeItem.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.pDropDownList
+        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeItem.EnterFindItem = True
         Me.cboFeeItem.EnterNullSendTab = False
         Me.cboFeeItem.EnterSendTab = False
@@ -203,7 +203,7 @@ Partial Class frmYearGraph
         Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdReturn.EnterRaiseClick = True
         Me.cmdReturn.Icon = Nothing
-        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.pLeft
+        Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdReturn.Location = New System.Drawing.Point(538, 328)
         Me.cmdReturn.Name = "cmdReturn"
@@ -217,7 +217,7 @@ Partial Class frmYearGraph
         Me.cmdPrint.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdPrint.EnterRaiseClick = True
         Me.cmdPrint.Icon = Nothing
-        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.pLeft
+        Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdPrint.Location = New System.Drawing.Point(436, 328)
         Me.cmdPrint.Name = "cmdPrint"

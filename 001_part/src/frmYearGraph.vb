@@ -83,19 +83,19 @@ Public Class frmYearGraph
             If Me.cboYear.SelectedIndex < 0 Then Me.cboYear.Caption(False) = Now.Year
 
 
-            Dim m_Where As String = AdoNet.WhereLink("", "year", Me.cboYear.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+            Dim m_Where As String = AdoNet.WhereLink("", "year", Me.cboYear.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             If Me.cboXiaoQu.SelectedIndex < 0 Then Me.cboXiaoQu.Caption(False) = Variable.CurrentXiaoQuName
             If Me.cboXiaoQu.ItemData(-1) <> "" Then
-                m_Where = AdoNet.WhereLink(m_Where, "xiaoqucode", Me.cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                m_Where = AdoNet.WhereLink(m_Where, "xiaoqucode", Me.cboXiaoQu.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             If Me.cboZhuang.SelectedIndex < 0 Then Me.cboZhuang.SelectedIndex(False) = 0
             If Me.cboZhuang.ItemData(-1) <> "" Then
-                m_Where = AdoNet.WhereLink(m_Where, "zhuangcode", Me.cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                m_Where = AdoNet.WhereLink(m_Where, "zhuangcode", Me.cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
             ' Falling back to index 0 selects "全部", meaning all fee items.
             If Me.cboFeeItem.SelectedIndex < 0 Then Me.cboFeeItem.SelectedIndex(False) = 0
             If Me.cboFeeItem.ItemData(-1) <> "" Then
-                m_Where = AdoNet.WhereLink(m_Where, "feeitemcode", Me.cboFeeItem.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Equal)
+                m_Where = AdoNet.WhereLink(m_Where, "feeitemcode", Me.cboFeeItem.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             End If
 
 
@@ -109,10 +109,10 @@ Public Class frmYearGraph
                 ' JFL still holds the due total here, so zero due gives a rate of 0 instead of a
                 ' division by zero.
                 If Val(AdoNet.RowItem(i, "jfl")) = 0 Then
-                    AdoNet.DataRow("jfl") = 0
+                    AdoNet.DataRow()("jfl") = 0
                 Else
                     ' Rate is paid over due as a percentage, e.g. 1500 paid of 2000 due gives 75.
-                    AdoNet.DataRow("jfl") = 100 * Val(AdoNet.RowItem("sj")) / Val(AdoNet.RowItem("yj"))
+                    AdoNet.DataRow()("jfl") = 100 * Val(AdoNet.RowItem("sj")) / Val(AdoNet.RowItem("yj"))
                 End If
                 AdoNet.AcceptChanges(False)
             Next

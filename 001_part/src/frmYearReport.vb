@@ -77,7 +77,7 @@ Public Class frmYearReport
                 .CellText(2, i + AdoNet.Counts() + 3) = "交费率"
                 .MergeCol(i + AdoNet.Counts() + 3) = True
 
-                .Alignment(-1) = EditGrid.TypeAlignment.MiddleCenter
+                .Alignment(-1) = EditGrid.TypeAlignment.Center_Center
                 For i = 1 To .Cols - 2
                     .ColWidth(i) = 80
                 Next

@@ -43,7 +43,7 @@ Public Class frmYuJiaoKuanPrint
         For Row As Integer = 1 To RowCounts - 1
             d += Val(grd.CellText(Row, grd.ToCol("交款金额")))
         Next Row
-        lblYuE.Text = "帐户余额：" & Fun.Money(d, ZalvaNor.Functions.MoneyDisposeEnum.None) & "(元)"
+        lblYuE.Text = "帐户余额：" & Fun.Money(d, ZalvaNor.Functions.MoneyDisposeEnum.格式化为财务分) & "(元)"
         ' Printing needs at least one data row besides the header.
         cmdPrint.Enabled = RowCounts > 1
     End Sub

@@ -7,7 +7,7 @@ Public Class frmZhangHuYuChun
 
 
     '--序号种子--
-    Private sn As New SeedNumber("资金帐户序号", ApCls.ConnectString, SeedNumber.SeedTypeEnum.日期序号, "0000")
+    Private sn As New SeedNumber("资金帐户序号", ApCls.ConnectString, SeedNumber.SeedTypeEnum.Days, "0000")
 
     '--业主信息--
     Private adoOwner As New ADO_Dot_Net(ApCls.ConnectString)
@@ -34,7 +34,7 @@ Public Class frmZhangHuYuChun
                 ' Val gives 0 for text it cannot read, so such a cell adds nothing to the balance.
                 YuE += Val(grd.CellText(c, jkje))
             Next
-            lblYuE.Text = "帐户余额：" & Fun.Money(YuE, Functions.MoneyDisposeEnum.默认) & "(元)"
+            lblYuE.Text = "帐户余额：" & Fun.Money(YuE, Functions.MoneyDisposeEnum.格式化为财务分) & "(元)"
         Catch Err As Exception
             Tip.Tip(1, 5) = "系统计算帐户余额时发生错误！" & Err.Message
         End Try
@@ -115,15 +115,15 @@ Public Class frmZhangHuYuChun
                         SqlText(txtCode.Text) & "'," & _
                         Val(txtJiaoKuanJinE.Text) & "," & _
                         "'" & Fun.UCaseMoney(txtJiaoKuanJinE.Text) & "'," & _
-                        "'" & Fun.DayTime(Now, Functions.DayTimeEnum.日期) & "'," & _
+                        "'" & Fun.DayTime(Now, Functions.DayTimeEnum.ShortFormat) & "'," & _
                         "'" & SqlText(txtName.Text) & "'," & _
                         "'" & SqlText(UserInfo.UID) & "'," & _
                         "'" & SqlText(cboJiaoKuanMode.Text) & "'," & _
                         "'帐户资金予交页面输入','1','0')")
             '把本次交款显示到表格上：
             grd.AddRow("|" & _
-                       Fun.Money(txtJiaoKuanJinE.Text, Functions.MoneyDisposeEnum.默认) & "|" & _
-                       Fun.DayTime(Now, Functions.DayTimeEnum.日期) & "|" & _
+                       Fun.Money(txtJiaoKuanJinE.Text, Functions.MoneyDisposeEnum.格式化为财务分) & "|" & _
+                       Fun.DayTime(Now, Functions.DayTimeEnum.ShortFormat) & "|" & _
                        UserInfo.UID & "|" & _
                        cboJiaoKuanMode.Text, -1, "|", False)
             ' Selects the row just added.

@@ -149,7 +149,7 @@ Partial Class frmZongHe
         Me.cboJiaoFeiFangShi.BackColor = System.Drawing.Color.White
         Me.cboJiaoFeiFangShi.Caption = "cboJiaoFeiFangShi"
         Me.cboJiaoFeiFangShi.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboJiaoFeiFangShi.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboJiaoFeiFangShi.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboJiaoFeiFangShi.Enabled = False
         Me.cboJiaoFeiFangShi.EnterFindItem = True
         Me.cboJiaoFeiFangShi.EnterNullSendTab = False
@@ -482,7 +482,7 @@ Partial Class frmZongHe
         Me.grd.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grd.Caption = "业主列表"
-        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left
+        Me.grd.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.CaptionColor = System.Drawing.Color.RoyalBlue
         Me.grd.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -494,15 +494,15 @@ Partial Class frmZongHe
         Me.grd.ColSign = False
         Me.grd.ColumnWidth_Design = "30|||90|"
         Me.grd.DeleteCell = True
-        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.Delete_Ctrl
+        Me.grd.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grd.EditMode = False
         Me.grd.EmptySetSign = False
         Me.grd.FixedCols = 1
-        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.TopCenter
+        Me.grd.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grd.FixedRows = 1
         Me.grd.FlatManner = False
         Me.grd.FootNote = ""
-        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left
+        Me.grd.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grd.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grd.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grd.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -510,7 +510,7 @@ Partial Class frmZongHe
         Me.grd.GridBackColor = System.Drawing.SystemColors.Window
         Me.grd.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grd.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.AllCells
+        Me.grd.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grd.LeftCol = 1
         Me.grd.LetAlone = False
         Me.grd.Location = New System.Drawing.Point(10, 12)
@@ -519,7 +519,7 @@ Partial Class frmZongHe
         Me.grd.MulSelect = False
         Me.grd.Name = "grd"
         Me.grd.ReDraw = True
-        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.All
+        Me.grd.Resizing = XP_Style_Control_Library.EditGrid.typeResize.Both
         Me.grd.Row = 1
         Me.grd.Rows = 3
         Me.grd.RowSel = 1
@@ -551,7 +551,7 @@ Partial Class frmZongHe
         Me.GroupBox1.Controls.Add(Me.cboXiaoQu)
         Me.GroupBox1.Controls.Add(Me.Label21)
         Me.GroupBox1.Controls.Add(Me.cboZhuang)
-        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.UnVisible
+        Me.GroupBox1.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Flat
         Me.GroupBox1.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox1.Location = New System.Drawing.Point(266, 180)
         Me.GroupBox1.Name = "GroupBox1"
@@ -565,7 +565,7 @@ Partial Class frmZongHe
         Me.cboDanyuan.BackColor = System.Drawing.Color.White
         Me.cboDanyuan.Caption = "cboDanyuan"
         Me.cboDanyuan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboDanyuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboDanyuan.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboDanyuan.EnterFindItem = True
         Me.cboDanyuan.EnterNullSendTab = False
         Me.cboDanyuan.EnterSendTab = False
@@ -605,7 +605,7 @@ Partial Class frmZongHe
         Me.cboXiaoQu.BackColor = System.Drawing.Color.White
         Me.cboXiaoQu.Caption = "cboXiaoQu"
         Me.cboXiaoQu.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboXiaoQu.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboXiaoQu.EnterFindItem = True
         Me.cboXiaoQu.EnterNullSendTab = False
         Me.cboXiaoQu.EnterSendTab = False
@@ -636,7 +636,7 @@ Partial Class frmZongHe
         Me.cboZhuang.BackColor = System.Drawing.Color.White
         Me.cboZhuang.Caption = "cboZhuang"
         Me.cboZhuang.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboZhuang.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboZhuang.EnterFindItem = True
         Me.cboZhuang.EnterNullSendTab = False
         Me.cboZhuang.EnterSendTab = False
@@ -669,7 +669,7 @@ Partial Class frmZongHe
         Me.gpxInput.Controls.Add(Me.Label2)
         Me.gpxInput.Controls.Add(Me.txtFangCode)
         Me.gpxInput.Enabled = False
-        Me.gpxInput.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.UnVisible
+        Me.gpxInput.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Flat
         Me.gpxInput.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.gpxInput.Location = New System.Drawing.Point(510, 180)
         Me.gpxInput.Name = "gpxInput"
@@ -692,7 +692,7 @@ Partial Class frmZongHe
         Me.grdFee.BackColorFixed = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grdFee.BackColorSel = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(239, Byte), Integer))
         Me.grdFee.Caption = "未  缴  费  费  用  明  细"
-        Me.grdFee.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center
+        Me.grdFee.CaptionAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grdFee.CaptionColor = System.Drawing.Color.RoyalBlue
         Me.grdFee.CaptionFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grdFee.CellFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -704,15 +704,15 @@ Partial Class frmZongHe
         Me.grdFee.ColSign = False
         Me.grdFee.ColumnWidth_Design = "30|40|30|0|117|55|55|55|30|55||"
         Me.grdFee.DeleteCell = True
-        Me.grdFee.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.Delete_Ctrl
+        Me.grdFee.DeleteRowCol = XP_Style_Control_Library.EditGrid.DeleteRowColType.CurrentRow
         Me.grdFee.EditMode = False
         Me.grdFee.EmptySetSign = False
         Me.grdFee.FixedCols = 1
-        Me.grdFee.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.TopCenter
+        Me.grdFee.FixedColumnAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Center_Center
         Me.grdFee.FixedRows = 1
         Me.grdFee.FlatManner = False
         Me.grdFee.FootNote = ""
-        Me.grdFee.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left
+        Me.grdFee.FootNoteAlignment = XP_Style_Control_Library.EditGrid.TypeAlignment.Left_Center
         Me.grdFee.FootNoteColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(213, Byte), Integer))
         Me.grdFee.FootNoteFont = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.grdFee.ForeColorFixed = System.Drawing.SystemColors.ControlText
@@ -720,7 +720,7 @@ Partial Class frmZongHe
         Me.grdFee.GridBackColor = System.Drawing.SystemColors.Window
         Me.grdFee.GridForeColor = System.Drawing.SystemColors.WindowText
         Me.grdFee.GridLineColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.grdFee.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.AllCells
+        Me.grdFee.HighLight = XP_Style_Control_Library.EditGrid.HighLightEnum.Always
         Me.grdFee.LeftCol = 1
         Me.grdFee.LetAlone = False
         Me.grdFee.Location = New System.Drawing.Point(264, 12)
@@ -729,7 +729,7 @@ Partial Class frmZongHe
         Me.grdFee.MulSelect = True
         Me.grdFee.Name = "grdFee"
         Me.grdFee.ReDraw = True
-        Me.grdFee.Resizing = XP_Style_Control_Library.EditGrid.typeResize.All
+        Me.grdFee.Resizing = XP_Style_Control_Library.EditGrid.typeResize.Both
         Me.grdFee.Row = 1
         Me.grdFee.Rows = 3
         Me.grdFee.RowSel = 1
@@ -762,7 +762,7 @@ Partial Class frmZongHe
         Me.GroupBox3.Controls.Add(Me.Label12)
         Me.GroupBox3.Controls.Add(Me.Label9)
         Me.GroupBox3.Controls.Add(Me.Label3)
-        Me.GroupBox3.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.UnVisible
+        Me.GroupBox3.FlatStyle = XP_Style_Control_Library.GroupBox.FlatStyleEnum.Flat
         Me.GroupBox3.LineColor = System.Drawing.Color.FromArgb(CType(CType(172, Byte), Integer), CType(CType(168, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.GroupBox3.Location = New System.Drawing.Point(266, 274)
         Me.GroupBox3.Name = "GroupBox3"
@@ -775,7 +775,7 @@ Partial Class frmZongHe
         Me.cboFeeItem.BackColor = System.Drawing.Color.White
         Me.cboFeeItem.Caption = "cboFeeItem"
         Me.cboFeeItem.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropDownList
+        Me.cboFeeItem.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
         Me.cboFeeItem.EnterFindItem = True
         Me.cboFeeItem.EnterNullSendTab = False
         Me.cboFeeItem.EnterSendTab = False

@@ -13,7 +13,7 @@ Public Class frmZongHe
     Private isKeyDown As Boolean = False                                    '表示是否有Key按下动作
 
     '序列号变量，用户产生收费的序列号
-    Private sn As New ZalvaNor.SeedNumber("物业收费收据号", apCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Alpha Or ZalvaNor.SeedNumber.SeedTypeEnum.NumericFill4, "0000")
+    Private sn As New ZalvaNor.SeedNumber("物业收费收据号", apCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Days, "0000")
 
     '是否转入业主帐户
     Private apTurnTo As New App_Class_Library.AppConfig(userInfo.UID & "chkTurnToFocus")
@@ -22,7 +22,7 @@ Public Class frmZongHe
     ''' </summary>
     Private receiptno_shoufei As String
     Private receiptno_yufukuan As String
-    Private snAccount As New ZalvaNor.SeedNumber("资金帐户序号", apCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Alpha Or ZalvaNor.SeedNumber.SeedTypeEnum.NumericFill4, "0000")
+    Private snAccount As New ZalvaNor.SeedNumber("资金帐户序号", apCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Days, "0000")
 
     Private AdoFee As New ZalvaNor.ADO_Dot_Net(apCls.ConnectString)
 
@@ -622,7 +622,7 @@ Public Class frmZongHe
                     If Val(txtCash.Text) <> 0 Then
                         trs.ExecuteTrans("Insert Into Owner_Account (ID,code,balance,ucase,daytime,jiaokuanren,shoukuanren,description,jiaokuanfangshi,isjiaokuan,IsJieZhang) " & _
                                          "Values ('" & SqlStr(accountSeedNewID) & "','" & SqlStr(txtID.Text) & "'," & Val(txtCash.Text) & _
-                                        ",'" & SqlStr(Fun.UCaseMoney(txtCash.Text)) & "','" & Fun.DayTime(Now, ZalvaNor.Functions.DayTimeEnum.All) & "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(userInfo.UID) & "','收取" + SqlStr(txtReceipt.Text) + "票据费用时收费前台转入的预存现金','" & SqlStr(cboJiaoFeiFangShi.Text) & "','1','0')")
+                                        ",'" & SqlStr(Fun.UCaseMoney(txtCash.Text)) & "','" & Fun.DayTime(Now, ZalvaNor.Functions.DayTimeEnum.LongFormat) & "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(userInfo.UID) & "','收取" + SqlStr(txtReceipt.Text) + "票据费用时收费前台转入的预存现金','" & SqlStr(cboJiaoFeiFangShi.Text) & "','1','0')")
 
                         isFinishedTransAccount = True
                         '用现金转入帐户＾
@@ -631,7 +631,7 @@ Public Class frmZongHe
 
                     trs.ExecuteTrans("Insert Into Owner_Account (ID,code,balance,ucase,daytime,jiaokuanren,shoukuanren,description,jiaokuanfangshi,isjiaokuan,IsJieZhang) " & _
                                      "Values ('" & SqlStr(accountSeedOldID) & "','" & SqlStr(txtID.Text) & "',-" & Val(txtFeeTotal.Text) & _
-                                     ",'" & SqlStr(Fun.UCaseMoney(txtFeeTotal.Text)) & "','" & Fun.DayTime(Now, ZalvaNor.Functions.DayTimeEnum.All) & "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(userInfo.UID) & "','帐户支付" & SqlStr(txtReceipt.Text) & "票据费用','" & SqlStr(cboJiaoFeiFangShi.Text) & "','0','0')")
+                                     ",'" & SqlStr(Fun.UCaseMoney(txtFeeTotal.Text)) & "','" & Fun.DayTime(Now, ZalvaNor.Functions.DayTimeEnum.LongFormat) & "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(userInfo.UID) & "','帐户支付" & SqlStr(txtReceipt.Text) & "票据费用','" & SqlStr(cboJiaoFeiFangShi.Text) & "','0','0')")
                     isFinishedTrans = True
 
                     '****************************************************************************
@@ -652,7 +652,7 @@ Public Class frmZongHe
             ' figure. In cash mode it is the balance field, which ZhuanRuAccount has already
             ' raised by any deposited change.
             trs.ExecuteTrans("Insert Into FeeSumTable_PRI (receiptno,sumfee,ucase,jiaofeifangshi,ownercode,ownername,xiaoqucode,daytime,isreturn,operator,fang,zhanghuyue,IsCheckOuted) " & _
-                             "Values ('" & SqlStr(txtReceipt.Text) & "','" & SqlStr(txtFeeTotal.Text) & "','" & SqlStr(Fun.UCaseMoney(txtFeeTotal.Text)) & "','" & SqlStr(cboJiaoFeiFangShi.Text) & "','" & SqlStr(txtID.Text) & "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(cboXiaoQu.ItemData(-1)) & "','" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "','0','" & SqlStr(userInfo.UID) & "','" & SqlStr(txtFangCode.Text) & "','" & SqlStr(CStr(IIf(cboJiaoFeiFangShi.SelectedIndex = 1, Fun.Money(txtGiveChange.Text, ZalvaNor.Functions.MoneyDisposeEnum.Enabled), Fun.Money(txtAccountBalance.Text, ZalvaNor.Functions.MoneyDisposeEnum.Enabled)))) & "','0')")
+                             "Values ('" & SqlStr(txtReceipt.Text) & "','" & SqlStr(txtFeeTotal.Text) & "','" & SqlStr(Fun.UCaseMoney(txtFeeTotal.Text)) & "','" & SqlStr(cboJiaoFeiFangShi.Text) & "','" & SqlStr(txtID.Text) & "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(cboXiaoQu.ItemData(-1)) & "','" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "','0','" & SqlStr(userInfo.UID) & "','" & SqlStr(txtFangCode.Text) & "','" & SqlStr(CStr(IIf(cboJiaoFeiFangShi.SelectedIndex = 1, Fun.Money(txtGiveChange.Text, ZalvaNor.Functions.MoneyDisposeEnum.格式化为财务分), Fun.Money(txtAccountBalance.Text, ZalvaNor.Functions.MoneyDisposeEnum.格式化为财务分)))) & "','0')")
 
             trs.CommitTrans()
             receiptno_shoufei = txtReceipt.Text
@@ -736,7 +736,7 @@ Public Class frmZongHe
 
                 trs.ExecuteTrans("Insert Into Owner_Account (ID,code,balance,ucase,daytime,jiaokuanren,shoukuanren,description,jiaokuanfangshi,isjiaokuan,IsJieZhang) " & _
                                  "Values ('" & SqlStr(snAccount.Seed()) & "','" & SqlStr(txtID.Text) & "'," & Val(txtGiveChange.Text) & _
-                                 ",'" & SqlStr(Fun.UCaseMoney(txtGiveChange.Text)) & "','" & Fun.DayTime(Now, ZalvaNor.Functions.DayTimeEnum.All) & _
+                                 ",'" & SqlStr(Fun.UCaseMoney(txtGiveChange.Text)) & "','" & Fun.DayTime(Now, ZalvaNor.Functions.DayTimeEnum.LongFormat) & _
                                  "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(userInfo.UID) & "','收取" + SqlStr(txtReceipt.Text) + _
                                  "票据费用时收费前台转入的预存现金','" & SqlStr(cboJiaoFeiFangShi.Text) & "','1','0')")
             End If
@@ -882,9 +882,9 @@ Public Class frmZongHe
         '************************************************************************************
         '目的：计算出金额小计
         If Row = RowSel Then Exit Sub
-        ' Reached only when the selection spans more than one row. SumType.Selected sums the
+        ' Reached only when the selection spans more than one row. SumType.SelChanged sums the
         ' selected 金额 cells.
-        tip.Tip = "金额小计:" & Fun.Money(grdFee.SumValue(grdFee.ToCol("金额"), XP_Style_Control_Library.EditGrid.RowCol.Row, XP_Style_Control_Library.EditGrid.SumType.Selected))
+        tip.Tip = "金额小计:" & Fun.Money(grdFee.SumValue(grdFee.ToCol("金额"), XP_Style_Control_Library.EditGrid.RowCol.Row, XP_Style_Control_Library.EditGrid.SumType.SelChanged))
     End Sub
 
     Private Sub cboFeeItem_SelectedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFeeItem.SelectedChanged

@@ -93,7 +93,7 @@ Partial Class frmFind
         'lstItem
         '
         Me.lstItem.BackColor = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(239, Byte), Integer))
-        Me.lstItem.BorderStyle = XP_Style_Control_Library.ListBox.BorderStyleEnum.BorderList
+        Me.lstItem.BorderStyle = XP_Style_Control_Library.ListBox.BorderStyleEnum.XpStyle
         Me.lstItem.EnterSendTab = True
         Me.lstItem.Location = New System.Drawing.Point(20, 18)
         Me.lstItem.Name = "lstItem"
@@ -108,7 +108,7 @@ Partial Class frmFind
         Me.cmdAll.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdAll.EnterRaiseClick = True
         Me.cmdAll.Icon = Nothing
-        Me.cmdAll.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdAll.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdAll.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdAll.Location = New System.Drawing.Point(184, 180)
         Me.cmdAll.Name = "cmdAll"
@@ -122,7 +122,7 @@ Partial Class frmFind
         Me.cmdOK.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdOK.EnterRaiseClick = True
         Me.cmdOK.Icon = Nothing
-        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdOK.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdOK.Location = New System.Drawing.Point(275, 180)
         Me.cmdOK.Name = "cmdOK"
@@ -136,7 +136,7 @@ Partial Class frmFind
         Me.cmdCancel.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdCancel.EnterRaiseClick = True
         Me.cmdCancel.Icon = Nothing
-        Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.MiddleLeft
+        Me.cmdCancel.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdCancel.IconSize = New System.Drawing.Size(16, 16)
         Me.cmdCancel.Location = New System.Drawing.Point(366, 180)
         Me.cmdCancel.Name = "cmdCancel"

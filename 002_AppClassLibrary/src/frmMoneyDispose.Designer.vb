@@ -28,7 +28,7 @@ Partial Class frmMoneyDispose
 		Me.cbo.BackColor = System.Drawing.Color.White
 		Me.cbo.Caption = "cbo"
 		Me.cbo.Cursor = System.Windows.Forms.Cursors.Hand
-		Me.cbo.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.ComboList
+		Me.cbo.DropDownStyle = XP_Style_Control_Library.ComboBox.DropStyle.DropList
 		Me.cbo.EnterFindItem = True
 		Me.cbo.EnterSendTab = False
 		Me.cbo.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
@@ -57,7 +57,7 @@ Partial Class frmMoneyDispose
 		Me.cmdReturn.Cursor = System.Windows.Forms.Cursors.Hand
 		Me.cmdReturn.EnterRaiseClick = True
 		Me.cmdReturn.Icon = Nothing
-		Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.ImageBeforeText
+		Me.cmdReturn.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
 		Me.cmdReturn.IconSize = New System.Drawing.Size(16, 16)
 		Me.cmdReturn.Location = New System.Drawing.Point(352, 176)
 		Me.cmdReturn.Name = "cmdReturn"
@@ -71,7 +71,7 @@ Partial Class frmMoneyDispose
 		Me.cmdOK.Cursor = System.Windows.Forms.Cursors.Hand
 		Me.cmdOK.EnterRaiseClick = True
 		Me.cmdOK.Icon = Nothing
-		Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.ImageBeforeText
+		Me.cmdOK.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
 		Me.cmdOK.IconSize = New System.Drawing.Size(16, 16)
 		Me.cmdOK.Location = New System.Drawing.Point(228, 176)
 		Me.cmdOK.Name = "cmdOK"

@@ -707,6 +707,53 @@ Public Property EnterNullSendTab() As Boolean
         Me.Item(-1) = Item
     End Sub
 
+    ''' <summary>
+    ''' 追加一项，再按 ItemSet 的规则写入它的文本和附加数据。
+    ''' </summary>
+    <Browsable(False)> _
+    Public Sub NewItem(ByVal Item As String, ByVal ItemData As Object, _
+                       Optional ByVal AddItemData As String = "", _
+                       Optional ByVal FormatString As String = "", _
+                       Optional ByVal AddToFront As Boolean = True)
+        Me.Item(-1) = Item
+        Me.ItemSet(Me.LastIndex, Item, ItemData, AddItemData, FormatString, AddToFront)
+    End Sub
+
+    ''' <summary>
+    ''' 改写第 Index 项，规则同 DataSource：AddItemData 为空时列表显示 Item，附加数据即 ItemData；
+    ''' 否则附加数据按 FormatString 格式化，并用 AddItemData 连到 Item 的前面(AddToFront)或后面显示。
+    ''' </summary>
+    <Browsable(False)> _
+    Public Sub ItemSet(ByVal Index As Integer, ByVal Item As String, _
+                       Optional ByVal ItemData As Object = "", _
+                       Optional ByVal AddItemData As String = "", _
+                       Optional ByVal FormatString As String = "", _
+                       Optional ByVal AddToFront As Boolean = True)
+        Try
+            Dim lst As System.Windows.Forms.ListBox
+            If Me.mvarDropDownStyle = DropStyle.Simple Then
+                lst = Me.lstList
+            Else
+                lst = Me.PopUpList
+            End If
+            mItem(Index) = Item
+            If AddItemData = "" Then
+                lst.Items(Index) = Item
+                mArray(Index) = ItemData
+            Else
+                Dim ss As String = ItemData & ""
+                If FormatString <> "" Then ss = Format(Val(ss), FormatString)
+                If AddToFront Then
+                    lst.Items(Index) = ss & AddItemData & Item
+                Else
+                    lst.Items(Index) = Item & AddItemData & ss
+                End If
+                mArray(Index) = ss
+            End If
+        Catch
+        End Try
+    End Sub
+
     Public Sub InsertItem(ByVal Item As String, _
                            Optional ByVal ItemData As String = "", _
                            Optional ByVal InsertAtIndex As Integer = -1, _

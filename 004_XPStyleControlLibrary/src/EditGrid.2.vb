@@ -319,7 +319,7 @@ Partial Public Class EditGrid
         End With
     End Sub
 
-    Private Sub EditGrid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub EditGrid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         Try
             RaiseEvent MouseDown(sender, e)
         Catch

@@ -555,39 +555,6 @@ Partial Public Class EditGrid
             End Try
         End Set
     End Property
-    '-> 2.0
-    Public ReadOnly Property CellBackColor(Optional ByVal RowIndex As Integer = -1, Optional ByVal ColIndex As Integer = -1) As Color
-        Get
-            Try
-                ' The color is read by moving the current cell temporarily. The halt flags hold
-                ' back cell and row events while it moves, and turning off redraw and scrollbars
-                ' stops flicker and scrolling.
-                blnHaltRespond = True
-                IsInsideRowColChanged = True '-> 2.0
-                ' Without both indices, the color of the current cell is returned. Finally still
-                ' runs after this Exit Property.
-                If RowIndex < 0 OrElse ColIndex < 0 Then CellBackColor = FlexGrid.CellBackColor : Exit Property
-                FlexGrid.Redraw = False : FlexGrid.ScrollBars = 0
-                Dim intRowIndex As Integer = FlexGrid.Row
-                Dim intColIndex As Integer = FlexGrid.Col
-                FlexGrid.Row = RowIndex
-                FlexGrid.Col = ColIndex
-                CellBackColor = FlexGrid.CellBackColor
-                FlexGrid.Row = intRowIndex
-                FlexGrid.Col = intColIndex
-                SetSelectionMode()
-            Catch
-            Finally
-                ' Redraw and scrollbars are restored from mScrollBar and blnReDraw, so those
-                ' fields must always match the settings the grid should return to.
-                FlexGrid.ScrollBars = mScrollBar
-                FlexGrid.Redraw = blnReDraw
-                IsInsideRowColChanged = False '-> 2.0
-                blnHaltRespond = False
-            End Try
-
-        End Get
-    End Property
 
 #End Region
 

@@ -6,7 +6,38 @@ Partial Public Class EditGrid
 
     Private n As Integer
 
-    Public WriteOnly Property CellBackColor(Optional ByVal RowIndex As Integer = -1, Optional ByVal ColIndex As Integer = -1) As Color
+    '-> 2.0
+    Public Property CellBackColor(Optional ByVal RowIndex As Integer = -1, Optional ByVal ColIndex As Integer = -1) As Color
+        Get
+            Try
+                ' The color is read by moving the current cell temporarily. The halt flags hold
+                ' back cell and row events while it moves, and turning off redraw and scrollbars
+                ' stops flicker and scrolling.
+                blnHaltRespond = True
+                IsInsideRowColChanged = True '-> 2.0
+                ' Without both indices, the color of the current cell is returned. Finally still
+                ' runs after this Exit Property.
+                If RowIndex < 0 OrElse ColIndex < 0 Then CellBackColor = FlexGrid.CellBackColor : Exit Property
+                FlexGrid.Redraw = False : FlexGrid.ScrollBars = 0
+                Dim intRowIndex As Integer = FlexGrid.Row
+                Dim intColIndex As Integer = FlexGrid.Col
+                FlexGrid.Row = RowIndex
+                FlexGrid.Col = ColIndex
+                CellBackColor = FlexGrid.CellBackColor
+                FlexGrid.Row = intRowIndex
+                FlexGrid.Col = intColIndex
+                SetSelectionMode()
+            Catch
+            Finally
+                ' Redraw and scrollbars are restored from mScrollBar and blnReDraw, so those
+                ' fields must always match the settings the grid should return to.
+                FlexGrid.ScrollBars = mScrollBar
+                FlexGrid.Redraw = blnReDraw
+                IsInsideRowColChanged = False '-> 2.0
+                blnHaltRespond = False
+            End Try
+
+        End Get
         Set(ByVal Value As Color)
             blnHaltRespond = True '禁止"CellChanged"动作
             IsInsideRowColChanged = True
@@ -614,28 +645,6 @@ L1:
         End Set
     End Property
 
-    ''' <summary>
-    ''' This SplitString parameter hides the class constant "|*|" inside this property.
-    ''' </summary>
-    ReadOnly Property ColText(Optional ByVal ColIndex As Integer = -1, Optional ByVal SplitString As String = "|") As String
-        '运行时的属性Get/Let过程，可改变实例特定的Get/Let过程
-        Get
-            Try
-
-                If ColIndex > FlexGrid.Cols - 1 OrElse ColIndex < 0 Then ColIndex = FlexGrid.Col
-                Dim i As Integer, strText As String = ""
-                For i = FlexGrid.FixedRows To FlexGrid.Rows - 1
-                    strText = strText & FlexGrid.get_TextMatrix(i, ColIndex) & SplitString
-                Next i
-                ' Mid drops exactly one trailing character, so only a one-character separator is
-                ' fully removed. Rows "a" and "b" give "a|b". With no data rows, Mid is given
-                ' length -1 and the Catch below reports the error.
-                ColText = Mid(strText, 1, Len(strText) - 1)
-            Catch
-                Throw New Exception("表格返回ColIndex时发生错误。Cols=" & CStr(FlexGrid.Cols) & ",ColIndex=" & CStr(ColIndex))
-            End Try
-        End Get
-    End Property
 
 
 End Class

@@ -18,7 +18,27 @@ Partial Public Class EditGrid
 #Region "Designer组件"
 #End Region
 
-    Public WriteOnly Property ColText(Optional ByVal ColIndex As Integer = -1, Optional ByVal SplitString As String = "|") As String
+    ''' <summary>
+    ''' This SplitString parameter hides the class constant "|*|" inside this property.
+    ''' </summary>
+    Public Property ColText(Optional ByVal ColIndex As Integer = -1, Optional ByVal SplitString As String = "|") As String
+        '运行时的属性Get/Let过程，可改变实例特定的Get/Let过程
+        Get
+            Try
+
+                If ColIndex > FlexGrid.Cols - 1 OrElse ColIndex < 0 Then ColIndex = FlexGrid.Col
+                Dim i As Integer, strText As String = ""
+                For i = FlexGrid.FixedRows To FlexGrid.Rows - 1
+                    strText = strText & FlexGrid.get_TextMatrix(i, ColIndex) & SplitString
+                Next i
+                ' Mid drops exactly one trailing character, so only a one-character separator is
+                ' fully removed. Rows "a" and "b" give "a|b". With no data rows, Mid is given
+                ' length -1 and the Catch below reports the error.
+                ColText = Mid(strText, 1, Len(strText) - 1)
+            Catch
+                Throw New Exception("表格返回ColIndex时发生错误。Cols=" & CStr(FlexGrid.Cols) & ",ColIndex=" & CStr(ColIndex))
+            End Try
+        End Get
         Set(ByVal Value As String)
             Try
                 ' An out-of-range or omitted index falls back to the current column. The

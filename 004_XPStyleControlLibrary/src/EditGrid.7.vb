@@ -1,6 +1,7 @@
 Partial Public Class EditGrid
     Inherits System.Windows.Forms.UserControl
 
+#If False Then ' SumValue 与 EditGrid.ctl.vb 重复，只编译那一份：调用者的 SumValue(列, 1, 1|2) 指 (RowCol.Row, SumType.All|SelChanged)
     Public Function SumValue(ByVal RowColIndex As Integer, ByVal BeginIndex As Integer, Optional ByVal FinishIndex As Integer = -1, Optional ByVal RowCol As RowCol = EditGrid.RowCol.Row) As Object
         Dim i As Integer
         Dim dblSum As Double
@@ -45,6 +46,7 @@ Partial Public Class EditGrid
             SumValue = 0
         End Try
     End Function
+#End If
 
     Private Sub AutoAdjustColWidth(ByVal AdjustColIndex As Integer)
         If Trim(mvarAutoColWidth) <> "" Then

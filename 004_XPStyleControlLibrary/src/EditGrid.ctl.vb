@@ -1,4 +1,3 @@
-Imports XP_Style_Control_Library.Module_Package
 Imports System.Data.SqlClient
 Imports System.ComponentModel
 Imports System.ComponentModel.Design

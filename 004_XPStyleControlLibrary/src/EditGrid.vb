@@ -186,4 +186,27 @@ Partial Public Class EditGrid
 
     Public Event SignCharChanged As SignCharChangedEventHandler
 
+    Public Delegate Sub CellChangedEventHandler(ByVal LastRow As Integer, ByVal LastCol As Integer, ByVal Row As Integer, ByVal Col As Integer)
+    Public Delegate Sub CellTextChangedEventHandler(ByVal Row As Integer, ByVal Col As Integer, ByVal RaiseType As RaiseObject)
+    Public Delegate Sub EnterCellEventHandler(ByVal Row As Integer, ByVal Col As Integer)
+    Public Delegate Sub LeaveCellEventHandler(ByVal Row As Integer, ByVal Col As Integer)
+    Public Delegate Sub KeyDownEventHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Public Delegate Sub MouseExitEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Delegate Sub KeyUpEventHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Public Delegate Sub RowsChangedEventHandler(ByVal RowCounts As Integer)
+    Public Delegate Sub ColsChangedEventHandler(ByVal ColCounts As Integer)
+    ''' <summary>LastRow is -1 when there was no previous row.</summary>
+    Public Delegate Sub RowChangedEventHandler(ByVal LastRow As Integer, ByVal CurrentRow As Integer)
+    Public Delegate Sub ColChangedEventHandler(ByVal LastCol As Integer, ByVal CurrentCol As Integer)
+    Public Delegate Sub ClickEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Delegate Sub MouseEnterEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Delegate Sub MouseUpEventHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Delegate Sub MouseDownEventHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Delegate Sub MouseMoveEventHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Public Delegate Sub DoubleClickEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Delegate Sub ScrollBarAppearEventHandler(ByVal ScrollBar As typeScrollBar)
+    ''' <summary>Nested so that Scroll does not take the WinForms ScrollEventHandler; it is raised with no arguments.</summary>
+    Public Delegate Sub ScrollEventHandler()
+    Public Delegate Sub SelChangedEventHandler(ByVal Row As Integer, ByVal Col As Integer, ByVal RowSel As Integer, ByVal ColSel As Integer)
+
 End Class

@@ -263,6 +263,14 @@ Err0:
         End Set
     End Property
 
+    ''' <summary>
+    ''' 添加项目及其附加数据：Item(-1) 追加一项，ItemData(-1) 写入最后一项。
+    ''' </summary>
+    <System.ComponentModel.Browsable(False)> Public Sub NewItem(ByVal Item As String, ByVal ItemData As Object)
+        Me.Item(-1) = Item
+        Me.ItemData(-1) = ItemData
+    End Sub
+
     <System.ComponentModel.Browsable(False)> Public ReadOnly Property [ItemCounts]() As Short
         Get
             Return CShort(Me.lstDisplay.Items.Count)

@@ -702,7 +702,7 @@ Partial Public Class SlideMenu
                 End Try
             End Get
         End Property
-        Private WithEvents lstv As New ListView
+        Private WithEvents lstv As New System.Windows.Forms.ListView
         Private WithEvents pnlCaption As New System.Windows.Forms.Panel
         Private WithEvents lblCaption As New Label
 
