@@ -33,14 +33,14 @@ Public Class DataAccessTests
         Ado.DataSetNew("op", "Select UID From Operator")
         Ado.DataSetTo("xq", "Select * From XiaoQu_InfoTable")
         Assert.Equal(1, Ado.Counts("op"))
-        Assert.Equal(0, Ado.Counts("xq"))
+        Assert.Equal(1, Ado.Counts("xq"))
     End Sub
 
     <Fact>
     Public Sub CommandsWriteToTheDatabase()
         Ado.CommandTo("Insert Into XiaoQu_InfoTable (Code,Caption,Manager) Values ('01','东区','张')")
         Ado.DataTableTo("Update XiaoQu_InfoTable Set Manager='李' Where Code='01'")
-        Assert.Equal("李", Ado.DataRowTo("Select * From XiaoQu_InfoTable").Item("Manager"))
+        Assert.Equal("李", Ado.DataRowTo("Select * From XiaoQu_InfoTable Where Code='01'").Item("Manager"))
         Ado.CommandTo("Delete From XiaoQu_InfoTable")
         Assert.Equal(0, Ado("Select * From XiaoQu_InfoTable"))
     End Sub

@@ -124,3 +124,11 @@ CREATE TABLE XingZheng_ShouFei (ID INTEGER PRIMARY KEY);
 
 -- The administrator: UID admin, password admin, level 5 = UserPopedomEnum.SystemUser (系统用户: assigns levels, kept out of FrmUser's list).
 INSERT INTO Operator (UID, UNM, PWD, Pope, Dept, Other) VALUES ('admin', '系统管理员', '006B006C006800610064', 5, '00', '');
+
+-- No screen creates estates or fee types: one estate for the first start to choose, and the fee types the screens filter on.
+INSERT INTO XiaoQu_InfoTable (Code, Caption, Manager) VALUES ('0000', '默认小区', '');
+INSERT INTO FeeType (Code, Caption) VALUES ('01', '物业管理费');
+INSERT INTO FeeType (Code, Caption) VALUES ('02', '计量类费用');
+INSERT INTO FeeType (Code, Caption) VALUES ('03', '其他费用');
+INSERT INTO FeeType (Code, Caption) VALUES ('04', '公摊费用');
+INSERT INTO FeeType (Code, Caption) VALUES ('05', '其他临时费用');

@@ -1,0 +1,164 @@
+Imports XP = XP_Style_Control_Library
+
+Public Class ControlsTests
+    ' Calls a control's protected On... method, as the window system would.
+    Private Shared Sub Raise(target As Object, method As String, e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    Private Shared Sub Pump(done As Func(Of Boolean))
+        Dim limit As Date = Date.Now.AddSeconds(5)
+        Do Until done() OrElse Date.Now > limit
+            Application.DoEvents() : Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub ComboBoxFillsFromTableAndKeepsItemData()
+        Using f As New Form
+            Dim cbo As New XP.ComboBox With {.DropDownStyle = XP.ComboBox.DropStyle.DropList}
+            f.Controls.Add(cbo) : f.Show()
+            Dim dt As New DataTable
+            dt.Columns.Add("name") : dt.Columns.Add("code")
+            dt.Rows.Add("一区", "1") : dt.Rows.Add("二区", "2")
+            cbo.DataSource("name", "code", " ", "000", True) = dt
+            Assert.Equal("002 二区", cbo.Items(1))
+            Assert.True(cbo.DataToItem("002"))
+            Assert.Equal(1, cbo.SelectedIndex)
+            Assert.Equal("002", cbo.ItemData(-1))
+            Assert.False(cbo.DataToItem("009"))
+            ' FrmUser: NewItem with its data, then ItemSet rewrites the slot in place.
+            cbo.NewItem("未缴费用", 0, " ", "", True)
+            Assert.Equal("0 未缴费用", cbo.Items(2))
+            Assert.Equal("0", cbo.ItemData(2))
+            cbo.ItemSet(1, "三区", "u3")
+            Assert.Equal("三区", cbo.Items(1))
+            Assert.Equal("u3", cbo.ItemData(1))
+            Assert.Equal(3, cbo.ItemCounts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListBoxNewItemKeepsDataPerItem()
+        Dim lst As New XP.ListBox
+        Dim counts As New List(Of Integer)
+        AddHandler lst.ItemCountsChanged, Sub(n) counts.Add(n)
+        lst.NewItem("厘位四舍五入", 0)
+        lst.NewItem("", -1)
+        lst.NewItem("厘位舍去", 1)
+        lst.SelectedIndex = 2
+        Assert.Equal(1, lst.ItemData())
+        Assert.Equal(-1, lst.ItemData(1))
+        Assert.Equal({1, 2, 3}, counts)
+    End Sub
+
+    <Fact>
+    Public Sub DatePickerGivesValueInEachFormat()
+        Dim dtp As New XP.DatePicker
+        dtp.Value() = "2026-03-05"
+        Assert.Equal("2026-03-05", dtp.Value(XP.DatePicker.FormatEnum.Short))
+        Assert.Equal("2026-03-05 00:00:00", dtp.Value(XP.DatePicker.FormatEnum.Morning))
+        Assert.Equal("2026-03-05 23:59:59", dtp.Value(XP.DatePicker.FormatEnum.Night))
+        Assert.Equal("03", dtp.Value(XP.DatePicker.FormatEnum.Month))
+        dtp.Value() = "no date"
+        Assert.Equal("", dtp.Value(XP.DatePicker.FormatEnum.Morning))
+    End Sub
+
+    ' True when the edit box takes the key, as KeyDown then KeyPress see it.
+    Private Shared Function Takes(t As XP.TextBox, key As Keys, ch As Char) As Boolean
+        Dim edit As Control = t.Controls("txtEdit")
+        Raise(edit, "OnKeyDown", New KeyEventArgs(key))
+        Dim kp As New KeyPressEventArgs(ch)
+        Raise(edit, "OnKeyPress", kp)
+        Return Not kp.Handled
+    End Function
+
+    <Fact>
+    Public Sub TextBoxOnlyNumericRefusesOtherKeys()
+        Dim t As New XP.TextBox With {.OnlyNumeric = True, .Caption = "12.5"}
+        Assert.True(Takes(t, Keys.D7, "7"c))
+        Assert.False(Takes(t, Keys.A, "a"c))
+        Assert.False(Takes(t, Keys.OemPeriod, "."c))
+        Assert.False(Takes(t, Keys.Enter, ChrW(13)))
+        t.OnlyNumeric = False
+        Assert.True(Takes(t, Keys.A, "a"c))
+    End Sub
+
+    <Fact>
+    Public Sub SlideMenuRaisesItemClickForEnabledItems()
+        Using f As New Form
+            Dim sm As New XP.SlideMenu
+            Dim pnl As New XP.SlideMenu.Panel With {.Title = "系统设置"}
+            pnl.Items.Add("重新登录") : pnl.Items.Add("退出系统")
+            sm.Menus.Add(pnl)
+            f.Controls.Add(sm) : f.Show()
+            Dim clicked As New List(Of String)
+            AddHandler sm.ItemClick, Sub(p, pi, item, ii) clicked.Add(pi & ":" & item.Text & ":" & ii)
+            Dim lv = CType(pnl.Controls(0), System.Windows.Forms.ListView)
+            Raise(sm, "OnMouseEnter", EventArgs.Empty)
+            sm.Enabled(0, 0) = False
+            For i As Integer = 0 To 1
+                lv.SelectedItems.Clear() : lv.Items(i).Selected = True
+                Raise(lv, "OnClick", EventArgs.Empty)
+            Next
+            Pump(Function() clicked.Count > 0)
+            Application.DoEvents()
+            Assert.Equal({"0:退出系统:1"}, clicked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RangeControlsClampAndRaiseValueChangedOnChange()
+        Dim pgb As New XP.ProgressBar With {.Maximum = 100, .Minimum = 0}
+        pgb.Value = 150
+        Assert.Equal(100L, pgb.Value)
+
+        Dim scb As New XP.ScrollBar With {.Size = New Size(182, 17), .LargeChange = 10, .Maximum = 60, .Minimum = 5, .SmallChange = 1, .ScrollTrack = False}
+        Dim seen As New List(Of Long)
+        AddHandler scb.ValueChanged, Sub(s, e) seen.Add(scb.Value)
+        Assert.Equal(5L, scb.Value)
+        scb.Value = 20 : scb.Value = 20 : scb.Value = 100
+        Raise(scb, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 2, 8, 0))      ' left arrow
+        Raise(scb, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 40, 8, 0))     ' track before the thumb
+        Assert.Equal({20L, 60L, 59L, 49L}, seen)
+
+        Dim sb As New XP.SlideBar With {.Maximum = 100000, .Minimum = 100, .SmallChange = 10, .WheelValue = 1, .Value = 100}
+        seen.Clear()
+        AddHandler sb.ValueChanged, Sub(s, e) seen.Add(sb.Value)
+        Raise(sb, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
+        Raise(sb, "OnKeyDown", New KeyEventArgs(Keys.Right))
+        Raise(sb, "OnKeyDown", New KeyEventArgs(Keys.Left))
+        Assert.Equal({101L, 111L, 101L}, seen)
+    End Sub
+
+    ' Measures and draws one drop-down item of an owner-drawn main menu into a bitmap.
+    Private Shared Function Paint(item As XP.MenuItem, ByRef height As Integer, Optional state As DrawItemState = DrawItemState.None) As Bitmap
+        Dim top As New XP.MenuItem With {.Text = "系统(&S)", .OwnerDraw = True}
+        Dim mm As New XP.MainMenu
+        mm.MenuItems.Add(top) : top.MenuItems.Add(item)
+        Dim bmp As New Bitmap(200, 30)
+        Using g = Graphics.FromImage(bmp)
+            Dim m As New MeasureItemEventArgs(g, 0)
+            Raise(item, "OnMeasureItem", m)
+            height = m.ItemHeight
+            Assert.True(m.ItemWidth > 52 OrElse item.Text = "-")
+            Raise(item, "OnDrawItem", New DrawItemEventArgs(g, SystemInformation.MenuFont, New Rectangle(0, 0, 200, m.ItemHeight), 0, state))
+        End Using
+        Return bmp
+    End Function
+
+    <Fact>
+    Public Sub OwnerDrawnMenuItemDrawsIconTextAndSeparator()
+        Dim icon As New Bitmap(16, 16)
+        Using g = Graphics.FromImage(icon) : g.Clear(Color.Red) : End Using
+        Dim h As Integer
+        Dim withIcon = Paint(New XP.MenuItem With {.Text = "重新登录(&R)", .Shortcut = Shortcut.CtrlR, .MenuItemIcon = icon}, h)
+        Assert.Equal(22, h)
+        Assert.Equal(Color.Red.ToArgb, withIcon.GetPixel(12, 11).ToArgb)
+        Dim plain = Paint(New XP.MenuItem With {.Text = "退出系统(&X)"}, h, DrawItemState.Selected)
+        Assert.NotEqual(Color.Red.ToArgb, plain.GetPixel(12, 11).ToArgb)
+        Assert.Equal(Color.FromArgb(193, 210, 238).ToArgb, plain.GetPixel(190, 11).ToArgb)
+        Paint(New XP.MenuItem With {.Text = "-"}, h)
+        Assert.Equal(5, h)
+    End Sub
+End Class
