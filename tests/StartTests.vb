@@ -1,0 +1,39 @@
+Imports 物业收费系统_单机版_
+
+Public Class StartTests
+    <Fact>
+    Public Sub AdminLogsInThroughTheMainWindowAndMenusFollowTheLevel()
+        ProgramHarness.Start()
+        Assert.True(UserInfo.LogOn)
+        Assert.Equal("系统管理员", Tip.Operator)
+        Assert.True(MDIMainForm.MenuItem13.Enabled)
+        Assert.Equal("[默认小区]", Left(MDIMainForm.Text, 6))
+
+        Dim MenuSet As New MainMenuSet
+        MenuSet.LogOut()
+        Assert.False(MDIMainForm.mnuMZSF.Enabled)
+        Assert.True(MDIMainForm.mnuReLogIn.Enabled)
+        UserInfo.PPD = UserInformation.UserPopedomEnum.AdvancedUser
+        MenuSet.LogIn()
+        Assert.False(MDIMainForm.MenuItem13.Enabled)
+        Assert.False(MDIMainForm.mnuReLogIn.Enabled)
+        UserInfo.PPD = UserInformation.UserPopedomEnum.SystemUser
+        MenuSet.LogIn()
+    End Sub
+
+    <Fact>
+    Public Sub LoginRefusesEmptyFieldsUnknownUsersAndWrongPasswords()
+        ProgramHarness.Start()
+        Dim f As New App_Class_Library.frmLogin
+        f.Show()
+        For Each c In {({"", "x", "用户名不能空！"}), ({"admin", "", "用户密码不能空！"}),
+                       ({"nobody", "x", "您输入的用户名不正确！请重新输入 . . . "}), ({"admin", "bad", "您输入的用户密码不正确！请重新输入 . . . "})}
+            Answering(Sub() LogIn(f, c(0), c(1)))
+            Assert.Equal({c(2)}, Said.ToArray())
+        Next
+        Answering(Sub() LogIn(f, "admin", "bad"))
+        Assert.Equal({"您不是合法的登录用户 . . ."}, Said.ToArray())
+        Assert.False(f.LogIn)
+        f.Dispose()
+    End Sub
+End Class
