@@ -16,10 +16,26 @@ Public Class frmHuXingSet
     Dim WithEvents tmr As New Timer
 
     ''' <summary>
-    ''' Doubles single quotes so the value fits inside a '...' SQL literal.
+    ''' Runs Sql with each ? bound to the next of Values, on a connection of its own; a Select returns its rows.
     ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
+    Private Function Execute(ByVal Sql As String, ByVal ParamArray Values() As String) As DataTable
+        Dim Ado As New ADO_Dot_Net(ApCls.ConnectString)
+        Execute = New DataTable
+        With Ado.Command
+            .CommandText = Sql
+            For Each Value As String In Values
+                Dim Parameter = .CreateParameter()
+                Parameter.Value = Value
+                .Parameters.Add(Parameter)
+            Next
+            If Sql.StartsWith("Select") Then
+                Ado.DataAdapter.SelectCommand = Ado.Command
+                Ado.DataAdapter.Fill(Execute)
+            Else
+                .ExecuteNonQuery()
+            End If
+        End With
+        Ado.Closed()
     End Function
 
     Private Sub frmHuXingSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -30,7 +46,7 @@ Public Class frmHuXingSet
         Label1.Text = CurrentXiaoQuName '显示当前的小区名称
         Texts("", txtCode, txtCaption, txtMianJi)
         ' 户型表：本小区的户型编码、名称及建筑面积（业主信息录入时按户型带出面积）
-        grd.DataSource(False, True, False, False) = AdoNet.DataTableTo("Select Code,Caption,MianJi From XiaoQu_JianZhuMianJi Where XiaoQuCode='" & SqlText(CurrentXiaoQuCode) & "' Order By Code")
+        grd.DataSource(False, True, False, False) = Execute("Select Code,Caption,MianJi From XiaoQu_JianZhuMianJi Where XiaoQuCode=? Order By Code", CurrentXiaoQuCode)
     End Sub
 
     Private Sub tmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmr.Tick
@@ -84,17 +100,17 @@ Public Class frmHuXingSet
         Try
             If isAdd Then
                 ' 编码在本小区内不能重复
-                If AdoNet.DataTableTo("Select * From XiaoQu_JianZhuMianJi Where Code='" & SqlText(txtCode.Text) & "' And XiaoQuCode='" & SqlText(CurrentXiaoQuCode) & "'").Rows.Count > 0 Then
+                If Execute("Select * From XiaoQu_JianZhuMianJi Where Code=? And XiaoQuCode=?", txtCode.Text, CurrentXiaoQuCode).Rows.Count > 0 Then
                     Tip.Tip(1, 5) = "编码重复！"
                     MsgBox(Tip.Tip(0, 0), 16)
                     Focusing(txtCode, 0)
                     Exit Sub
                 End If
-                AdoNet.CommandTo("Insert Into XiaoQu_JianZhuMianJi (XiaoQuCode,Code,Caption,MianJi) Values ('" & SqlText(CurrentXiaoQuCode) & "','" & SqlText(txtCode.Text) & "','" & SqlText(txtCaption.Text) & "','" & SqlText(txtMianJi.Text) & "')")
+                Execute("Insert Into XiaoQu_JianZhuMianJi (XiaoQuCode,Code,Caption,MianJi) Values (?,?,?,?)", CurrentXiaoQuCode, txtCode.Text, txtCaption.Text, txtMianJi.Text)
                 grd.AddRow("|" & txtCode.Text & "|" & txtCaption.Text & "|" & txtMianJi.Text, -1, "|", False)
                 grd.Row = grd.Rows - 1
             Else
-                AdoNet.CommandTo("Update XiaoQu_JianZhuMianJi Set Caption='" & SqlText(txtCaption.Text) & "',MianJi='" & SqlText(txtMianJi.Text) & "' Where Code='" & SqlText(txtCode.Text) & "' And XiaoQuCode='" & SqlText(CurrentXiaoQuCode) & "'")
+                Execute("Update XiaoQu_JianZhuMianJi Set Caption=?,MianJi=? Where Code=? And XiaoQuCode=?", txtCaption.Text, txtMianJi.Text, txtCode.Text, CurrentXiaoQuCode)
                 grd.RowText(-1, "|") = "|" & txtCode.Text & "|" & txtCaption.Text & "|" & txtMianJi.Text
             End If
             Enableds(0, txtCode, txtCaption, txtMianJi, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
@@ -108,7 +124,7 @@ Public Class frmHuXingSet
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         ' 4 + 32 shows Yes/No buttons with a question icon; 7 means No.
         If MsgBox("你确定要删除【" & txtCaption.Text & "】吗？", 4 + 32) = 7 Then Exit Sub
-        AdoNet.CommandTo("Delete From XiaoQu_JianZhuMianJi Where Code='" & SqlText(txtCode.Text) & "' And XiaoQuCode='" & SqlText(CurrentXiaoQuCode) & "'")
+        Execute("Delete From XiaoQu_JianZhuMianJi Where Code=? And XiaoQuCode=?", txtCode.Text, CurrentXiaoQuCode)
         grd.RemoveRow(-1, -1)
     End Sub
 

@@ -45,7 +45,7 @@ Public Class frmPropertySet
         CurrentXiaoQuCode = cboCurrentXiaoQu.ItemData(-1)
 
         ' Must follow the assignment above, since the title is built from CurrentXiaoQuName.
-        MDIMainForm.Text = MDIMainForm.MeCaption & "【" & CurrentXiaoQuName & "】"
+        MDIMainForm.Text = "[" & CurrentXiaoQuName & "]" & MDIMainForm.MeCaption
 
         Me.Close()
     End Sub

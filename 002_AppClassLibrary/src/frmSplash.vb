@@ -30,6 +30,9 @@ Partial Public Class frmSplash
         Try
             If pgb.Maximum <= pgb.Value Then
                 tmrLoad.Enabled = False
+                ' Under Mono a modal window on the main thread (the login) disables every open form, this one too,
+                ' and a disabled form ignores Close.
+                Enabled = True
                 Close()
                 Exit Sub
             Else

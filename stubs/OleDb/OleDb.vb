@@ -79,7 +79,10 @@ Namespace Global.System.Data.OleDb
   End Class
 
   Public Class OleDbParameter
-    Friend ReadOnly Value As Object
+    Public Property Value As Object
+
+    Public Sub New()
+    End Sub
 
     '与OLE DB相同，参数按位置对应SQL中的“?”，名称不参与绑定
     Public Sub New(ByVal Name As String, ByVal Value As Object)
@@ -105,6 +108,10 @@ Namespace Global.System.Data.OleDb
       Me.CommandText = CommandText
       Me.Connection = Connection
     End Sub
+
+    Public Function CreateParameter() As OleDbParameter
+      Return New OleDbParameter
+    End Function
 
     Public Function ExecuteNonQuery() As Integer
       Using Cmd As SqliteCommand = ToSqlite()
