@@ -27,14 +27,44 @@ Public Class ControlsTests
             Assert.Equal(1, cbo.SelectedIndex)
             Assert.Equal("002", cbo.ItemData(-1))
             Assert.False(cbo.DataToItem("009"))
-            ' FrmUser: NewItem with its data, then ItemSet rewrites the slot in place.
+            ' FrmUser: NewItem with its data, then ItemSet rewrites the slot in place; the data is kept as text,
+            ' as DataSource keeps it (frmMoneyDispose compares it with "").
             cbo.NewItem("未缴费用", 0, " ", "", True)
             Assert.Equal("0 未缴费用", cbo.Items(2))
             Assert.Equal("0", cbo.ItemData(2))
-            cbo.ItemSet(1, "三区", "u3")
+            cbo.ItemSet(1, "三区", 3)
             Assert.Equal("三区", cbo.Items(1))
-            Assert.Equal("u3", cbo.ItemData(1))
+            Assert.Equal("3", cbo.ItemData(1))
             Assert.Equal(3, cbo.ItemCounts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ComboBoxDropDownShowsWholeRows()
+        Using f As New Form
+            Dim cbo As New XP.ComboBox With {.DropDownStyle = XP.ComboBox.DropStyle.DropList, .Font = New Font("宋体", 9)}
+            f.Controls.Add(cbo) : f.Show()
+            cbo.NewItem("汉族", "01")
+            Pump(Function() cbo.PopUpForm.Controls.Count > 0)
+            Assert.Equal(cbo.PopUpList.ItemHeight, cbo.PopUpList.Height)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ControlHiddenBeforeItsFormIsShownAppearsWhenMadeVisible()
+        Using f As New Form
+            Dim t As New XP.TextBox With {.Visible = False, .BackColor = Color.Red}
+            f.Controls.Add(t) : f.Show()
+            Application.DoEvents()
+            t.Visible = True
+            Dim onScreen = Function()
+                               Using b As New Bitmap(1, 1), g = Graphics.FromImage(b)
+                                   g.CopyFromScreen(t.PointToScreen(New Point(2, 2)), Point.Empty, New Size(1, 1))
+                                   Return b.GetPixel(0, 0).ToArgb = Color.Red.ToArgb
+                               End Using
+                           End Function
+            Pump(onScreen)
+            Assert.True(onScreen())
         End Using
     End Sub
 
@@ -62,6 +92,15 @@ Public Class ControlsTests
         Assert.Equal("03", dtp.Value(XP.DatePicker.FormatEnum.Month))
         dtp.Value() = "no date"
         Assert.Equal("", dtp.Value(XP.DatePicker.FormatEnum.Morning))
+    End Sub
+
+    <Fact>
+    Public Sub DatePickerLaysOutTheDayBeforeItsButton()
+        Using f As New Form
+            Dim dtp As New XP.DatePicker With {.Size = New Size(98, 21)}
+            f.Controls.Add(dtp) : f.Show()
+            Assert.InRange(dtp.txtDay.Right, 1, dtp.Width - 19)
+        End Using
     End Sub
 
     ' True when the edit box takes the key, as KeyDown then KeyPress see it.

@@ -126,4 +126,16 @@ Public Class EditGridTests
             Assert.Equal(5, raised)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub StartUpEventsComeWhenTheGridIsFirstShown()
+        Using f As New Form
+            Dim g = NewGrid(f)
+            Dim firsts As Integer
+            AddHandler g.CellChanged, Sub(lr, lc, r, c) If lr = -1 Then firsts += 1
+            g.DataSource(False, True, False, False) = Owners()
+            Pump(Function() firsts > 0)
+            Assert.Equal(1, firsts)
+        End Using
+    End Sub
 End Class

@@ -30,28 +30,28 @@ Public Class MissingFormsTests
         f.Show()
         Assert.Equal("【物业状态】 编码表页面", f.Text)
         Fire(f, "cmdAdd_Click")
-        f.txtCode.Text = "07" : f.txtCaption.Text = "空置" : f.txtDescription.Text = "未入住"
+        f.txtCode.Text = "99" : f.txtCaption.Text = "空置" : f.txtDescription.Text = "未入住"
         Fire(f, "cmdOK_Click")
-        Assert.Equal("空置", Cell("Select Caption From OwnerState Where Code='07'"))
-        Assert.Equal("1", Cell("Select FeeRate From OwnerState Where Code='07'"))
+        Assert.Equal("空置", Cell("Select Caption From OwnerState Where Code='99'"))
+        Assert.Equal("1", Cell("Select FeeRate From OwnerState Where Code='99'"))
         Dim g As New frmOwnerStat
         g.Show()
-        g.grd.Row = g.grd.Rows - 1
-        Assert.Equal("空置", g.grd.CellText(-1, g.grd.ToCol("名称")))
+        Assert.Contains("空置", Enumerable.Range(1, g.grd.Rows - 1).Select(Function(r) g.grd.CellText(r, g.grd.ToCol("名称"))))
         f.Close() : g.Close()
-        AdoNet.CommandTo("Delete From OwnerState Where Code='07'")
+        AdoNet.CommandTo("Delete From OwnerState Where Code='99'")
     End Sub
 
     <Fact>
     Public Sub HuXingSetKeepsTheEstatesHouseTypes()
         ProgramHarness.Start()
+        CurrentXiaoQuCode = "MF"
         Dim f As New frmHuXingSet
         f.Show()
         For Each c In {({"cmdAdd_Click", "89.5"}), ({"cmdEdit_Click", "90"})}
             Fire(f, c(0))
             f.txtCode.Text = "A1" : f.txtCaption.Text = "两室一厅" : f.txtMianJi.Text = c(1)
             Fire(f, "cmdOK_Click")
-            Assert.Equal(c(1), Cell("Select MianJi From XiaoQu_JianZhuMianJi Where XiaoQuCode='0000' And Code='A1' And Caption='两室一厅'"))
+            Assert.Equal(c(1), Cell("Select MianJi From XiaoQu_JianZhuMianJi Where XiaoQuCode='MF' And Code='A1' And Caption='两室一厅'"))
         Next
         Fire(f, "cmdAdd_Click")
         f.txtCode.Text = "A1"

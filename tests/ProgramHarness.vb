@@ -38,17 +38,17 @@ Module ProgramHarness
         Fire(Login, "picLogin_Click")
     End Sub
 
-    ' Runs Action; meanwhile each message box is read into Said and answered with Reply, and each other modal
-    ' window is handed to OnDialog
+    ' Runs Action; meanwhile each message box is read into Said and answered with Reply (the n-th box with
+    ' Replies(n) when given), and each other modal window is handed to OnDialog
     Sub Answering(ByVal Action As Action, Optional ByVal Reply As DialogResult = DialogResult.OK, _
-                  Optional ByVal OnDialog As Action(Of Form) = Nothing)
+                  Optional ByVal OnDialog As Action(Of Form) = Nothing, Optional ByVal Replies As DialogResult() = Nothing)
         Said.Clear()
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                                    If f.GetType().Name = "MessageBoxForm" Then
                                        Said.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                                       f.DialogResult = Reply
+                                       f.DialogResult = If(Replies IsNot Nothing AndAlso Said.Count <= Replies.Length, Replies(Said.Count - 1), Reply)
                                    ElseIf f.Modal AndAlso OnDialog IsNot Nothing Then
                                        OnDialog(f)
                                    End If

@@ -36,4 +36,33 @@ Public Class StartTests
         Assert.False(f.LogIn)
         f.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub SavedSlideMenuShowsAtLoginAndAboutOpensFromMenuAndSlideMenu()
+        ProgramHarness.Start()
+        ApCls.Parameter("滑动菜单状态-admin") = "True"
+        Answering(Sub() Fire(MDIMainForm, "MDIfrmMain_Load"), , Sub(f) LogIn(f, "admin", "admin"))
+        Assert.True(MDIMainForm.Panel6.Visible)
+        Assert.Same(MDIMainForm.Panel6, MDIMainForm.sldMenu.Parent)
+        MDIMainForm.mnuAbout.PerformClick()
+        MDIMainForm.MdiChildren.Single(Function(c) TypeOf c Is frmAbout).Close()
+        MDIMainForm.pnlTech.ItemIndex = 1
+        MDIMainForm.pnlTech.IsClicked = True
+        Fire(MDIMainForm.sldMenu, "tmrTest_Tick")
+        MDIMainForm.MdiChildren.Single(Function(c) TypeOf c Is frmAbout).Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReLoginAfterLogoutBringsBackMenusAndSlideMenu()
+        ProgramHarness.Start()
+        MDIMainForm.mnuLogOut.PerformClick()
+        Assert.False(UserInfo.LogOn)
+        Assert.False(MDIMainForm.Panel6.Visible)
+        Assert.False(MDIMainForm.mnuMZSF.Enabled)
+        Answering(Sub() MDIMainForm.mnuReLogIn.PerformClick(), , Sub(f) LogIn(f, "admin", "admin"))
+        Assert.True(UserInfo.LogOn)
+        Assert.True(MDIMainForm.mnuMZSF.Enabled)
+        Assert.True(MDIMainForm.Panel6.Visible)
+        Assert.Equal("系统管理员", Tip.Operator)
+    End Sub
 End Class

@@ -48,7 +48,7 @@ Friend Class FrmUser
                 AdoPro.ExecuteTrans("Delete From Popedom where UID = '" & Replace(cboUser.ItemData & "", "'", "''") & "'")
                 AdoPro.CommitTrans()
                 lstIndex = cboUser.SelectedIndex
-                cboUser.Items.RemoveAt(cboUser.SelectedIndex)
+                cboUser.ItemRemoveAt(cboUser.SelectedIndex)
 
                 Tip.Tip(1, 0) = "删除成功完毕！"
                 ActiveX_Property.Focusing(cboUser, 0.2)

@@ -291,7 +291,6 @@ Partial Class MDIfrmMain
         Me.MnuSystemSet.Index = 0
         Me.MnuSystemSet.MenuItemIcon = Nothing
         Me.MnuSystemSet.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuReLogIn, Me.mnuLogOut, Me.sp11, Me.mnuSystemPageSetup, Me.mnuInputMethod, Me.MenuItem1, Me.asd, Me.mnuCal, Me.mnuChangePWD, Me.sp12, Me.mnuSystemExit})
-        Me.MnuSystemSet.MergeType = System.Windows.Forms.MenuMerge.Remove
         Me.MnuSystemSet.OwnerDraw = True
         Me.MnuSystemSet.Text = "系    统(&S)"
         '
@@ -424,7 +423,6 @@ Partial Class MDIfrmMain
         Me.mnuMZSF.Index = 2
         Me.mnuMZSF.MenuItemIcon = Nothing
         Me.mnuMZSF.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem19, Me.MenuItem8, Me.mnuGongZhiBiao, Me.MenuItem18, Me.MenuItem6, Me.MenuItem23, Me.MenuItem7, Me.MenuItem44, Me.MenuItem43, Me.MenuItem42})
-        Me.mnuMZSF.MergeType = System.Windows.Forms.MenuMerge.Remove
         Me.mnuMZSF.OwnerDraw = True
         Me.mnuMZSF.Shortcut = System.Windows.Forms.Shortcut.CtrlG
         Me.mnuMZSF.Text = "收费管理(&G)"
@@ -860,7 +858,6 @@ Partial Class MDIfrmMain
         Me.mnuWindows.MdiList = True
         Me.mnuWindows.MenuItemIcon = Nothing
         Me.mnuWindows.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuHorizontalTile, Me.mnuVerticalTile, Me.mnuCascade, Me.mnuArrangeIcon})
-        Me.mnuWindows.MergeType = System.Windows.Forms.MenuMerge.Remove
         Me.mnuWindows.OwnerDraw = True
         Me.mnuWindows.Text = "窗  口(&W)"
         '
@@ -901,7 +898,6 @@ Partial Class MDIfrmMain
         Me.mnuTechnicSupport.Index = 9
         Me.mnuTechnicSupport.MenuItemIcon = Nothing
         Me.mnuTechnicSupport.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuHelp, Me.sp61, Me.mnuAbout})
-        Me.mnuTechnicSupport.MergeType = System.Windows.Forms.MenuMerge.Remove
         Me.mnuTechnicSupport.OwnerDraw = True
         Me.mnuTechnicSupport.Text = "技术支持(&R)"
         '

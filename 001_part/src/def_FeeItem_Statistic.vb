@@ -25,14 +25,18 @@ Public Class def_FeeItem_Statistic
 
     Private WithEvents tmr As New System.Windows.Forms.Timer
     ''' <summary>
-    ''' The timer is enabled on this thread and Application.Run gives the thread a message loop, so
-    ''' Tick, Exec and ThreadEvent all run here, not on the UI thread. Handlers that touch controls
-    ''' must marshal back. The loop keeps running after Exec ends.
+    ''' The timer is enabled on this thread and the DoEvents loop gives the thread a message loop,
+    ''' so Tick, Exec and ThreadEvent all run here, not on the UI thread. Handlers that touch
+    ''' controls must marshal back. The loop ends once Exec has run.
     ''' </summary>
     Private Sub stat()
+        ' Mono starts a timer only on a thread that already has a message queue: DoEvents makes it.
+        Application.DoEvents()
         tmr.Interval = 100
         tmr.Enabled = True
-        Application.Run()
+        ' Pumps this thread's messages until the one-shot Tick has run Exec, then the thread ends
+        ' (Application.Run would keep it reading the display's events for good).
+        Do : Application.DoEvents() : Thread.Sleep(10) : Loop While tmr.Enabled
     End Sub
     Private Sub tmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmr.Tick
         ' Disabling first makes the 100 ms timer fire only once, so Exec is never re-entered.
@@ -99,14 +103,14 @@ Public Class def_FeeItem_Statistic
                                 & "' and        feeitemcode='" & SqlText(ad.RowItem("feeitemcode")) & "' and        [year]='" _
                                 & SqlText(ad.RowItem("year")) & "' and        [month]='" & SqlText(ad.RowItem("month")) & "'")
             Next
-            ' IsCharged <> '1' is not true for NULL, so NULL rows count as neither paid nor
-            ' unpaid. Groups with nothing unpaid keep WeiJiao NULL.
+            ' Rows billed with IsCharged NULL count as unpaid. Groups with nothing unpaid keep
+            ' WeiJiao NULL.
             ad.DataTableTo(FenMingName & _
                            "SELECT XiaoQu_YeZhuInfo.XiaoQuCode, XiaoQu_YeZhuInfo.ZuangHao AS ZhuangCode,        " & _
                            "XiaoQu_YeZhuInfo.DanYuanHao AS DanYuanCode, FeeSumTable.Code AS FeeItemCode,       " & _
                            "FeeSumTable.[Year], FeeSumTable.[Month],SUM(ccur(FeeSumTable.Fee)) AS WeiJiao FROM" & _
                            "   FeeSumTable LEFT OUTER JOIN XiaoQu_YeZhuInfo        ON FeeSumTable.OwnerCode =" & _
-                           " XiaoQu_YeZhuInfo.ID WHERE  FeeSumTable.IsCharged <> '1' And        XiaoQu_YeZhuInf" & _
+                           " XiaoQu_YeZhuInfo.ID WHERE  (FeeSumTable.IsCharged <> '1' or FeeSumTable.IsCharged is null) And XiaoQu_YeZhuInf" & _
                            "o.xiaoqucode='" & SqlText(CommunityCode) & "' GROUP BY XiaoQu_YeZhuInfo.XiaoQuCode, XiaoQu_Y" & _
                            "eZhuInfo.ZuangHao,       XiaoQu_YeZhuInfo.DanYuanHao, FeeSumTable.Code, FeeSumTable" & _
                            ".[Year],       FeeSumTable.[Month] ORDER BY XiaoQu_YeZhuInfo.XiaoQuCode, FeeSumTabl" & _

@@ -22,9 +22,13 @@ Public Class def_LowFee_Statistic
 
     Private WithEvents tmr As New System.Windows.Forms.Timer
     Private Sub stat()
+        ' Mono starts a timer only on a thread that already has a message queue: DoEvents makes it.
+        Application.DoEvents()
         tmr.Interval = 100
         tmr.Enabled = True
-        Application.Run()
+        ' Pumps this thread's messages until the one-shot Tick has run Exec, then the thread ends
+        ' (Application.Run would keep it reading the display's events for good).
+        Do : Application.DoEvents() : Thread.Sleep(10) : Loop While tmr.Enabled
     End Sub
     Private Sub tmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmr.Tick
         tmr.Enabled = False

@@ -26,9 +26,10 @@ Public Class frmDanYuanSet
         ' in memory.
         adoxiaoqu.DataTableTo("Select Code,Caption From Property_DanYuanInfo Where XiaoQuCode='" & CurrentXiaoQuCode & "'")
         If Me.DesignMode Then Exit Sub
-        ' Leaves only the header row, so RowsChanged gets 1 and Edit and Delete stay off until a
-        ' building is picked.
+        ' Leaves only the header row, then lists the units of the building shown (the one
+        ' remembered); with no building, Add, Edit and Delete stay off until one is picked.
         grd.Rows = 1 '创建陪衬用表头
+        cboZhuang_SelectedChanged(cboZhuang, e)
         ActiveX_Property.Focusing(cmdAdd)
     End Sub
 

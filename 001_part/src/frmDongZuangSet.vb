@@ -70,7 +70,7 @@ Public Class frmDongZuangSet
         Try
             isAdd = 1
             Texts("", txtCode, txtCaption)
-            Enableds(1, txtCode, txtCaption, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+            Enableds(True, txtCode, txtCaption, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
             Focusing(txtCode, 0)
         Catch ex As Exception
             Tip.Tip(1, 5) = ex.Message
@@ -81,12 +81,12 @@ Public Class frmDongZuangSet
         isAdd = 0
         ' The code box stays disabled, so only the caption changes and the code still matches the
         ' Where clause of the update.
-        Enableds(1, txtCaption, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+        Enableds(True, txtCaption, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
         Focusing(txtCaption, 0)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Enableds(0, txtCode, txtCaption, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+        Enableds(False, txtCode, txtCaption, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
         ' Enableds turned Edit and Delete on regardless of the row count, so they are recomputed
         ' here, and the boxes are refilled from the selected row.
         grd_RowChanged(-1, grd.Row)
@@ -114,7 +114,7 @@ Public Class frmDongZuangSet
                 AdoNet.CommandTo("Update Property_ZhuangDongInfo Set Caption='" & SqlText(txtCaption.Text) & "' Where Code='" & SqlText(txtCode.Text) & "'" & "   And XiaoQuCode='" & SqlText(CurrentXiaoQuCode) & "'")
                 grd.RowText(-1, "|") = "|" & txtCode.Text & "|" & txtCaption.Text
             End If
-            Enableds(0, txtCode, txtCaption, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+            Enableds(False, txtCode, txtCaption, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
             Focusing(cmdAdd, 0)
         Catch ex As Exception
             Tip.Tip(1, 5) = ex.Message

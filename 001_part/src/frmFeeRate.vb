@@ -154,6 +154,8 @@ Public Class frmFeeRate
             If Me.cboFeeItem.Enabled Then
                 ' The leading separator leaves the fixed first column empty.
                 grd.AddRow("|" & cboFeeItem.Text & "|" & txtFeeRate.Text & "|" & txtDescription.Text, -1, "|", False)
+                ' Selects the new row, the data row that Edit and Delete act on next.
+                grd.Row = grd.Rows - 1
             Else
                 grd.RowText(-1, "|") = "|" & cboFeeItem.Text & "|" & txtFeeRate.Text & "|" & txtDescription.Text
             End If

@@ -142,6 +142,8 @@ Public Class frmFeeStatistic
     ''' </summary>
     Private WithEvents thdQuery As def_FeeItem_Statistic
     Private Sub thdQuery_ThreadEvent(ByVal m_Return As Boolean) Handles thdQuery.ThreadEvent
+        ' The job raises this on its own thread: the screen is updated on the UI thread.
+        If InvokeRequired Then BeginInvoke(New Action(Of Boolean)(AddressOf thdQuery_ThreadEvent), m_Return) : Exit Sub
         If m_Return Then
             Tip.Tip(0, 5) = "另线程统计的基本数据完毕..."
         Else

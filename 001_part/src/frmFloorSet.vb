@@ -38,8 +38,10 @@ Public Class frmFloorSet
         End With
         ZalvaNor.ActiveX_Property.Texts("", txtCode, txtCaption)
         If Not Me.DesignMode Then
-            ' One row leaves only the fixed header row, so the grid starts with no floors.
+            ' One row leaves only the fixed header row; then the floors of the building shown
+            ' (the one remembered) are listed.
             grd.Rows = 1
+            cboZhuang_SelectedChanged(cboZhuang, e)
 
             ZalvaNor.ActiveX_Property.Focusing(cmdAdd, 0)
         End If

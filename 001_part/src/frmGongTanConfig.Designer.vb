@@ -116,6 +116,7 @@ Partial Class frmGongTanConfig
         Me.cboType.Name = "cboType"
         Me.cboType.Size = New System.Drawing.Size(140, 21)
         Me.cboType.TabIndex = 6
+        Me.cboType.ZHUIHOUJIAZHAI = "最后加载的属性，为了控制自定义控件属性加载的顺序！"
         '
         'Label5
         '
@@ -125,7 +126,6 @@ Partial Class frmGongTanConfig
         Me.Label5.Size = New System.Drawing.Size(42, 17)
         Me.Label5.TabIndex = 7
         Me.Label5.Text = "联结："
-        Me.Label5.Visible = False
         '
         'cboLinkTo
         '
@@ -135,7 +135,6 @@ Partial Class frmGongTanConfig
         Me.cboLinkTo.Name = "cboLinkTo"
         Me.cboLinkTo.Size = New System.Drawing.Size(140, 21)
         Me.cboLinkTo.TabIndex = 8
-        Me.cboLinkTo.Visible = False
         '
         'Label4
         '

@@ -80,18 +80,18 @@ Public Class frmHuXingSet
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         isAdd = 1
         Texts("", txtCode, txtCaption, txtMianJi)
-        Enableds(1, txtCode, txtCaption, txtMianJi, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+        Enableds(True, txtCode, txtCaption, txtMianJi, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
         Focusing(txtCode, 0)
     End Sub
 
     Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         isAdd = 0
-        Enableds(1, txtCaption, txtMianJi, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+        Enableds(True, txtCaption, txtMianJi, cmdOK, cmdCancel, False, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
         Focusing(txtCaption, 0)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Enableds(0, txtCode, txtCaption, txtMianJi, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+        Enableds(False, txtCode, txtCaption, txtMianJi, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
         grd_RowChanged(-1, grd.Row)
         grd_RowsChanged(grd.Rows)
     End Sub
@@ -113,7 +113,7 @@ Public Class frmHuXingSet
                 Execute("Update XiaoQu_JianZhuMianJi Set Caption=?,MianJi=? Where Code=? And XiaoQuCode=?", txtCaption.Text, txtMianJi.Text, txtCode.Text, CurrentXiaoQuCode)
                 grd.RowText(-1, "|") = "|" & txtCode.Text & "|" & txtCaption.Text & "|" & txtMianJi.Text
             End If
-            Enableds(0, txtCode, txtCaption, txtMianJi, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+            Enableds(False, txtCode, txtCaption, txtMianJi, cmdOK, cmdCancel, True, grd, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
             Focusing(cmdAdd, 0)
         Catch ex As Exception
             Tip.Tip(1, 5) = ex.Message

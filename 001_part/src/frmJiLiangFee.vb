@@ -206,7 +206,7 @@ Public Class frmJiLiangFee
     ''' last.
     ''' </summary>
     Private Sub cboFeeItem_SelectedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFeeItem.SelectedChanged
-        ApCls.Parameter("") = cboFeeItem.ItemData(-1)
+        ApCls.Parameter(Me.Text & "-费用项目编码") = cboFeeItem.ItemData(-1)
         cboFeeRate.DataSource("feerate", "", "", "", True) _
             = adoFeeRate.FilterDataTable("feecode='" & Replace(cboFeeItem.ItemData(-1), "'", "''") & "'", False)
         cboFeeRate.SelectedIndex = -1
@@ -279,7 +279,7 @@ Public Class frmJiLiangFee
                 If Row >= 1 Then
                     grd.Row = Row
                     e.Handled = False
-                    Tip.Tip(0, 0) = "业主姓名：" & grd.CellText(Row, grd.ToCol("姓名"))
+                    Tip.Tip(0, 0) = "业主姓名：" & grd.CellText(Row, grd.ToCol("名称"))
                     grd_RowChanged(-1, grd.Row)
 
                     Focusing(txtThisReading, 0)
@@ -535,7 +535,7 @@ Public Class frmJiLiangFee
                 If Row >= 1 Then
                     grd.Row = Row
                     e.Handled = False
-                    Tip.Tip(0, 0) = "业主姓名：" & grd.CellText(Row, grd.ToCol("姓名"))
+                    Tip.Tip(0, 0) = "业主姓名：" & grd.CellText(Row, grd.ToCol("名称"))
                     grd_RowChanged(-1, grd.Row)
 
                     Focusing(txtThisReading, 0)

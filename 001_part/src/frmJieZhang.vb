@@ -4,8 +4,8 @@ Imports App_Class_Library
 Public Class frmJieZhang
 
     ''' <summary>
-    ''' Supplies the slip number. The settlement insert takes it with GetSeed, and the failure path
-    ''' calls ResetSeed after rolling back.
+    ''' Supplies the slip number. Settling takes it with GetSeed before its transaction, and the
+    ''' failure path calls ResetSeed after rolling back.
     ''' </summary>
     Private app As New ZalvaNor.SeedNumber("物业收费系统_单机版_操作员结帐单收据号", ApCls.ConnectString, ZalvaNor.SeedNumber.SeedTypeEnum.Years, "0000")
     ''' <summary>
@@ -373,6 +373,7 @@ Public Class frmJieZhang
             Tip.Tip(0, 0) = "结帐进行中..."
             ' All three flag updates and the settlement record commit together. Any failure rolls
             ' back all of them, so an operator is never half settled.
+            app.GetSeed()
             AdoNet.BeginTrans()
             '修改收费单
             sql = "update feesumtable_Pri set ischeckouted='1' where ischeckouted='0' and operator='" & SqlText(cboOperator.ItemData(-1)) & "'"
@@ -402,7 +403,7 @@ Public Class frmJieZhang
                   "zhijintuifeishu," & _
                   "tuikuanjine" & _
                   ") values " & _
-                  "('" & app.GetSeed & "','" & SqlText(cboOperator.Text) & "','" & SqlText(cboOperator.ItemData(-1)) & "','" & JieZhangDayTime & "','" & lblYuCun.Text & "','" & lblTuiFei.Text & "','" & lblXianJin.Text & "','" & lblShiShou.Text & "','" & lblYouXiaoFee.Text & "','" & lblZhuoFeiFee.Text & "','" & lblYuChunMoney.Text & "','" & lblTuiFeiMoney.Text & "','" & lblTuiKuan.Text & "')"
+                  "('" & app.Seed & "','" & SqlText(cboOperator.Text) & "','" & SqlText(cboOperator.ItemData(-1)) & "','" & JieZhangDayTime & "','" & lblYuCun.Text & "','" & lblTuiFei.Text & "','" & lblXianJin.Text & "','" & lblShiShou.Text & "','" & lblYouXiaoFee.Text & "','" & lblZhuoFeiFee.Text & "','" & lblYuChunMoney.Text & "','" & lblTuiFeiMoney.Text & "','" & lblTuiKuan.Text & "')"
             AdoNet.ExecuteTrans(sql)
             AdoNet.CommitTrans()
             ' Settling is disabled so the same figures cannot be recorded twice. Choosing an
@@ -411,7 +412,7 @@ Public Class frmJieZhang
             Tip.Tip(0, 5) = "结帐完毕！"
         Catch ex As Exception
             AdoNet.RollbackTrans()
-            ' Paired with GetSeed in the insert above.
+            ' Paired with GetSeed before BeginTrans.
             app.ResetSeed()
             Tip.Tip(1, 5) = "系统进行结帐操作时发生错误！"
             Err.Disposal(ex)

@@ -112,7 +112,7 @@ Public Class frmQuery_ZhangHu
     Private Sub grd_SelChanged(ByVal Row As Integer, ByVal Col As Integer, ByVal RowSel As Integer, ByVal ColSel As Integer) Handles grd.SelChanged
         ' The total is shown only when the selection spans more than one row.
         If Row <> RowSel Then
-            Tip.Tip(0, 0) = "帐户余额合计：" & Fun.Money(grd.SumValue(grd.ToCol("帐户余额"), EditGrid.RowCol.Col, EditGrid.SumType.SelChanged), Functions.MoneyDisposeEnum.格式化为财务分)
+            Tip.Tip(0, 0) = "帐户余额合计：" & Fun.Money(grd.SumValue(grd.ToCol("帐户余额"), EditGrid.RowCol.Row, EditGrid.SumType.SelChanged), Functions.MoneyDisposeEnum.格式化为财务分)
         End If
     End Sub
 

@@ -140,7 +140,7 @@ Partial Class frmWithDrawl
         Me.cmdPrint.Caption = "打印"
         Me.cmdPrint.Cursor = System.Windows.Forms.Cursors.Hand
         Me.cmdPrint.Enabled = False
-        Me.cmdPrint.EnterRaiseClick = True
+        Me.cmdPrint.EnterRaiseClick = False
         Me.cmdPrint.Icon = CType(resources.GetObject("cmdPrint.Icon"), System.Drawing.Image)
         Me.cmdPrint.IconAlignment = XP_Style_Control_Library.Button.AlignmentEnum.Left
         Me.cmdPrint.IconSize = New System.Drawing.Size(16, 16)

@@ -72,7 +72,7 @@ Public Class frmWithDrawl
             With ADOX
                 ' This row's ID is snAccount.Seed. PrintYuFuKuan later finds it by ow.id using
                 ' receiptno_yufukuan.
-                .ExecuteTrans("Insert Into Owner_Account ([ID],code,balance,ucase,daytime,jiaokuanren,shoukuanren,description,jiaokuanfangshi,isjiaokuan,IsJieZhang) Values ('" & snAccount.Seed & "','" & SqlText(txtID.Text) & "'," & Val(Me.txtTotal.Text) & ",'" & Fun.UCaseMoney(txtTotal.Text) & "','" & Fun.DayTime(Now) & "','" & SqlText(Me.grd.CellText(-1, Me.grd.ToCol("姓名"))) & "','" & UserInfo.UID & "','" & "回退" & SqlText(Me.cboBill.Text) & "票据费用时转入的现金" & "','现金转存','1','0')")
+                .ExecuteTrans("Insert Into Owner_Account ([ID],code,balance,ucase,daytime,jiaokuanren,shoukuanren,description,jiaokuanfangshi,isjiaokuan,IsJieZhang) Values ('" & snAccount.Seed & "','" & SqlText(txtID.Text) & "'," & Val(Me.txtTotal.Text) & ",'" & Fun.UCaseMoney(txtTotal.Text) & "','" & Fun.DayTime(Now) & "','" & SqlText(Me.txtName.Text) & "','" & UserInfo.UID & "','" & "回退" & SqlText(Me.cboBill.Text) & "票据费用时转入的现金" & "','现金转存','1','0')")
             End With
             YuE += Val(Me.txtTotal.Text)
 

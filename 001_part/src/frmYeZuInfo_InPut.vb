@@ -61,7 +61,7 @@ Public Class frmYeZuInfo_InPut
 
             '加载数据，本小区的业主人员信息
             Tip.Tip(0, 0) = "加载数据..."
-            AdoNet.DataTableTo("SELECT ID,Name,Building,Cell,Floor FROM Query_CommunityInfo WHERE CommunityCode='0000'ORDER BY BuildingCode,CellCode,FloorCode,RoomCode")
+            AdoNet.DataTableTo("SELECT ID,Name,Building,Cell,Floor FROM Query_CommunityInfo WHERE CommunityCode='" & CurrentXiaoQuCode & "' ORDER BY BuildingCode,CellCode,FloorCode,RoomCode")
             ' These fields give the tree levels, from building down to owner name; each leaf is
             ' keyed by the record ID.
             fieldNames = New String() {"Building", "Cell", "Floor", "Name"}
@@ -194,7 +194,7 @@ Public Class frmYeZuInfo_InPut
                                         SqlText(txtName.Text) & "','" & SqlText(cboSex.Text) & "','" & SqlText(cboFolk.Text) & "','" & dtpBirthDay.Value(DatePicker.FormatEnum.Short) & "','" & _
                                         SqlText(txtTel.Text) & "','" & SqlText(txtWorkUnit.Text) & "','" & dtpInDay.Value(DatePicker.FormatEnum.Short) & "','" & cboFloor.ItemData(-1) & "')")
 
-                tvText = New String() {cboZuangHao.Text, cbodanyuanhao.Text, txtName.Text}
+                tvText = New String() {cboZuangHao.Text, cbodanyuanhao.Text, cboFloor.Text, txtName.Text}
                 tv.AddItem(tvText, txtNo.Text)
             Else
                 '修改数据

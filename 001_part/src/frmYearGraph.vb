@@ -36,7 +36,10 @@ Public Class frmYearGraph
     '====================================================================================================
     Private WithEvents thdQuery As def_FeeItem_Statistic
     Private Sub thdQuery_ThreadEvent(ByVal m_Return As Boolean) Handles thdQuery.ThreadEvent
+        ' The job raises this on its own thread: the screen is updated on the UI thread.
+        If InvokeRequired Then BeginInvoke(New Action(Of Boolean)(AddressOf thdQuery_ThreadEvent), m_Return) : Exit Sub
         If m_Return = True Then
+            Query()
             Tip.Tip(0, 5) = "另线程统计的基本数据完毕..."
         Else
             Tip.Tip(0, 0) = "另线程统计的基本数据时发生错误！"
@@ -75,7 +78,7 @@ Public Class frmYearGraph
             End Try
         End If
         ' Query runs without waiting for ThreadEvent, so the chart shows the result table as it
-        ' stands before the recount ends.
+        ' stands before the recount ends; ThreadEvent draws it again after the recount.
         Query()
     End Sub
     Private Sub Query()

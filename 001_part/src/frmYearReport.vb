@@ -38,8 +38,17 @@ Public Class frmYearReport
             cboXiaoQu.DataSource("caption", "code") = AdoNet.DataTableTo("select caption,code from xiaoqu_infotable order by code")
             cboXiaoQu.DataToItem(CurrentXiaoQuCode)
             cboXiaoQu.Enabled = UserInfo.PPD >= 4
-
-
+        Catch ex As Exception
+            Tip.Tip(1, 5) = "加载页面错误：" & ex.Message
+        End Try
+        SetCols()
+    End Sub
+    ''' <summary>
+    ''' Fee item columns from the statistics result; ThreadEvent builds them again once the job has rebuilt it.
+    ''' </summary>
+    Private Sub SetCols()
+        Dim i As Integer
+        Try
             AdoNet.DataTableTo("Select DISTINCT fs.FeeItemCode as code,fi.caption From def_FeeItem_Statistc_Result as fs,FeeItem as fi Where fs.FeeItemCode=fi.code Order By FeeItemCode")
             With grd
                 '设置列宽
@@ -163,7 +172,10 @@ Public Class frmYearReport
     End Sub
     Private WithEvents thdQuery As def_FeeItem_Statistic
     Private Sub thdQuery_ThreadEvent(ByVal m_Return As Boolean) Handles thdQuery.ThreadEvent
+        ' The job raises this on its own thread: the screen is updated on the UI thread.
+        If InvokeRequired Then BeginInvoke(New Action(Of Boolean)(AddressOf thdQuery_ThreadEvent), m_Return) : Exit Sub
         If m_Return Then
+            SetCols()
             Tip.Tip(0, 5) = "另线程统计的基本数据完毕..."
         Else
             Tip.Tip(0, 0) = "另线程统计的基本数据时发生错误！"

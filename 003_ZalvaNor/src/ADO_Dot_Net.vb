@@ -724,7 +724,7 @@ Error_Debug:
     Dim strArray() As String
     Dim strCondition As String
     For i = 0 To strArrayAnd.Length - 1
-      strArrayOr = Split(strArrayAnd(i), " OR ")
+      strArrayOr = New String() {strArrayAnd(i)} '含OR的条件整体保留：拆开后会以AND连接
       If strArrayOr Is Nothing OrElse strArrayOr.Length = 1 Then
         '没有OR条件
         If strArray Is Nothing Then

@@ -739,7 +739,7 @@ Public Property EnterNullSendTab() As Boolean
             mItem(Index) = Item
             If AddItemData = "" Then
                 lst.Items(Index) = Item
-                mArray(Index) = ItemData
+                mArray(Index) = ItemData & ""
             Else
                 Dim ss As String = ItemData & ""
                 If FormatString <> "" Then ss = Format(Val(ss), FormatString)
@@ -1436,6 +1436,13 @@ L2:
         End Try
     End Sub
 
+    Private Sub ComboBox_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ParentChanged
+        ' The drawing above makes the window before the control has a parent. Under Mono such a window is moved
+        ' into the form only if the control is visible when the form is shown, so it is dropped here and made
+        ' again under its parent.
+        If Me.IsHandleCreated AndAlso Not Me.Parent Is Nothing AndAlso Not Me.Parent.IsHandleCreated Then Me.DestroyHandle()
+    End Sub
+
     Private Sub ComboBox_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             grc = Me.CreateGraphics
@@ -1528,8 +1535,8 @@ L2:
     End Sub
 
     ''' <summary>
-    ''' Sizes the popup to show between 1 and MaxDropDownItemCounts rows, using the height of the
-    ''' one-item lstRullor as the row height. Example: 20 items, maximum 8 and a ruler 12 px high
+    ''' Sizes the popup to show between 1 and MaxDropDownItemCounts rows, using the popup list's own
+    ''' ItemHeight as the row height. Example: 20 items, maximum 8 and rows 12 px high
     ''' give a list 96 px high and a form 98 px high. The extra 2 px is the 1 px border on each
     ''' side, where the form's BackColor shows around the list.
     ''' </summary>
@@ -1549,8 +1556,8 @@ L2:
                 Else
                     s = Me.PopUpList.Items.Count
                 End If
-                Me.PopUpList.Height = s * lstRullor.Height
-                Me.PopUpForm.Height = s * lstRullor.Height + 2
+                Me.PopUpList.Height = s * PopUpList.ItemHeight
+                Me.PopUpForm.Height = s * PopUpList.ItemHeight + 2
                 Me.PopUpForm.Width = Me.Width
                 ' Re-anchored on all four sides so later changes to the form's size carry the list
                 ' along with them.

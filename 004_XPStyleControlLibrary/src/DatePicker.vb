@@ -414,20 +414,20 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
             '根据标尺的大小布置界面
             Me.lblRuller.Text = Me.txtYear.Text
 
-            Me.txtYear.Width = Me.lblRuller.Width - 4
+            Me.txtYear.Width = Me.lblRuller.PreferredWidth - 4
             Me.txtYear.Left = CInt(Me.Height / 6)
 
             Me.Label1.Left = Me.txtYear.Left + Me.txtYear.Width - 2
 
             Me.lblRuller.Text = Me.txtMonth.Text
-            Me.txtMonth.Width = Me.lblRuller.Width - 4
+            Me.txtMonth.Width = Me.lblRuller.PreferredWidth - 4
 
             Me.txtMonth.Left = Me.Label1.Left + Me.Label1.Width - 2
 
             Me.Label2.Left = Me.txtMonth.Left + Me.txtMonth.Width - 2
 
             Me.lblRuller.Text = Me.txtDay.Text
-            Me.txtDay.Width = Me.lblRuller.Width
+            Me.txtDay.Width = Me.lblRuller.PreferredWidth
             Me.txtDay.Left = Me.Label2.Left + Me.Label2.Width - 2
             Select Case Me.Value
                 Case ""

@@ -225,10 +225,11 @@ Partial Public Class EditGrid
         Catch
         End Try
     End Sub
-    Private Sub EditGrid_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub EditGrid_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint, FlexGrid.Paint
         Try
-            ' On the first paint the host receives one full set of initial events. -1 as the
-            ' previous row or column means there was none.
+            ' On the first paint (of the control, or of the grid that covers it: Mono paints only the uncovered
+            ' part) the host receives one full set of initial events. -1 as the previous row or column means there
+            ' was none.
             If blnFirst Then
                 If blnHaltRespond Then Exit Sub
                 blnHaltRespond = True

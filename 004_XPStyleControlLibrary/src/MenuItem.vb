@@ -96,4 +96,11 @@ Public Class MenuItem
         MyBase.OnDrawItem(e)
     End Sub
 
+    '子窗体最大化时主菜单与之合并，合并用的副本也由本类绘制
+    Public Overrides Function CloneMenu() As System.Windows.Forms.MenuItem
+        Dim m As New MenuItem
+        m.CloneMenu(Me)
+        Return m
+    End Function
+
 End Class

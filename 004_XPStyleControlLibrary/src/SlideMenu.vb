@@ -888,7 +888,8 @@ Partial Public Class SlideMenu
         Private Sub pnlCaption_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) _
                 Handles pnlCaption.MouseEnter, lblCaption.MouseEnter
             Try
-                pnlCaption.BorderStyle = BorderStyle.FixedSingle
+                ' No hover border: under Mono a BorderStyle change rebuilds the window, which raises Leave and Enter
+                ' again without end and swallows the clicks.
                 pnlCaption.BackgroundImage = BackImage_MouseEnter
                 lblCaption.BackgroundImage = BackImage_MouseEnter
                 lblCaption.ForeColor = TitleForeColor_MouseMove
@@ -899,7 +900,6 @@ Partial Public Class SlideMenu
         Private Sub pnlCaption_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) _
                 Handles pnlCaption.MouseLeave, lblCaption.MouseLeave
             Try
-                pnlCaption.BorderStyle = BorderStyle.None
                 pnlCaption.BackgroundImage = mBackImage
                 lblCaption.BackgroundImage = mBackImage
                 lblCaption.ForeColor = TitleForeColor

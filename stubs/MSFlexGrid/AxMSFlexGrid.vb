@@ -488,6 +488,7 @@ Namespace Global.AxMSFlexGridLib
                 Next
                 y += RowPx(r)
             Next
+            MyBase.OnPaint(e)
         End Sub
 
         Private Sub DrawCell(ByVal g As Graphics, ByVal r As Integer, ByVal c As Integer, ByVal rc As Rectangle)
