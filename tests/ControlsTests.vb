@@ -34,7 +34,7 @@ Public Class ControlsTests
             Assert.Equal("0", cbo.ItemData(2))
             cbo.ItemSet(1, "三区", 3)
             Assert.Equal("三区", cbo.Items(1))
-            Assert.Equal("3", cbo.ItemData(1))
+            Assert.Equal(Of Object)("3", cbo.ItemData(1))
             Assert.Equal(3, cbo.ItemCounts)
         End Using
     End Sub
@@ -51,16 +51,17 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
-    Public Sub ControlHiddenBeforeItsFormIsShownAppearsWhenMadeVisible()
+    Public Sub ComboBoxHiddenBeforeItsFormIsShownAppearsWhenMadeVisible()
+        ' frmGongTanConfig shows its link box only for type 04.
         Using f As New Form
-            Dim t As New XP.TextBox With {.Visible = False, .BackColor = Color.Red}
-            f.Controls.Add(t) : f.Show()
+            Dim cbo As New XP.ComboBox With {.Visible = False, .DropDownStyle = XP.ComboBox.DropStyle.DropList}
+            f.Controls.Add(cbo) : f.Show()
             Application.DoEvents()
-            t.Visible = True
+            cbo.Visible = True
             Dim onScreen = Function()
                                Using b As New Bitmap(1, 1), g = Graphics.FromImage(b)
-                                   g.CopyFromScreen(t.PointToScreen(New Point(2, 2)), Point.Empty, New Size(1, 1))
-                                   Return b.GetPixel(0, 0).ToArgb = Color.Red.ToArgb
+                                   g.CopyFromScreen(cbo.PointToScreen(New Point(5, 5)), Point.Empty, New Size(1, 1))
+                                   Return b.GetPixel(0, 0).ToArgb = Color.White.ToArgb
                                End Using
                            End Function
             Pump(onScreen)

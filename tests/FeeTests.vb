@@ -156,6 +156,7 @@ Public Class FeeTests
     <Fact>
     Public Sub UsageShareFollowsTheLinkedMeteredItem()
         Estate()
+        AdoNet.CommandTo("Insert Into FeeSumTable (OwnerCode,Code,Amount,XiaoQuCode,Year,Month) Values ('9301','FT6','90','FT','2030','02')")
         AdoNet.CommandTo("Insert Into FeeSumTable (OwnerCode,Code,Amount,XiaoQuCode,Year,Month) Values ('9301','FT6','30','FT','2030','03')")
         AdoNet.CommandTo("Insert Into FeeSumTable (OwnerCode,Code,Amount,XiaoQuCode,Year,Month) Values ('9302','FT6','50','FT','2030','03')")
         Apportion(New frmFeeGongTan_ShuLiang, "FT5", "03", "160").Close()

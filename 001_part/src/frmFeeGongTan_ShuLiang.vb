@@ -26,7 +26,7 @@ Public Class frmFeeGongTan_ShuLiang
             Dim jju As Double = 0
             Dim du As Double = 0
             Dim mSumCalcAmount As Double = 0
-            Dim mSearch As String = "ft.code=fi.objectto and fi.code='" & SqlText(Me.cboFeeItem.ItemData(-1)) & "' and ft.xiaoqucode='" & SqlText(Me.cboXiaoQu.ItemData(-1)) & "'"
+            Dim mSearch As String = "ft.code=fi.objectto and fi.code='" & SqlText(Me.cboFeeItem.ItemData(-1)) & "' and ft.xiaoqucode='" & SqlText(Me.cboXiaoQu.ItemData(-1)) & "' and ft.[year]='" & SqlText(Me.cboYear.Text) & "' and ft.[month]='" & SqlText(Me.cboMonth.Text) & "'"
 
 
             ' Clears the colours from any earlier run before rows are marked again.

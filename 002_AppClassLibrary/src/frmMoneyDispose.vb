@@ -50,7 +50,7 @@ Public Class frmMoneyDispose
         cbo.DataToItem(aps("货币角分位处理方式"))
         ' mReturnValue is set only when the stored setting yields a value; otherwise ReturnValue
         ' keeps the enum default.
-        If cbo.ItemData(-1) & "" <> "" Then
+        If cbo.ItemData(-1) <> "" Then
             mReturnValue = cbo.ItemData(-1)
         End If
     End Sub

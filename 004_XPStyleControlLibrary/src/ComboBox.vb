@@ -1437,9 +1437,9 @@ L2:
     End Sub
 
     Private Sub ComboBox_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ParentChanged
-        ' The drawing above makes the window before the control has a parent. Under Mono such a window is moved
-        ' into the form only if the control is visible when the form is shown, so it is dropped here and made
-        ' again under its parent.
+        ' Drawing through CreateGraphics makes the window before the control has a parent. Under Mono such a
+        ' window is moved into the form only if the control is visible when the form is shown, so it is
+        ' dropped here and made again under its parent.
         If Me.IsHandleCreated AndAlso Not Me.Parent Is Nothing AndAlso Not Me.Parent.IsHandleCreated Then Me.DestroyHandle()
     End Sub
 
