@@ -175,6 +175,7 @@ Public Class ControlsTests
     Private Shared Function Paint(item As XP.MenuItem, ByRef height As Integer, Optional state As DrawItemState = DrawItemState.None) As Bitmap
         Dim top As New XP.MenuItem With {.Text = "系统(&S)", .OwnerDraw = True}
         Dim mm As New XP.MainMenu
+        item.OwnerDraw = True
         mm.MenuItems.Add(top) : top.MenuItems.Add(item)
         Dim bmp As New Bitmap(200, 30)
         Using g = Graphics.FromImage(bmp)

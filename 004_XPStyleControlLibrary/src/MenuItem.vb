@@ -41,7 +41,8 @@ Public Class MenuItem
         TextFormat.LineAlignment = StringAlignment.Center
     End Function
 
-    Protected Overrides Sub OnMeasureItem(ByVal e As System.Windows.Forms.MeasureItemEventArgs)
+    ' 以事件而非重写量度：Mono 只为挂有 MeasureItem 事件的菜单项调用量度
+    Private Sub MenuItem_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs) Handles Me.MeasureItem
         Dim sz As SizeF = e.Graphics.MeasureString(Text, SystemInformation.MenuFont, 1000, TextFormat)
         If IsTopLevel Then
             e.ItemWidth = CInt(sz.Width) + 4
@@ -53,7 +54,6 @@ Public Class MenuItem
             e.ItemWidth = 52 + CInt(sz.Width) + CInt(e.Graphics.MeasureString(ShortcutText, SystemInformation.MenuFont).Width)
             e.ItemHeight = 22
         End If
-        MyBase.OnMeasureItem(e)
     End Sub
 
     Protected Overrides Sub OnDrawItem(ByVal e As System.Windows.Forms.DrawItemEventArgs)
