@@ -138,4 +138,16 @@ Public Class EditGridTests
             Assert.Equal(1, firsts)
         End Using
     End Sub
+
+    ' As the popup grid of 欠费汇总单: filled while hidden, then shown.
+    <Fact>
+    Public Sub AGridFilledWhileHiddenKeepsItsCurrentCellWhenShown()
+        Using f As New Form
+            Dim g As New EditGrid With {.Visible = False}
+            f.Controls.Add(g) : f.Show()
+            g.DataSource(False, True, False, False) = Owners()
+            g.Visible = True
+            Assert.Equal("1-101", g.CellText())
+        End Using
+    End Sub
 End Class

@@ -522,8 +522,10 @@ Partial Public Class EditGrid
     Private Sub txtEdit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEdit.TextChanged
         Try
             ' Every overlay edit is written to the current cell at once, even when locked, so the
-            ' grid and the overlay never hold different text.
-            Me.FlexGrid.Text = Me.txtEdit.Text
+            ' grid and the overlay never hold different text. An overlay not shown covers no cell:
+            ' its design text (set before the grid is created) and the clearing on Load (a grid
+            ' filled while hidden loads when first shown) stay out of the current cell.
+            If Me.txtEdit.Visible AndAlso Me.Created Then Me.FlexGrid.Text = Me.txtEdit.Text
             ' CellTextChanged fires only for a real change against LastCellText. EnterCell resets
             ' LastCellText on every cell entry, so merely showing a cell's text never counts as a
             ' change.
