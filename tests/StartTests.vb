@@ -38,6 +38,27 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub CancelAtTheLoginEndsTheProgramWithoutErrorBoxes()
+        ProgramHarness.Start()
+        Dim Saved As Object() = {ApCls, AdoNet, UserInfo, Fun, FCL, Err, Tip, MDIMainForm}
+        Dim Cancelled As Boolean
+        Dim Program As New Threading.Thread(Sub() Answering(AddressOf MainSub.Main, DialogResult.Yes,
+                                                            Sub(f)
+                                                                If Cancelled Then Exit Sub
+                                                                Cancelled = True
+                                                                f.BeginInvoke(New Action(Sub() Fire(f, "picCancel_Click")))
+                                                            End Sub))
+        Program.SetApartmentState(Threading.ApartmentState.STA)
+        Program.Start()
+        Program.Join()
+        Dim Ended As Boolean = MDIMainForm.IsDisposed
+        ApCls = Saved(0) : AdoNet = Saved(1) : UserInfo = Saved(2) : Fun = Saved(3)
+        FCL = Saved(4) : Err = Saved(5) : Tip = Saved(6) : MDIMainForm = Saved(7)
+        Assert.True(Ended)
+        Assert.Equal({"您真的要取消登录吗？"}, Said.ToArray())
+    End Sub
+
+    <Fact>
     Public Sub SavedSlideMenuShowsAtLoginAndAboutOpensFromMenuAndSlideMenu()
         ProgramHarness.Start()
         ApCls.Parameter("滑动菜单状态-admin") = "True"

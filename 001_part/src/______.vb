@@ -138,6 +138,9 @@ Module MainSub
                 MoneyDispose = CInt(ApCls.Parameter("货币角分位处理方式"))
             End If
             Application.Run(frmMain)
+        Catch ex As ObjectDisposedException When MDIMainForm.IsDisposed
+            ' Under Mono, Application.ExitThread at the login (cancel, third failure) disposes the main
+            ' window inside its Load, where Windows only ends the message loop: the program just ends.
         Catch ex As Exception
             Err.Disposal(ex, False, "")
         End Try

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' 主窗体的状态栏。五个面板依次为：操作员、输入法、提示消息、滚动标题、时间；
 ''' 操作员、输入法和滚动标题为空时不显示。
+''' Mono 的 Application.ExitThread（取消登录）会立即释放主窗体，之后 Load 里写入的消息不再显示。
 ''' </summary>
 Public Class TipBar
     Inherits XP_Style_Control_Library.StatusBar
@@ -43,6 +44,7 @@ Public Class TipBar
             Return Panels(pnlTip).Text
         End Get
         Set(ByVal Value As String)
+            If IsDisposed Then Exit Property
             tmrTip.Enabled = False
             Panels(pnlTip).ForeColor = IIf(Alert <> 0, Color.Red, Me.ForeColor)
             Panels(pnlTip).Text = Value
@@ -98,6 +100,7 @@ Public Class TipBar
     End Property
 
     Private Sub SetText(ByVal Index As Short, ByVal Value As String)
+        If IsDisposed Then Exit Sub
         Panels(Index).Visible = (Value <> "")
         Panels(Index).Text = Value
     End Sub
