@@ -98,6 +98,9 @@ Public Class FeeTests
         Fire(f, "cmdAdd_Click") : f.txtJinE.Text = "15"
         Answering(Sub() Fire(f, "cmdOK_Click"), , , {DialogResult.Yes, DialogResult.No})
         Assert.Equal("15", Fee("9302", "FT2", "07"))
+        ' 每次查找都在整个小区的业主里找，不受上一次查找的影响
+        f.txtDangHao.Text = "9301" : Fire(f, "txtDangHao_KeyDown", EnterKey)
+        Assert.Equal({"301", "张一"}, {f.txtFang.Text, f.txtName.Text})
         f.Close()
     End Sub
 
@@ -143,6 +146,10 @@ Public Class FeeTests
         f.cboFeeItem.DataToItem("FT3") : Fire(f, "cmdSelectNot_Click") : Fire(f, "cmdAccount_Click")
         Assert.Equal("你没有选择需要进行公摊的业主！", Tip.Tip)
         Assert.False(f.cmdSave.Enabled)
+        ' 空格标记当前行
+        f.grd.Row = 1 : f.grd.RowSel = 1
+        Fire(f, "grd_KeyDown", New KeyEventArgs(Keys.Space)) : Fire(f, "cmdAccount_Click")
+        Assert.True(f.cmdSave.Enabled)
         f.Close()
     End Sub
 

@@ -268,7 +268,7 @@ Public Class frmFeeGongTan
                 ' The step follows the direction of the selection, so a range dragged upward is
                 ' inverted from the anchor row downward.
                 For i = Row To RowSel Step IIf(grd.RowSel >= grd.Row, 1, -1)
-                    grd.SignCharSet(i, -1, XP_Style_Control_Library.EditGrid.SelectedEnum.UnAware)
+                    grd.SignCharSet(i, 0, XP_Style_Control_Library.EditGrid.SelectedEnum.UnAware)
                 Next
         End Select
     End Sub

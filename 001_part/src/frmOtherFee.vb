@@ -128,6 +128,8 @@ Public Class frmOtherFee
 
     Private Sub cmdRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
         Try
+            ' The filters below add to the query's conditions, so start again from the estate's owners.
+            adXiaoQu.ReLoad()
             If cboZhuang.SelectedIndex >= 0 Then
                 adXiaoQu.Filter = "zuanghao='" & cboZhuang.ItemData & "'"
             Else
@@ -303,6 +305,7 @@ Public Class frmOtherFee
         Try
             If e.KeyCode = Keys.Enter Then
                 txtFang.Text = Trim(txtFang.Text)
+                adXiaoQu.ReLoad()
                 If txtFang.Text = "" Then
                     e.Handled = True
                     Exit Sub
@@ -331,6 +334,7 @@ Public Class frmOtherFee
         Try
             If e.KeyCode = Keys.Enter Then
                 txtDangHao.Text = Trim(txtDangHao.Text)
+                adXiaoQu.ReLoad()
                 If txtDangHao.Text = "" Then
                     e.Handled = True
                     Exit Sub
