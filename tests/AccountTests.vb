@@ -80,6 +80,8 @@ Public Class AccountTests
         Estate()
         Dim f As New frmTJzhanghu
         FCL.Show(f, False)
+        ' admin 才有的“按小区统计”的窗口在面板里它的位置上
+        Assert.Equal(f.Panel1.PointToScreen(f.rdbXiaoQu.Location), f.rdbXiaoQu.PointToScreen(Point.Empty))
         Assert.Equal({"760.00"}, Rows(f.grd, "帐户余额"))
         f.rdbZhuang.Checked = True
         Assert.Equal({"一幢|520.00", "二幢|240.00"}, Rows(f.grd, "幢栋", "帐户余额"))

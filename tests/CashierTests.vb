@@ -144,6 +144,19 @@ Public Class CashierTests
         Dim bill As String = Printed("cptTuiFeiBill", Sub() deposit = Printed("cptYuFuKuanBill", Sub() Fire(w, "cmdPrint_KeyDown", New KeyEventArgs(Keys.Enter))))
         Assert.Contains("-80.00", bill)
         Assert.Contains("户91107", deposit)
+        ' 鼠标打印打开两张预览；关掉退费收据的预览后，后面的预付款收据预览仍显示报表
+        Fire(w, "cmdPrint_Click")
+        Application.DoEvents()
+        Dim views As frmPrintView() = MDIMainForm.MdiChildren.OfType(Of frmPrintView)().ToArray()
+        views.Single(Function(v) v.Text <> "业主帐户收据打印").Close()
+        Dim view As frmPrintView = views.Single(Function(v) v.Text = "业主帐户收据打印")
+        view.Refresh() : Application.DoEvents()
+        Dim txt As TextBox = view.CrystalReportViewer1.Controls.OfType(Of TextBox)().Single()
+        Using b As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(b)
+            g.CopyFromScreen(txt.PointToScreen(New Point(txt.Width - 30, txt.Height - 30)), Point.Empty, New Size(1, 1))
+            Assert.Equal(Color.White.ToArgb(), b.GetPixel(0, 0).ToArgb())
+        End Using
+        view.Close()
         w.Close()
     End Sub
 End Class

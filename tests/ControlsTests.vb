@@ -101,6 +101,14 @@ Public Class ControlsTests
             Dim dtp As New XP.DatePicker With {.Size = New Size(98, 21)}
             f.Controls.Add(dtp) : f.Show()
             Assert.InRange(dtp.txtDay.Right, 1, dtp.Width - 19)
+            ' 弹出的日历翻到下月后点选的日子回到日期框
+            Pump(Function() dtp.PopUpCal.Parent IsNot Nothing)
+            Raise(dtp, "OnClick", EventArgs.Empty)
+            dtp.PopUpCal.Value = #3/5/2026#
+            Raise(dtp.PopUpCal.Label2, "OnClick", EventArgs.Empty)
+            Raise(dtp.PopUpCal.lblCalendar31, "OnClick", EventArgs.Empty)
+            Assert.Equal("2026-04-13", dtp.Value())
+            dtp.PopUpForm.Close()
         End Using
     End Sub
 

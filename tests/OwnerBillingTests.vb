@@ -96,7 +96,7 @@ Public Class OwnerBillingTests
         Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
         Fire(f, "cmdPrint_Click")
         Dim printed As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_cptYeZhu_Collect.txt").Except(before).Single())
-        For Each s In {"业主小区 业主信息档案汇总报表", "王一", "王二", "一幢", "三层", "甲型"}
+        For Each s In {"业主小区 业主信息档案汇总报表", "王一", "王二", "一幢", "三层", "甲型", "301", "80"}
             Assert.Contains(s, printed)
         Next
         f.Close()

@@ -51,9 +51,15 @@ Public Class StartTests
         Program.SetApartmentState(Threading.ApartmentState.STA)
         Program.Start()
         Program.Join()
+        ' 启动画面在它自己的线程上走完进度条后关闭
+        Do While Application.OpenForms.OfType(Of App_Class_Library.frmSplash)().Any()
+            Threading.Thread.Sleep(50) : Application.DoEvents()
+        Loop
         Dim Ended As Boolean = MDIMainForm.IsDisposed
         ApCls = Saved(0) : AdoNet = Saved(1) : UserInfo = Saved(2) : Fun = Saved(3)
         FCL = Saved(4) : Err = Saved(5) : Tip = Saved(6) : MDIMainForm = Saved(7)
+        ' 登录对话框禁用了本进程里的其它窗口，程序就此结束，不再启用它们
+        MDIMainForm.Enabled = True
         Assert.True(Ended)
         Assert.Equal({"您真的要取消登录吗？"}, Said.ToArray())
     End Sub

@@ -180,7 +180,7 @@ Partial Class Calendar
         Me.lblYear.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblYear.Location = New System.Drawing.Point(20, 4)
         Me.lblYear.Name = "lblYear"
-        Me.lblYear.Size = New System.Drawing.Size(55, 15)
+        Me.lblYear.Size = New System.Drawing.Size(55, 17)
         Me.lblYear.TabIndex = 7
         Me.lblYear.Text = "1900"
         '
@@ -207,7 +207,7 @@ Partial Class Calendar
         Me.lblMonth.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblMonth.Location = New System.Drawing.Point(80, 4)
         Me.lblMonth.Name = "lblMonth"
-        Me.lblMonth.Size = New System.Drawing.Size(45, 15)
+        Me.lblMonth.Size = New System.Drawing.Size(45, 17)
         Me.lblMonth.TabIndex = 9
         Me.lblMonth.Text = "1月"
         '
@@ -263,9 +263,9 @@ Partial Class Calendar
         '
         Me.lblWeek7.BackColor = System.Drawing.Color.White
         Me.lblWeek7.ForeColor = System.Drawing.Color.OrangeRed
-        Me.lblWeek7.Location = New System.Drawing.Point(3, 24)
+        Me.lblWeek7.Location = New System.Drawing.Point(3, 22)
         Me.lblWeek7.Name = "lblWeek7"
-        Me.lblWeek7.Size = New System.Drawing.Size(43, 12)
+        Me.lblWeek7.Size = New System.Drawing.Size(43, 16)
         Me.lblWeek7.TabIndex = 17
         Me.lblWeek7.Text = "星期日"
         '
@@ -273,9 +273,9 @@ Partial Class Calendar
         '
         Me.lblWeek2.BackColor = System.Drawing.Color.White
         Me.lblWeek2.ForeColor = System.Drawing.Color.Gray
-        Me.lblWeek2.Location = New System.Drawing.Point(78, 24)
+        Me.lblWeek2.Location = New System.Drawing.Point(78, 22)
         Me.lblWeek2.Name = "lblWeek2"
-        Me.lblWeek2.Size = New System.Drawing.Size(42, 12)
+        Me.lblWeek2.Size = New System.Drawing.Size(42, 16)
         Me.lblWeek2.TabIndex = 18
         Me.lblWeek2.Text = "星期二"
         '
@@ -283,9 +283,9 @@ Partial Class Calendar
         '
         Me.lblWeek1.BackColor = System.Drawing.Color.White
         Me.lblWeek1.ForeColor = System.Drawing.Color.Gray
-        Me.lblWeek1.Location = New System.Drawing.Point(40, 24)
+        Me.lblWeek1.Location = New System.Drawing.Point(40, 22)
         Me.lblWeek1.Name = "lblWeek1"
-        Me.lblWeek1.Size = New System.Drawing.Size(42, 12)
+        Me.lblWeek1.Size = New System.Drawing.Size(42, 16)
         Me.lblWeek1.TabIndex = 19
         Me.lblWeek1.Text = "星期一"
         '
@@ -293,9 +293,9 @@ Partial Class Calendar
         '
         Me.lblWeek4.BackColor = System.Drawing.Color.White
         Me.lblWeek4.ForeColor = System.Drawing.Color.Gray
-        Me.lblWeek4.Location = New System.Drawing.Point(154, 24)
+        Me.lblWeek4.Location = New System.Drawing.Point(154, 22)
         Me.lblWeek4.Name = "lblWeek4"
-        Me.lblWeek4.Size = New System.Drawing.Size(42, 12)
+        Me.lblWeek4.Size = New System.Drawing.Size(42, 16)
         Me.lblWeek4.TabIndex = 20
         Me.lblWeek4.Text = "星期四"
         '
@@ -303,9 +303,9 @@ Partial Class Calendar
         '
         Me.lblWeek3.BackColor = System.Drawing.Color.White
         Me.lblWeek3.ForeColor = System.Drawing.Color.Gray
-        Me.lblWeek3.Location = New System.Drawing.Point(116, 24)
+        Me.lblWeek3.Location = New System.Drawing.Point(116, 22)
         Me.lblWeek3.Name = "lblWeek3"
-        Me.lblWeek3.Size = New System.Drawing.Size(42, 12)
+        Me.lblWeek3.Size = New System.Drawing.Size(42, 16)
         Me.lblWeek3.TabIndex = 21
         Me.lblWeek3.Text = "星期三"
         '
@@ -313,9 +313,9 @@ Partial Class Calendar
         '
         Me.lblWeek5.BackColor = System.Drawing.Color.White
         Me.lblWeek5.ForeColor = System.Drawing.Color.Gray
-        Me.lblWeek5.Location = New System.Drawing.Point(192, 24)
+        Me.lblWeek5.Location = New System.Drawing.Point(192, 22)
         Me.lblWeek5.Name = "lblWeek5"
-        Me.lblWeek5.Size = New System.Drawing.Size(42, 12)
+        Me.lblWeek5.Size = New System.Drawing.Size(42, 16)
         Me.lblWeek5.TabIndex = 22
         Me.lblWeek5.Text = "星期五"
         '
@@ -323,9 +323,9 @@ Partial Class Calendar
         '
         Me.lblWeek6.BackColor = System.Drawing.Color.White
         Me.lblWeek6.ForeColor = System.Drawing.Color.MediumSeaGreen
-        Me.lblWeek6.Location = New System.Drawing.Point(230, 24)
+        Me.lblWeek6.Location = New System.Drawing.Point(230, 22)
         Me.lblWeek6.Name = "lblWeek6"
-        Me.lblWeek6.Size = New System.Drawing.Size(42, 12)
+        Me.lblWeek6.Size = New System.Drawing.Size(42, 16)
         Me.lblWeek6.TabIndex = 23
         Me.lblWeek6.Text = "星期六"
         '
@@ -344,9 +344,9 @@ Partial Class Calendar
         Me.Label3.BackColor = System.Drawing.Color.Transparent
         Me.Label3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Label3.Font = New System.Drawing.Font("宋体", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-        Me.Label3.Location = New System.Drawing.Point(230, 176)
+        Me.Label3.Location = New System.Drawing.Point(230, 175)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(31, 14)
+        Me.Label3.Size = New System.Drawing.Size(31, 16)
         Me.Label3.TabIndex = 25
         Me.Label3.Text = "今天"
         '

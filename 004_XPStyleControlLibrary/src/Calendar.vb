@@ -244,9 +244,10 @@ Imports System.ComponentModel
                         If Ctl.name = "lblCalendar" & DayString Or Ctl.Name = "lblLunch" & DayString Then
                             Ctl.BackColor = Me.mvarBackColorSel
                             If Ctl.name = "lblCalendar" & DayString Then
-                                ' Value is rebuilt from the label texts. This assignment reruns
-                                ' the redraw through the Value setter.
-                                Value = CDate(lblYear.Text & "-" & lblMonth.Text & "-" & Ctl.Text)
+                                ' Value is rebuilt from the label texts; the month label holds "03" or
+                                ' "3月", so its number is taken. This assignment reruns the redraw
+                                ' through the Value setter.
+                                Value = CDate(lblYear.Text & "-" & Val(lblMonth.Text) & "-" & Ctl.Text)
                             End If
                         Else
                             ' Only names ending in two digits give a nonzero Val. "lblWeek1" ends
@@ -397,6 +398,8 @@ Imports System.ComponentModel
     ''' </summary>
     Private Sub lblCalendar10_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCalendar10.MouseEnter, lblCalendar60.MouseEnter, lblCalendar61.MouseEnter, lblCalendar62.MouseEnter, lblCalendar63.MouseEnter, lblCalendar64.MouseEnter, lblCalendar65.MouseEnter, lblCalendar66.MouseEnter, lblCalendar50.MouseEnter, lblCalendar51.MouseEnter, lblCalendar52.MouseEnter, lblCalendar53.MouseEnter, lblCalendar54.MouseEnter, lblCalendar55.MouseEnter, lblCalendar56.MouseEnter, lblCalendar40.MouseEnter, lblCalendar41.MouseEnter, lblCalendar42.MouseEnter, lblCalendar43.MouseEnter, lblCalendar44.MouseEnter, lblCalendar45.MouseEnter, lblCalendar46.MouseEnter, lblCalendar30.MouseEnter, lblCalendar31.MouseEnter, lblCalendar32.MouseEnter, lblCalendar33.MouseEnter, lblCalendar34.MouseEnter, lblCalendar35.MouseEnter, lblCalendar36.MouseEnter, lblCalendar20.MouseEnter, lblCalendar21.MouseEnter, lblCalendar22.MouseEnter, lblCalendar23.MouseEnter, lblCalendar24.MouseEnter, lblCalendar25.MouseEnter, lblCalendar26.MouseEnter, lblCalendar16.MouseEnter, lblCalendar15.MouseEnter, lblCalendar14.MouseEnter, lblCalendar13.MouseEnter, lblCalendar12.MouseEnter, lblCalendar11.MouseEnter
         Dim Ctl As System.Windows.Forms.Control
+        ' Changing the border makes the cell's window again under Mono, which raises MouseEnter once more.
+        If blnMouseEnter = True AndAlso LastControlName = sender.name Then Exit Sub
         If blnMouseEnter = True Then
             blnMouseEnter = False
             For Each Ctl In Me.Controls
@@ -419,6 +422,8 @@ Imports System.ComponentModel
     End Sub
 
     Private Sub lblCalendar10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCalendar10.MouseLeave, lblCalendar60.MouseLeave, lblCalendar61.MouseLeave, lblCalendar62.MouseLeave, lblCalendar63.MouseLeave, lblCalendar64.MouseLeave, lblCalendar65.MouseLeave, lblCalendar66.MouseLeave, lblCalendar50.MouseLeave, lblCalendar51.MouseLeave, lblCalendar52.MouseLeave, lblCalendar53.MouseLeave, lblCalendar54.MouseLeave, lblCalendar55.MouseLeave, lblCalendar56.MouseLeave, lblCalendar40.MouseLeave, lblCalendar41.MouseLeave, lblCalendar42.MouseLeave, lblCalendar43.MouseLeave, lblCalendar44.MouseLeave, lblCalendar45.MouseLeave, lblCalendar46.MouseLeave, lblCalendar30.MouseLeave, lblCalendar31.MouseLeave, lblCalendar32.MouseLeave, lblCalendar33.MouseLeave, lblCalendar34.MouseLeave, lblCalendar35.MouseLeave, lblCalendar36.MouseLeave, lblCalendar20.MouseLeave, lblCalendar21.MouseLeave, lblCalendar22.MouseLeave, lblCalendar23.MouseLeave, lblCalendar24.MouseLeave, lblCalendar25.MouseLeave, lblCalendar26.MouseLeave, lblCalendar16.MouseLeave, lblCalendar15.MouseLeave, lblCalendar14.MouseLeave, lblCalendar13.MouseLeave, lblCalendar12.MouseLeave, lblCalendar11.MouseLeave
+        ' Under Mono the cell leaves and enters again when its window is made again, with the mouse still on it.
+        If sender.ClientRectangle.Contains(sender.PointToClient(Control.MousePosition)) Then Exit Sub
         blnMouseEnter = False
         ' Only filled cells were outlined on enter, so only they need resetting.
         If sender.text <> "" Then

@@ -313,6 +313,20 @@ Imports System.Drawing.Drawing2D
         Finally
         End Try
     End Sub
+    Private Sub RadioButton_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ParentChanged
+        ' Drawing through CreateGraphics makes the window before the control has a parent. Under Mono such a window is moved
+        ' into the form only if the control is visible when the form is shown, so it is dropped here and made
+        ' again under its parent.
+        If Me.IsHandleCreated AndAlso Not Me.Parent Is Nothing AndAlso Not Me.Parent.IsHandleCreated Then Me.DestroyHandle()
+    End Sub
+
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        ' Setting Checked after the control joined its parent redraws it and makes its window outside the form
+        ' again; a hidden control keeps that window, so it is made again when the control is shown.
+        If value AndAlso Me.IsHandleCreated AndAlso Not Me.Created Then Me.DestroyHandle()
+        MyBase.SetVisibleCore(value)
+    End Sub
+
     Private Sub RadioButton_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Try
             ' The size is clamped to at least 13 by 13.

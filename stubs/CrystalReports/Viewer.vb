@@ -19,6 +19,9 @@ Namespace Global.CrystalDecisions.Windows.Forms
             ' A fixed-pitch font in which a Chinese character is two places wide keeps the columns in line.
             Dim fam As System.Drawing.FontFamily = System.Drawing.FontFamily.Families.FirstOrDefault(Function(f) f.Name = "WenQuanYi Zen Hei Mono" OrElse f.Name = "NSimSun")
             txt.Font = New System.Drawing.Font(If(fam, System.Drawing.FontFamily.GenericMonospace), 10)
+            ' Mono unmaps a window sized to nothing and does not map it again when it grows: a preview shrunk
+            ' behind another one stayed blank.
+            txt.MinimumSize = New System.Drawing.Size(1, 1)
             Controls.Add(txt)
             ' The toolbar's place: the form's own buttons sit over it.
             Controls.Add(New System.Windows.Forms.Panel With {.Dock = System.Windows.Forms.DockStyle.Top, .Height = 40})

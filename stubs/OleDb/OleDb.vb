@@ -175,15 +175,25 @@ Namespace Global.System.Data.OleDb
 
     Public Function Fill(ByVal DataSet As DataSet, ByVal SrcTable As String) As Integer
       Using Cmd As SqliteCommand = SelectCommand.ToSqlite(), Adapter As New SqliteDataAdapter(Cmd)
-        Return Adapter.Fill(DataSet, SrcTable)
+        Fill = Adapter.Fill(DataSet, SrcTable)
       End Using
+      JetNames(DataSet.Tables(SrcTable))
     End Function
 
     Public Function Fill(ByVal DataTable As DataTable) As Integer
       Using Cmd As SqliteCommand = SelectCommand.ToSqlite(), Adapter As New SqliteDataAdapter(Cmd)
-        Return Adapter.Fill(DataTable)
+        Fill = Adapter.Fill(DataTable)
       End Using
+      JetNames(DataTable)
     End Function
+
+    '嵌套联接里未起别名的列，SQLite名为“Code:1”，Jet名为列名本身（Code）；报表按列名取字段
+    Private Shared Sub JetNames(ByVal Table As DataTable)
+      For Each Column As DataColumn In Table.Columns
+        Dim Name As String = Text.RegularExpressions.Regex.Replace(Column.ColumnName, ":\d+$", "")
+        If Name <> Column.ColumnName AndAlso Not Table.Columns.Contains(Name) Then Column.ColumnName = Name
+      Next
+    End Sub
 
     Public Sub Dispose()
       SelectCommand = Nothing
