@@ -3,9 +3,6 @@ Imports 物业收费系统_单机版_
 ' 帐户查询 frmQuery_ZhangHu、帐户统计 frmTJzhanghu、项目收费收据 frmItemChargePrint、预交款收据 frmYuJiaoKuanPrint、
 ' 操作员结帐 frmJieZhang、结帐单补打 frmJieZhangPrint、结帐单转存 frmZhangMuZhuanChun（小区 AC，业主 AC0x，操作员 AC1-AC3）。
 Public Class AccountTests
-    Private Shared Function Sql(ByVal s As String) As DataTable
-        Return New ADO_Dot_Net(ApCls.ConnectString).DataTableTo(s)
-    End Function
 
     Private Shared Sub Run(ByVal ParamArray s As String())
         For Each q In s
@@ -33,22 +30,7 @@ Public Class AccountTests
     End Function
 
     ' 运行 Action 后在新的打印文件里读出报表的文本
-    Private Shared Function Printed(ByVal Report As String, ByVal Action As Action) As String
-        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
-        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
-        Action()
-        Return IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_" & Report & ".txt").Except(before).Single())
-    End Function
 
-    ' Action 打开预览，在预览窗口里按打印
-    Private Shared Function Previewed(ByVal Report As String, ByVal Action As Action) As String
-        Return Printed(Report, Sub()
-                                   Action()
-                                   Dim v = MDIMainForm.MdiChildren.OfType(Of frmPrintView)().Single()
-                                   Fire(v, "cmdPrint_Click")
-                                   v.Close()
-                               End Sub)
-    End Function
 
     <Fact>
     Public Sub QueryListsBalancesTotalsTheSelectionAndShowsTheHistory()

@@ -2,9 +2,6 @@ Imports 物业收费系统_单机版_
 
 ' 收银：项目收费 frmZongHe、帐户预存 frmZhangHuYuChun、项目退费 frmWithDrawl（小区 C1，业主 911xx）。
 Public Class CashierTests
-    Private Shared Function Sql(ByVal s As String) As DataTable
-        Return New ADO_Dot_Net(ApCls.ConnectString).DataTableTo(s)
-    End Function
 
     ' 一个业主和他未缴的费用行 (费用编码, 金额)
     Private Shared Sub Owner(ByVal ID As String, ByVal ParamArray Fees As String())
@@ -29,12 +26,6 @@ Public Class CashierTests
         Return f
     End Function
 
-    Private Shared Function Printed(ByVal Report As String, ByVal Action As Action) As String
-        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
-        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
-        Action()
-        Return IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_" & Report & ".txt").Except(before).Single())
-    End Function
 
     <Fact>
     Public Sub CashPaysTheUnpaidLinesAndTheChangeGoesIntoTheAccount()

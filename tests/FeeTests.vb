@@ -3,9 +3,6 @@ Imports 物业收费系统_单机版_
 ' 计量类费用代收 frmJiLiangFee、其他费用 frmOtherFee、费用公摊 frmFeeGongTan(_MianJI/_ShuLiang/_Other)（小区 FT，业主 9301-9303）。
 ' 各测试用 2030 年自己的月份：公摊 01-04，计量 06，其他 07。
 Public Class FeeTests
-    Private Shared Function Sql(ByVal s As String) As DataTable
-        Return New ADO_Dot_Net(ApCls.ConnectString).DataTableTo(s)
-    End Function
 
     ' 该业主该项目 2030 年某月各行的字段（多个字段以 | 相连，多行以 , 相连）
     Private Shared Function Fee(ByVal Owner As String, ByVal Code As String, ByVal Month As String, Optional ByVal Field As String = "Fee") As String

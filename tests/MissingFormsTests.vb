@@ -106,14 +106,11 @@ Public Class MissingFormsTests
         f.cboXiaoQu.DataToItem("MF", Nothing, True)
         Assert.Equal({"69.50", "50.00"}, {f.grd.CellText(1, f.grd.ToCol("帐户余额")), f.grd.CellText(2, f.grd.ToCol("帐户余额"))})
         Assert.Equal("总户数：2(户)   帐户余额合计：119.50(元)", f.grd.FootNote)
-        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
-        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
-        Fire(f, "cmdPrint_Click")
-        Dim printed As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_cptAccount_Collect.txt").Except(before).Single())
+        Dim report As String = Printed("cptAccount_Collect", Sub() Fire(f, "cmdPrint_Click"))
         For Each s In {"测试区 业主帐户余额汇总报表", "总户数：2(户)", "张三", "李四"}
-            Assert.Contains(s, printed)
+            Assert.Contains(s, report)
         Next
-        Assert.DoesNotContain("王五", printed)
+        Assert.DoesNotContain("王五", report)
         f.Close()
         For Each t In {"Owner_Account Where ID Like 'MF%'", "XiaoQu_YeZhuInfo Where ID Like 'MF%'", "XiaoQu_InfoTable Where Code='MF'"}
             AdoNet.CommandTo("Delete From " & t)

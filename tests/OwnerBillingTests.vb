@@ -2,9 +2,6 @@ Imports 物业收费系统_单机版_
 
 ' 业主：信息录入 frmYeZuInfo_InPut、信息查询 frmYeZuInfo_Search、业主信息汇总 frmYeZhuInfo；物业管理费 frmWuYeFei（小区 OB，业主 OBxx）。
 Public Class OwnerBillingTests
-    Private Shared Function Sql(ByVal s As String) As DataTable
-        Return New ADO_Dot_Net(ApCls.ConnectString).DataTableTo(s)
-    End Function
 
     ' 小区 OB 的幢、单元、楼层、户型、物业类型与状态、物业管理费项目及费率，和业主 OB01（80 平米）、OB02（60 平米）
     Private Shared Sub Estate()
@@ -92,12 +89,9 @@ Public Class OwnerBillingTests
         FCL.Show(f, False)
         Fire(f, "cmdRefresh_Click")
         Assert.Equal(3, f.grd.Rows)
-        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
-        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
-        Fire(f, "cmdPrint_Click")
-        Dim printed As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_cptYeZhu_Collect.txt").Except(before).Single())
+        Dim report As String = Printed("cptYeZhu_Collect", Sub() Fire(f, "cmdPrint_Click"))
         For Each s In {"业主小区 业主信息档案汇总报表", "王一", "王二", "一幢", "三层", "甲型", "301", "80"}
-            Assert.Contains(s, printed)
+            Assert.Contains(s, report)
         Next
         f.Close()
     End Sub

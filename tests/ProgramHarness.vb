@@ -63,6 +63,29 @@ Module ProgramHarness
         End Try
     End Sub
 
+    ' A query on the program's database
+    Function Sql(ByVal s As String) As DataTable
+        Return New ADO_Dot_Net(ApCls.ConnectString).DataTableTo(s)
+    End Function
+
+    ' The text that Action printed of the report named Report
+    Function Printed(ByVal Report As String, ByVal Action As Action) As String
+        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
+        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
+        Action()
+        Return IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_" & Report & ".txt").Except(before).Single())
+    End Function
+
+    ' Action opens the one preview window; its 打印 button prints the report
+    Function Previewed(ByVal Report As String, ByVal Action As Action) As String
+        Return Printed(Report, Sub()
+                                   Action()
+                                   Dim v = MDIMainForm.MdiChildren.OfType(Of App_Class_Library.frmPrintView)().Single()
+                                   Fire(v, "cmdPrint_Click")
+                                   v.Close()
+                               End Sub)
+    End Function
+
     ' Calls a screen's own event handler, as a click on its control does
     Sub Fire(ByVal Target As Object, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
         Target.GetType().GetMethod(Handler, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic) _

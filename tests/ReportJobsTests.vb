@@ -37,21 +37,6 @@ Public Class ReportJobsTests
         Assert.Equal(Done, Tip.Tip)
     End Sub
 
-    Private Shared Function Printed(ByVal Report As String, ByVal Print As Action) As String
-        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
-        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
-        Print()
-        Return IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_" & Report & ".txt").Except(before).Single())
-    End Function
-
-    ' Prints the report that a screen's preview window shows, as its 打印 button does.
-    Private Shared Function Previewed(ByVal Report As String, ByVal Preview As Action) As String
-        Return Printed(Report, Sub()
-                                   Preview()
-                                   Dim v As Form = Application.OpenForms.OfType(Of App_Class_Library.frmPrintView)().Last()
-                                   Fire(v, "cmdPrint_Click") : v.Close()
-                               End Sub)
-    End Function
 
     <Fact>
     Public Sub FeeDetailListsUnpaidFeesAndPrintsThem()

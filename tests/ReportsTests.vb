@@ -10,14 +10,9 @@ Public Class ReportsTests
         Dim rpt As New 物业收费系统_单机版_.cptYuFuKuanBill
         CType(rpt.Section3.ReportObjects("text1"), TextObject).Text = "阳光 帐户预存收据"
         CType(rpt.Section3.ReportObjects("Text14"), TextObject).Text = "阳光物业公司"
-        Dim folder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Printed")
-        Dim before As String() = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
-
-        Call New App_Class_Library.frmPrintView(rpt, dt).Print()
-
-        Dim printed As String = IO.File.ReadAllText(IO.Directory.GetFiles(folder, "*_cptYuFuKuanBill.txt").Except(before).Single())
+        Dim report As String = Printed("cptYuFuKuanBill", Sub() Call New App_Class_Library.frmPrintView(rpt, dt).Print())
         For Each s In {"阳光 帐户预存收据", "阳光物业公司", "1-2-301", "YC000123", "500"}
-            Assert.Contains(s, printed)
+            Assert.Contains(s, report)
         Next
     End Sub
 End Class
