@@ -29,9 +29,6 @@ Public Class AccountTests
                .Select(Function(i) String.Join("|", Cols.Select(Function(c) g.CellText(i, g.ToCol(c))))).ToArray()
     End Function
 
-    ' 运行 Action 后在新的打印文件里读出报表的文本
-
-
     <Fact>
     Public Sub QueryListsBalancesTotalsTheSelectionAndShowsTheHistory()
         Estate()

@@ -26,7 +26,6 @@ Public Class CashierTests
         Return f
     End Function
 
-
     <Fact>
     Public Sub CashPaysTheUnpaidLinesAndTheChangeGoesIntoTheAccount()
         Owner("91101", "C1", "120.00", "C2", "35.50")

@@ -37,7 +37,6 @@ Public Class ReportJobsTests
         Assert.Equal(Done, Tip.Tip)
     End Sub
 
-
     <Fact>
     Public Sub FeeDetailListsUnpaidFeesAndPrintsThem()
         Data()
