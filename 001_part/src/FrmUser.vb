@@ -70,7 +70,7 @@ Friend Class FrmUser
     End Sub
 
     Private Sub cmdLookPassWord_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLookPassWord.Click
-        If TxtPassword.PasswordChar = "" Then
+        If TxtPassword.PasswordChar = vbNullChar Then
             TxtPassword.PasswordChar = "*"
         Else
             TxtPassword.PasswordChar = vbNullChar
@@ -108,9 +108,9 @@ Friend Class FrmUser
                     ActiveX_Property.Focusing(txtUser)
                     Exit Sub
                 End If
-                AdoPro.ExecuteTrans("Insert Into Operator (UID,UNM,PWD,Other,Dept,Pope) Values ('" & Replace(txtUser.Text, "'", "''") & _
+                AdoPro.ExecuteTrans("Insert Into Operator (UID,UNM,PWD,Other,Dept,Pope) Values ('" & Replace(userid, "'", "''") & _
                             "','" & Replace(txtName.Text, "'", "''") & "','" & Replace(en.Encrypt(TxtPassword.Text), "'", "''") & "','" & Replace(txtbeizhu.Text, "'", "''") & "','00'," & cboPope.ItemData & ")")
-                cboUser.InsertItem(txtName.Text, txtUser.Text)
+                cboUser.InsertItem(txtName.Text, userid)
                 cboUser.SelectedIndex = cboUser.ItemCounts - 1
             Else
                 AdoPro.ExecuteTrans("Update Operator Set UNM='" & Replace(txtName.Text, "'", "''") & "',PWD='" & Replace(en.Encrypt(TxtPassword.Text), "'", "''") & _
