@@ -142,7 +142,11 @@ Module MainSub
             ' Under Mono, Application.ExitThread at the login (cancel, third failure) disposes the main
             ' window inside its Load, where Windows only ends the message loop: the program just ends.
         Catch ex As Exception
-            Err.Disposal(ex, False, "")
+            If Err Is Nothing Then
+                MsgBox(ex.ToString())
+            Else
+                Err.Disposal(ex, False, "")
+            End If
         End Try
     End Sub
 End Module
