@@ -92,7 +92,7 @@ Public Class frmFeeGongTan_Other
                 Me.cboMonth.Text = Format(Now, "MM")
             End If
             sWhere = "xiaoqucode='" & SqlText(Me.cboXiaoQu.ItemData(-1)) & "'"
-            sWhere_FeeSumTable = ""
+            sWhere_FeeSumTable = "xiaoqucode='" & SqlText(Me.cboXiaoQu.ItemData(-1)) & "'"
             sWhere = AdoNet.WhereLink(sWhere, "zuanghao", Me.cboZhuang.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             sWhere = AdoNet.WhereLink(sWhere, "danyuanhao", Me.cboDanYuan.ItemData(-1), ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
             sWhere_FeeSumTable = AdoNet.WhereLink(sWhere_FeeSumTable, "[year]", Me.cboYear.Text, ZalvaNor.ADO_Dot_Net.QueryTypeEnum.Exactness)
