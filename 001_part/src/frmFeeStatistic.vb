@@ -89,10 +89,10 @@ Public Class frmFeeStatistic
 
             '查询条件
             '-----------------------------------------------------------------------------------
-            If Me.cboYear.SelectedIndex >= 0 Then
+            If Me.cboYear.SelectedIndex >= 0 OrElse Me.cboYear.Text <> "" Then
                 fields += ",[year]"
             End If
-            If Me.cboMonth.SelectedIndex >= 0 Then
+            If Me.cboMonth.SelectedIndex >= 0 OrElse Me.cboMonth.Text <> "" Then
                 fields += ",[month]"
             End If
             If Me.cboZhuang.SelectedIndex >= 0 Then
