@@ -71,7 +71,7 @@ Public Class frmFloorSet
             isAdd = True
             ZalvaNor.ActiveX_Property.Texts("", txtCode, txtCaption)
             ZalvaNor.ActiveX_Property.Enableds(True, txtCode, txtCaption, cmdOK, cmdCancel, _
-             False, grd, cboZhuang, cmdDelete, cmdEdit, _
+             False, grd, cboZhuang, cboXiaoQu, cmdDelete, cmdEdit, _
              cmdAdd, cmdReturn)
             ZalvaNor.ActiveX_Property.Focusing(txtCode, 0)
         Catch ex As Exception
@@ -83,7 +83,7 @@ Public Class frmFloorSet
         isAdd = False
         ' Only the name can change; the code is part of the key that the update matches on.
         ZalvaNor.ActiveX_Property.Enableds(True, txtCaption, cmdOK, cmdCancel, _
-        False, grd, cmdDelete, cboZhuang, _
+        False, grd, cmdDelete, cboZhuang, cboXiaoQu, _
         cmdEdit, cmdAdd, cmdReturn)
         ZalvaNor.ActiveX_Property.Focusing(txtCaption, 0)
     End Sub
@@ -92,6 +92,7 @@ Public Class frmFloorSet
         ZalvaNor.ActiveX_Property.Enableds(False, txtCode, txtCaption, cmdOK, cmdCancel, _
              True, grd, cboZhuang, cmdDelete, cmdEdit, _
              cmdAdd, cmdReturn)
+        cboXiaoQu.Enabled = UserInfo.PPD >= 3
         ' The Enableds call above turns Edit and Delete on unconditionally, so rerunning these
         ' handlers restores the text boxes from the selected row and turns them off again if the
         ' grid is empty.
@@ -126,6 +127,7 @@ Public Class frmFloorSet
             ZalvaNor.ActiveX_Property.Enableds(False, txtCode, txtCaption, cmdOK, cmdCancel, _
              True, grd, cboZhuang, cmdDelete, cmdEdit, _
              cmdAdd, cmdReturn)
+            cboXiaoQu.Enabled = UserInfo.PPD >= 3
             ZalvaNor.ActiveX_Property.Focusing(cmdAdd, 0)
         Catch ex As Exception
             Tip.Tip(1, 5) = ex.Message
