@@ -273,8 +273,8 @@ Public Class frmJiLiangJianZhang
                 Focusing(txtReading)
             End If
         Else
-            ' Keys other than Enter re-enable OK. Only the Enter path checks the value.
-            If cmdOK.Enabled = False Then cmdOK.Enabled = True
+            ' Keys other than Enter disable OK. Only the Enter path checks the value and enables it.
+            If cmdOK.Enabled = True Then cmdOK.Enabled = False
         End If
     End Sub
 
