@@ -104,6 +104,7 @@ Public Class frmOtherFee
         ' This owner table for the whole complex feeds the grid filters and the file and room
         ' lookups.
         adXiaoQu.DataTableTo("select ID,code,name,* from xiaoqu_yezhuinfo where xiaoqucode='" & Replace(cboXiaoQu.ItemData, "'", "''") & "' order by ID")
+        cmdRefresh_Click(cmdRefresh, New EventArgs)
     End Sub
 
     Private Sub cboZhuang_SelectedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboZhuang.SelectedChanged
@@ -206,8 +207,8 @@ Public Class frmOtherFee
         Try
             Dim sWhere As String
             Dim sSQL As String
-            ' This fails only when nothing is selected and the text is also empty.
-            If cboFeeItem.SelectedIndex < 0 AndAlso cboFeeItem.Text = "" Then
+            ' This fails when nothing is selected or the text is empty.
+            If cboFeeItem.SelectedIndex < 0 OrElse Trim(cboFeeItem.Text) = "" Then
                 Tip.Tip(1, 5) = "没有设置费用项目！"
                 MsgBox(Tip.Tip & vbNewLine & vbNewLine _
                        & "你一定要设置【费用项目】栏！", 48)
@@ -252,6 +253,7 @@ Public Class frmOtherFee
                     Case MsgBoxResult.No
                         adExcute.ExecuteTrans("Delete From feesumtable where " & sWhere)
                     Case MsgBoxResult.Cancel
+                        adExcute.RollbackTrans()
                         Exit Sub
                 End Select
             End If
