@@ -96,6 +96,7 @@ Public Class frmReceiptFind
     End Sub
 
     Private Sub grd_DoubleClick(ByVal Sender As System.Object, ByVal E As System.EventArgs) Handles grd.DoubleClick
+        If grd.Rows <= 1 Then Exit Sub
         mOK = True
         Me.Close()
     End Sub
