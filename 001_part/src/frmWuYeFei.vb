@@ -49,6 +49,7 @@ Public Class frmWuYeFei
     Private Sub frmWuYeFei_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         adoWuYe.Closed()
         adoXiaoQu.Closed()
+        adoFeeRate.Closed()
         FCL.UnLoad(Me)
     End Sub
 #End Region
@@ -229,6 +230,8 @@ NextRow:
             Err.Disposal(ex, True, "")
         Finally
             Me.Enabled = True
+            If AdoOwnerState IsNot Nothing Then AdoOwnerState.Closed()
+            wAdo.Closed()
         End Try
     End Sub
 #End Region
