@@ -19,8 +19,9 @@ Public Class frmYeZhuInfo
                 cboXiaoQu.Enabled = False
                 Variable.Tip.Tip(1, 5) = "由于您的权限不足，系统已经锁定小区栏！"
             End If
-        Catch
-
+        Catch ex As Exception
+            Variable.Tip.Tip(1, 5) = "加载小区数据时发生错误！"
+            Variable.Err.Disposal(ex, True, "")
         End Try
     End Sub
 
@@ -30,6 +31,7 @@ Public Class frmYeZhuInfo
         cboZhuang.DataSource("caption", "code", " ", "", True) = Variable.AdoNet.DataTableTo("select * from Property_ZhuangDongInfo where xiaoqucode='" & Replace(CStr(cboXiaoQu.ItemData(-1)), "'", "''") & "' order by code")
         cboDanYuan.Clear()
         grd.Rows = 1
+        cmdRefresh.Enabled = True
     End Sub
 
     Private Sub cmdReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReturn.Click
@@ -43,6 +45,7 @@ Public Class frmYeZhuInfo
     Private Sub cmdRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
         Dim Where As String
         Try
+            cmdRefresh.Enabled = True
             ' These three conditions tie the building, unit and layout tables to the selected
             ' community. WhereLink then appends the owner table's own community condition.
             Where = Where & " Property_ZhuangDongInfo.xiaoqucode='" & Replace(CStr(cboXiaoQu.ItemData(-1)), "'", "''") & "'"
@@ -103,7 +106,6 @@ Public Class frmYeZhuInfo
              & "        XiaoQu_YeZhuInfo.DanYuanHao, XiaoQu_YeZhuInfo.Floor"
             adYZ.DataTableTo(s)
             grd.DataSource(False, True, False, False) = adYZ.DataTable
-            System.Windows.Forms.Clipboard.SetDataObject(adYZ.CommandString)
         Catch ex As Exception
             Variable.Tip.Tip(1, 5) = "刷新数据时发生错误！"
             Variable.Err.Disposal(ex, True, "")
@@ -152,6 +154,8 @@ Public Class frmYeZhuInfo
             Dim frm As New App_Class_Library.frmPrintView(cpt, adYZ.DataTable)
             ' Prints directly without showing the preview window.
             frm.Print()
+            frm.Dispose()
+            cpt.Dispose()
         Catch ex As Exception
             Variable.Tip.Tip(0, 0) = ex.Message
         End Try

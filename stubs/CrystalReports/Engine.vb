@@ -38,6 +38,7 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class ReportDocument
+        Inherits System.ComponentModel.Component
         Public ReadOnly Property PrintOptions As New PrintOptions
         Private ReadOnly mSections As New List(Of Section)
         Private ReadOnly mFields As String()
