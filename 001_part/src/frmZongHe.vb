@@ -551,6 +551,9 @@ Public Class frmZongHe
         isFinishedTrans = False
         Dim accountSeedNewID As String      '资金帐户预存流水号
         Dim accountSeedOldID As String      '资金帐户扣款流水号
+        Dim oldBalance As String = txtAccountBalance.Text
+        Dim oldChange As String = txtGiveChange.Text
+        Dim oldCaption As String = lblCaption.Text
 
         Try
             If cboJiaoFeiFangShi.SelectedIndex < 0 Then
@@ -642,7 +645,7 @@ Public Class frmZongHe
             ' matching owner, fee code, estate, year and month.
             For i As Integer = 1 To grdFee.Rows - 1
                 trs.ExecuteTrans("UPDATE FeeSumTable Set IsCharged='1',ReceiptNo='" & SqlStr(txtReceipt.Text) & "',[No]=" & i & _
-                                 " Where OwnerCode='" & SqlStr(txtID.Text) & "'" & _
+                                 " Where OwnerCode='" & Val(txtID.Text) & "'" & _
                                  "   And Code='" & SqlStr(grdFee.CellText(i, grdFee.ToCol("费用编码"))) & "'" & _
                                  "   And XiaoQuCode='" & SqlStr(cboXiaoQu.ItemData(-1)) & "'" & _
                                  "   And Year='" & SqlStr(grdFee.CellText(i, grdFee.ToCol("年度"))) & "'" & _
@@ -669,6 +672,9 @@ Public Class frmZongHe
             If Not isFinishedTrans Then snAccount.ResetSeed(accountSeedOldID)
         Catch ex As Exception
             trs.RollbackTrans()
+            txtAccountBalance.Text = oldBalance
+            txtGiveChange.Text = oldChange
+            lblCaption.Text = oldCaption
             ' On any failure both reserved account IDs are returned, since the rollback removed
             ' any row that used them.
             snAccount.ResetSeed(accountSeedNewID)
@@ -739,6 +745,9 @@ Public Class frmZongHe
                                  ",'" & SqlStr(Fun.UCaseMoney(txtGiveChange.Text)) & "','" & Fun.DayTime(Now, ZalvaNor.Functions.DayTimeEnum.LongFormat) & _
                                  "','" & SqlStr(grd.CellText(-1, grd.ToCol("姓名"))) & "','" & SqlStr(userInfo.UID) & "','收取" + SqlStr(txtReceipt.Text) + _
                                  "票据费用时收费前台转入的预存现金','" & SqlStr(cboJiaoFeiFangShi.Text) & "','1','0')")
+                receiptno_yufukuan = snAccount.Seed
+            Else
+                snAccount.ResetSeed()
             End If
             ' The change is shown as moved into the balance, and the change field is zeroed. With
             ' a balance of 50 and change 30, the balance reads 80.
@@ -747,7 +756,6 @@ Public Class frmZongHe
             Enableds(False, chkTurnTo)
             Focusing(cmdOK)
             tip.Tip(0, 5) = "转入资金帐户成功！"
-            receiptno_yufukuan = snAccount.Seed
 
 
             Return True
