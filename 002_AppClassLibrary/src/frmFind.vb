@@ -116,13 +116,13 @@ Public Class frmFind
         lstItem.Items.Clear()
 
         '清除缓冲
-        ReDim mvarItem(1)
+        ReDim mvarItem(-1)
 
         '清空标题字段
-        ReDim mvarFields(1)
+        ReDim mvarFields(-1)
 
         '添加字段类型
-        ReDim mvarFieldsType(1)
+        ReDim mvarFieldsType(-1)
 
     End Sub
 
