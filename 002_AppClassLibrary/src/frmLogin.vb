@@ -128,8 +128,8 @@ Public Class frmLogin
         Me.Width = 388
         Me.Height = 243
 
-        lblProduceName.Text = App.Product
-        lblCompany.Text = ":: " & App.Company & " :: " & App.Address & "  " & App.Tel
+        If mvarProduceName <> "" Then lblProduceName.Text = mvarProduceName Else lblProduceName.Text = App.Product
+        If mvarCompany <> "" Then lblCompany.Text = mvarCompany Else lblCompany.Text = ":: " & App.Company & " :: " & App.Address & "  " & App.Tel
         If Len(Trim(lblCompany.Text)) <= 0 Then
             tmrScroll.Enabled = False
         Else
