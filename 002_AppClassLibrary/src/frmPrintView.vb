@@ -86,7 +86,7 @@ Partial Public Class frmPrintView
             nowSec = Now.Second
             ' Waits until the clock second is two past the start, or ends sooner once the
             ' minute or hour moves on.
-            Do While Now.Hour <= nowHour And Now.Minute <= nowMiner And Now.Second < nowSec + 2
+            Do While Now.Hour = nowHour And Now.Minute = nowMiner And Now.Second < nowSec + 2
             Loop
         End If
     End Sub
