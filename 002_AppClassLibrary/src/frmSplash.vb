@@ -49,13 +49,15 @@ Partial Public Class frmSplash
     Private Sub frmSplash_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' Create graphics object for drawing.
         Try
-            Dim myGraphics As Graphics = Me.CreateGraphics()
+            Using myGraphics As Graphics = Me.CreateGraphics(), _
+                  capBrush As New SolidBrush(lblCaption.ForeColor), verBrush As New SolidBrush(lblVer.ForeColor)
 
-            ' Draw string to screen.
-            myGraphics.DrawString(ApCls.Product, lblCaption.Font, _
-                New Pen(lblCaption.ForeColor).Brush, lblCaption.Left, lblCaption.Top)
-            myGraphics.DrawString("版本：" & ApCls.Version, lblVer.Font, _
-                New Pen(lblVer.ForeColor).Brush, lblVer.Left, lblVer.Top)
+                ' Draw string to screen.
+                myGraphics.DrawString(ApCls.Product, lblCaption.Font, _
+                    capBrush, lblCaption.Left, lblCaption.Top)
+                myGraphics.DrawString("版本：" & ApCls.Version, lblVer.Font, _
+                    verBrush, lblVer.Left, lblVer.Top)
+            End Using
         Catch
         End Try
     End Sub
