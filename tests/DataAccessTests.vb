@@ -83,7 +83,7 @@ Public Class DataAccessTests
         Ado.CommandTo("Insert Into SeedTable ([Primary],Slave) Values ('x','1')")
         Assert.ThrowsAny(Of Exception)(Sub() Ado.CommandTo("Insert Into NoSuchTable Values (1)"))
         Assert.False(Ado.CommitTrans())
-        Assert.True(Ado.RollbackTrans())
+        Assert.False(Ado.Transing)
         Assert.Equal(0, Rows("Select * From SeedTable"))
     End Sub
 
@@ -109,6 +109,16 @@ Public Class DataAccessTests
         Ado.Remove()
         Ado.AcceptChanges(True)
         Assert.Equal(0, Rows(Sql))
+    End Sub
+
+    ' 编辑一行时，空值列仍写回空值，而不是空串或0
+    <Fact>
+    Public Sub EditingARowKeepsItsNullColumnsNull()
+        Ado.CommandTo("Insert Into Operator (UID,UNM) Values ('N1','无')")
+        Ado.DataRowTo("select * from Operator where UID='N1'")
+        Ado.EditRow().Item("UNM") = "有"
+        Ado.AcceptChanges(True)
+        Assert.Equal(1, Rows("select * from Operator where UID='N1' and UNM='有' and PWD is null and Pope is null"))
     End Sub
 
     <Fact>

@@ -110,6 +110,7 @@ Partial Public Class ADO_Dot_Net
     '开始事务处理=======================================
     If trsCnn.State = 0 Then trsCnn.Open()
     trs = trsCnn.BeginTransaction
+    cmm.Connection = trsCnn
     cmm.Transaction = trs '2005.4.2添加，改进，如果其中有命令执行的话
     trsCmm.Transaction = trs 'trsCmm，通过其自动计算事务状态的ExecuteTrans
     blnTransRunning = True
@@ -124,11 +125,13 @@ Debug:
     '此函数表示事务处理成功，与BeginTrans配合完成事务操作
     '如果以前发生了错误，则不执行确认，而是直接就回滚，即全不要
     On Error GoTo Debug
-    If blnHappenErr Then Exit Function
+    If blnHappenErr Then RollbackTrans() : Exit Function
     '如果事务没有开始就不运行了
     If blnTransRunning = False Then Exit Function
     trs.Commit()
     blnTransRunning = False
+    trsCnn.Close()
+    cmm.Connection = cnn
     CommitTrans = True
     Exit Function
 Debug:
@@ -144,6 +147,8 @@ Debug:
     If blnTransRunning = False Then Exit Function
     trs.Rollback()
     blnTransRunning = False
+    trsCnn.Close()
+    cmm.Connection = cnn
     RollbackTrans = True
     Exit Function
 Debug:
@@ -153,14 +158,20 @@ Debug:
 
   Public Function ExecuteTrans(ByVal cmmText As String) As Boolean
     '无论是否开始事务处理（是否用Begin开始事务），直接用此函数执行语句，自己会判断
-    If blnTransRunning = False Then
-      '此时没有开始事务处理，直接执行即可，转换成Execute的过程
-      CommandTo(cmmText)
-    Else
-      '此时已经开始了，用事务处理连接来完成，所以要保证事务处理连接处于事务处理中
-      trsCmm.CommandText = cmmText
-      trsCmm.ExecuteNonQuery()
-    End If
+    Try
+      If blnTransRunning = False Then
+        '此时没有开始事务处理，直接执行即可，转换成Execute的过程
+        CommandTo(cmmText)
+      Else
+        '此时已经开始了，用事务处理连接来完成，所以要保证事务处理连接处于事务处理中
+        trsCmm.CommandText = cmmText
+        trsCmm.ExecuteNonQuery()
+      End If
+      Return True
+    Catch
+      blnHappenErr = True
+      Throw
+    End Try
   End Function 'ExecuteTrans
 
   Public ReadOnly Property Transing() As Boolean
@@ -230,7 +241,7 @@ Debug:
     Set(ByVal Value As DataTable)
       dt = Value
       mDataView = dt.DefaultView
-      If dr Is Nothing = False Then dr.Delete() : dr = Nothing
+      If dr Is Nothing = False Then dr = Nothing
     End Set
   End Property
 
@@ -363,7 +374,7 @@ Error_Debug:
       Select Case LCase(dt.Columns(iCol).DataType.Name)
         Case "byte", "decimal", "double", "int16", "int32", "int64", "sbyte", "single", "uint16", "uint32", "uint64"
           '数字不用加'符号
-          ValueString = ValueString & "," & dt.Columns(iCol).ColumnName & "=" & Val(dr(iCol) & "")
+          ValueString = ValueString & "," & dt.Columns(iCol).ColumnName & "=" & If(dr(iCol) Is DBNull.Value, "NULL", CStr(Val(dr(iCol) & "")))
           If ArryWhere(iCol) Is DBNull.Value = False Then
             WhereString = WhereString & " And " & dt.Columns(iCol).ColumnName & "=" & Val(ArryWhere(iCol) & "")
           End If
@@ -372,12 +383,12 @@ Error_Debug:
           If ArryWhere(iCol) Is DBNull.Value = False Then
             WhereString = WhereString & " And " & dt.Columns(iCol).ColumnName & "=" & IIf(CBool(ArryWhere(iCol)), 1, 0)
           End If
-          ValueString = ValueString & "," & dt.Columns(iCol).ColumnName & "=" & IIf(CBool(dr(iCol)), 1, 0)
+          ValueString = ValueString & "," & dt.Columns(iCol).ColumnName & "=" & If(dr(iCol) Is DBNull.Value, "NULL", IIf(CBool(dr(iCol)), 1, 0))
         Case Else
           If ArryWhere(iCol) Is DBNull.Value = False Then
             WhereString = WhereString & " And " & dt.Columns(iCol).ColumnName & "='" & Replace(ArryWhere(iCol) & "", "'", "''") & "'"
           End If
-          ValueString = ValueString & "," & dt.Columns(iCol).ColumnName & "='" & Replace(dr(iCol) & "", "'", "''") & "'"
+          ValueString = ValueString & "," & dt.Columns(iCol).ColumnName & "=" & If(dr(iCol) Is DBNull.Value, "NULL", "'" & Replace(dr(iCol) & "", "'", "''") & "'")
       End Select
     Next iCol
     CommandString = CommandString & " Set " & Mid(ValueString, 2) & " Where " & Mid(WhereString, 6)
@@ -457,7 +468,7 @@ Error_Debug:
       End If
     Catch err As Exception
       Throw New Exception("系统重新建立数据表时发生错误！" & vbCrLf & vbCrLf & "错误描述：" & err.Message & _
-                          vbCrLf & vbCrLf & "错误命令：" & IIf(SelectString = "", da.SelectCommand.CommandText, SelectString))
+                          vbCrLf & vbCrLf & "错误命令：" & If(SelectString = "", da.SelectCommand.CommandText, SelectString))
     End Try
   End Function
 
@@ -542,6 +553,7 @@ Error_Debug:
       isFilter = False  '马上设置为False
       Return dt
     Catch err As Exception
+      isFilter = False
       MsgBox("执行过滤处理时发生错误！" & vbCrLf & vbCrLf & err.Message, 48)
     End Try
   End Function
@@ -671,7 +683,7 @@ Error_Debug:
         x = mInstr(UCase(SortString), UCase(SortNewStr))
         If x > 0 Then
           '已经加入到排序的字段
-          x1 = mInstr(Mid(SortString, 1, x - 1), ",")
+          x1 = InStrRev(Mid(SortString, 1, x - 1), ",")
           If x1 > 0 Then
             '在中间，则前部分不替换，后边的替换
             Dim xx As Integer = mInstr(x + Len(SortNewStr), SortString, ",")
@@ -692,7 +704,7 @@ Error_Debug:
           End If
         Else
           '没有加入到排序
-          SortStringNew = OrderString & "," & SortNewStr
+          SortStringNew = SortString & "," & SortNewStr
         End If
         SortString = SortStringNew
 
@@ -709,6 +721,8 @@ Error_Debug:
                        InStr(InputString, "><")
     If x <= 0 Then
       x = InStr(InputString, "=")
+      If x <= 0 Then x = InStr(InputString, ">")
+      If x <= 0 Then x = InStr(InputString, "<")
       If x <= 0 Then Return ""
     End If
     Return Trim(Mid(InputString, 1, x - 1))
@@ -896,6 +910,7 @@ Debug:
       isFilter = False  '马上设置为False
       Return dt
     Catch err As Exception
+      isFilter = False
       MsgBox("执行排序程序时发生错误！" & vbNewLine & err.Message, 48)
     End Try
   End Function
@@ -971,16 +986,16 @@ Debug:
   Sub Remove()
     '使用表所有模式的公有数组来传递数据，增删改之后的自动匹配
     ArryWhere = dr.ItemArray
-    dt.Rows.Remove(dr)
+    dr.Delete()
     ModifyType = ModifyTypeEnum.Remove
   End Sub
   Sub Remove(ByVal dr_ As DataRow)
     If dr_ Is Nothing Then
       ArryWhere = dr.ItemArray
-      dt.Rows.Remove(dr)
+      dr.Delete()
     Else
       ArryWhere = dr_.ItemArray
-      dt.Rows.Remove(dr_)
+      dr_.Delete()
     End If
     ModifyType = ModifyTypeEnum.Remove
   End Sub
@@ -989,7 +1004,7 @@ Debug:
       ModifyType = ModifyTypeEnum.None
     Else
       ArryWhere = dt.Rows(Index).ItemArray
-      dt.Rows.RemoveAt(Index)
+      dt.Rows(Index).Delete()
       ModifyType = ModifyTypeEnum.Remove
     End If
   End Sub
