@@ -65,26 +65,27 @@ Public Class Error_Dispose
             PrintLine(iFreeFile, "")
             PrintLine(iFreeFile, "---------- 错误日志 —> " + Format(Now, "yyyy-MM-dd HH:mm:ss") + " --------")
             PrintLine(iFreeFile, "错误信息＝" + EXP.Message)
-            PrintLine(iFreeFile, "错误过程＝" + EXP.TargetSite.Name)
-            PrintLine(iFreeFile, "错误模块＝" + EXP.TargetSite.DeclaringType.Name)
+            PrintLine(iFreeFile, "错误过程＝" + If(EXP.TargetSite Is Nothing, "", EXP.TargetSite.Name))
+            PrintLine(iFreeFile, "错误模块＝" + If(EXP.TargetSite Is Nothing, "", EXP.TargetSite.DeclaringType.Name))
             PrintLine(iFreeFile, "工程名称＝" + EXP.Source)
             PrintLine(iFreeFile, "跟踪信息＝" + EXP.StackTrace)
             If OtherInfo <> "" Then PrintLine(iFreeFile, "其他信息＝" + OtherInfo)
 
             strMsg = "操作发生『" + EXP.Message + "』错误" & vbCrLf & vbCrLf & _
             "错误模块『" & EXP.Source & "』" & vbCrLf & _
-            "错误过程『" & EXP.TargetSite.Name & "』" & vbCrLf & vbCrLf & _
+            "错误过程『" & If(EXP.TargetSite Is Nothing, "", EXP.TargetSite.Name) & "』" & vbCrLf & vbCrLf & _
             "跟踪信息『" & EXP.StackTrace & "』" & vbCrLf & vbCrLf & _
             "技术支持： 示例软件公司" & vbCrLf & vbCrLf & _
             "错误信息已经写入错误日志报告中！"
 
             strSQL = "不可预期的错误！"
+            ' Set before the message box opens, so reports raised while it is shown are dropped.
+            blnHangUp = True
             MsgBox(strMsg, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, strSQL)
 
-            ' Set only after the message box closes, so the quiet second starts when the user
+            ' Started only after the message box closes, so the quiet second starts when the user
             ' dismisses it.
             tmr.Enabled = True
-            blnHangUp = True
 
             Exit Sub
 
