@@ -23,6 +23,13 @@ Public Class FunctionsTests
         Assert.Equal("120.00", Fun.Money(120))
     End Sub
 
+    ' 小数舍入进位到整数部分：99.996 按 0.00 为 100.00（交费率）
+    <Fact>
+    Public Sub FormatCarriesARoundedFractionIntoTheWholeNumber()
+        Assert.Equal("100.00", Fun.Format(99.996, "0.00"))
+        Assert.Equal("3.14", Fun.Format(3.14159, "0.00"))
+    End Sub
+
     <Fact>
     Public Sub UCaseMoneyWritesChineseCapitals()
         Assert.Equal("壹佰伍拾伍元伍角", Fun.UCaseMoney("155.50"))

@@ -2,17 +2,18 @@ Imports System.Data.OleDb
 
 Public Class Functions
 #Region "私有成员"
-    Private Declare Function SetSystemTime Lib "kernel32" (ByVal lpSystemTime As SYSTEMTIME) As Long
+    Private Declare Function SetSystemTime Lib "kernel32" (ByRef lpSystemTime As SYSTEMTIME) As Long
+    Private Declare Function SetLocalTime Lib "kernel32" (ByRef lpSystemTime As SYSTEMTIME) As Long
         '必须用WIN32 API确定UNICODE系统时间
     Private Structure SYSTEMTIME
-        Friend wYear As Int32
-        Friend wMonth As Int32
-        Friend wDayOfWeek As Int32
-        Friend wDay As Int32
-        Friend wHour As Int32
-        Friend wMinute As Int32
-        Friend wSecond As Int32
-        Friend wMilliseconds As Int32
+        Friend wYear As Int16
+        Friend wMonth As Int16
+        Friend wDayOfWeek As Int16
+        Friend wDay As Int16
+        Friend wHour As Int16
+        Friend wMinute As Int16
+        Friend wSecond As Int16
+        Friend wMilliseconds As Int16
     End Structure
     Private mTimer As SYSTEMTIME
 #End Region
@@ -119,6 +120,7 @@ Public Class Functions
         ' Any error falls through the empty Catch, so the function returns 0.
         Try
             Dim strValue As String = CStr(Value)
+            If InStr(1, strValue, "E") > 0 Then strValue = Value.ToString("0." & New String("#"c, 340))
             Dim ilocPoint1 As Single = InStr(1, strValue, ".")
             Dim sstrValue As String = Right(strValue, Len(strValue) - ilocPoint1)
             Dim dblValue As Double
@@ -191,7 +193,8 @@ Public Class Functions
             If Len(strFormatPoint) > 0 Then  '补整数大于沟通=留大于交换，小于后面加格式串
                 ' Rounds the fraction on its own and Mid then drops the leading "0.". With 3.14159
                 ' and "0.00", Round(0.14159, 2) gives 0.14, leaving "14" and the output "3.14".
-                strValuePost = CStr(Round(Val("." & strValuePost), Len(strFormatPoint)))
+                strValuePost = Round(Val("." & strValuePost), Len(strFormatPoint)).ToString("0." & New String("#"c, Len(strFormatPoint)))
+                If Left(strValuePost, 1) <> "0" Then strValuePre = CarryOne(strValuePre)
                 strValuePost = Mid(strValuePost, 3)
                 If Len(strValuePost) < Len(strFormatPoint) Then
                     ' Short fractions are filled from the format's own decimal characters: "0.00"
@@ -203,6 +206,20 @@ Public Class Functions
         Catch ex As Exception
             Return Trim(CStr(Value))
         End Try
+    End Function
+
+    Private Function CarryOne(ByVal Digits As String) As String
+        Dim i As Integer = Len(Digits)
+        Do While i > 0 AndAlso Mid(Digits, i, 1) = "9"
+            Mid(Digits, i, 1) = "0"
+            i -= 1
+        Loop
+        If i > 0 AndAlso IsNumeric(Mid(Digits, i, 1)) Then
+            Mid(Digits, i, 1) = CStr(CInt(Mid(Digits, i, 1)) + 1)
+        Else
+            Digits = Left(Digits, i) & "1" & Mid(Digits, i + 1)
+        End If
+        Return Digits
     End Function
 
     '财务金额有效数值处理
@@ -282,7 +299,7 @@ Public Class Functions
                     Str2 = Converts(Str2)
                     ' Positions 1 to 9 from the units end map to 元 拾 佰 仟 万 拾 佰 仟 亿. At 元, 万 and 亿
                     ' a zero still writes the unit.
-                    Select Case i
+                    Select Case If(i > 9, (i - 2) Mod 8 + 2, i)
                         Case 1
                             If Str2 = "零" Then
                                 Str2 = "元"
@@ -366,7 +383,7 @@ Public Class Functions
                     Str2 = Right(Trim(Value), i + (j - iPoint + 1))
                     Str2 = Left(Str2, 1)
                     Str2 = Converts(Str2)
-                    Select Case i
+                    Select Case If(i > 9, (i - 2) Mod 8 + 2, i)
                         Case 1
                             If Str2 = "零" Then
                                 Str2 = "元"
@@ -514,21 +531,23 @@ Public Class Functions
         Try    '从服务器取时间
             Dim sql As String = "Select Getdate() as strDateTime"
             Dim ServerConnectString As New OleDbConnection(ConnectString)
-            Dim MyCommand As New OleDb.OleDbCommand(sql)
+            Dim MyCommand As New OleDb.OleDbCommand(sql, ServerConnectString)
+            ServerConnectString.Open()
             Dim RstData As OleDbDataReader = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
+            RstData.Read()
             '转换输出格式
-            Dim dblDateTime As DateTime = DateTime.Parse(RstData.Item("strDateTime").value & "")
+            Dim dblDateTime As DateTime = DateTime.Parse(RstData.Item("strDateTime") & "")
             ' Going through the "yyyy-MM-dd HH:mm:ss" text drops the server's milliseconds.
-            Dim dblDateTimeToString As Date = CDate(Strings.Format(RstData.Item("strDateTime").Value() & "", "yyyy-MM-dd HH:mm:ss"))
+            Dim dblDateTimeToString As Date = CDate(Strings.Format(RstData.Item("strDateTime") & "", "yyyy-MM-dd HH:mm:ss"))
             mTimer.wYear = CInt(Format(dblDateTimeToString, "yyyy"))
             mTimer.wMonth = CInt(Format(dblDateTimeToString, "MM"))
             mTimer.wDay = CInt(Format(dblDateTimeToString, "dd"))
             mTimer.wHour = CInt(Format(dblDateTimeToString, "HH"))
-            mTimer.wMinute = CInt(Format(dblDateTimeToString, "mm"))
+            mTimer.wMinute = dblDateTimeToString.Minute
             mTimer.wSecond = CInt(Format(dblDateTimeToString, "ss"))
             ' Also writes the server time into this machine's clock, which needs the system-time
             ' privilege.
-            SetSystemTime(mTimer)
+            SetLocalTime(mTimer)
             Return dblDateTimeToString
         Catch ex As Exception
             ' On any failure the local clock is returned instead, cut to whole seconds.

@@ -168,6 +168,10 @@ Namespace Global.System.Data.OleDb
         Return Sqlite(Name)
       End Get
     End Property
+
+    Public Function Read() As Boolean
+      Return Sqlite.Read()
+    End Function
   End Class
 
   Public Class OleDbDataAdapter
