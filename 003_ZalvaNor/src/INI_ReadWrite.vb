@@ -4,6 +4,7 @@ Public Class INI_ReadWrite
     Private mKeyWords() As String
 
     Private mLastSection As String
+    Private mLastKeyFile As String
     Private mSection As String = ""
     Private mSections() As String
 
@@ -65,6 +66,12 @@ Public Class INI_ReadWrite
     '=====================================================
     Public Property CurrentKeyValue() As String
         Set(ByVal Value As String)
+            ' Only the section name "Encrypt", in any letter case, is refused, and nothing is
+            ' written or cached for it.
+            If String.Equals(mSection, "Encrypt", StringComparison.OrdinalIgnoreCase) Then
+                MsgBox("加密、解密相关字段已经被系统锁定，不允许设置！", 48)
+                Exit Property
+            End If
             mKeyValue = Value
             Try
                 ' The cache holds the plain text; only the copy written to the file is encoded.
@@ -81,14 +88,10 @@ Public Class INI_ReadWrite
                 m_Section = mSection
                 m_KeyWord = mKeyWord
 
-                ' Only the exact, case-sensitive section name "Encrypt" is refused, and nothing is
-                ' written for it.
-                If mSection = "Encrypt" Then
-                    MsgBox("加密、解密相关字段已经被系统锁定，不允许设置！", 48)
-                    Exit Property
-                End If
-
                 WritePrivateProfileString(m_Section, m_KeyWord, Value, m_FileName)
+                ' Written keys and sections are read again on the next listing.
+                mLastKeyFile = Nothing
+                mLastFile = Nothing
 
             Catch ex As Exception
                 Throw New Exception("设置主键值[" & mKeyWord & "=" & mKeyValue & "]时发生错误！" & _
@@ -142,7 +145,7 @@ Public Class INI_ReadWrite
     Public Property KeyWord() As String
         Set(ByVal Value As String)
             ' This setter performs the read. When the section, key or file is missing it exits
-            ' early, and mKeyValue keeps whatever the previous read or write left there.
+            ' early with mKeyValue cleared.
             mKeyWord = Value
             Dim lngLen As Long
             Try
@@ -153,6 +156,7 @@ Public Class INI_ReadWrite
                 ' 1024 个字符可能已足够, 但增加之存放结尾的 CHR(0)
                 Dim KeyNameValue As String = (New String(ControlChars.NullChar, 1024))
 
+                mKeyValue = ""
                 If Trim(mSection) = "" Or Trim(mKeyWord) = "" Or Dir(mFileName) = "" Then Exit Property
 
 
@@ -230,12 +234,10 @@ Public Class INI_ReadWrite
         Else
             m_Section = Section
         End If
-        ' The key list is cached by section name only, so changing FileName or writing new keys
-        ' does not refresh it. VB compares Nothing as equal to "", so an empty current section on
-        ' the first call reads nothing.
+        ' The key list is cached by section and file name, and a write makes it read again.
         Try
             ' 只有节变后，才重新读取, 降低系统负荷
-            If mSection <> mLastSection Then
+            If mSection <> mLastSection OrElse mLastKeyFile Is Nothing OrElse mLastKeyFile <> mFileName Then
                 ' 节名保存在返回的字符串数组中
                 Erase mKeyWords
                 ' =========================================================
@@ -304,6 +306,7 @@ Public Class INI_ReadWrite
                 ' =========================================================
                 '更新记忆节
                 mLastSection = mSection
+                mLastKeyFile = mFileName
             End If
 
         Catch ex As Exception
@@ -341,11 +344,10 @@ Public Class INI_ReadWrite
         Else
             m_FileName = FileName
         End If
-        ' Section names are cached by file name and reread only when that file exists. For a
-        ' missing file, the list from the last file read is returned.
+        ' Section names are cached by file name; a missing file or a write makes them read again.
         Try
             '只有文件变化后，才重新读取, 降低系统负荷
-            If mLastFile <> m_FileName AndAlso Dir(m_FileName) <> "" Then
+            If mLastFile Is Nothing OrElse mLastFile <> m_FileName OrElse Dir(m_FileName) = "" Then
                 ' 节名保存在返回的字符串数组中
                 Erase mSections
                 ' GetPrivateProfileSectionNames 使用 C 语法实现一维数组
@@ -446,8 +448,7 @@ Public Class INI_ReadWrite
             End Try
         End Get
         Set(ByVal Value As Boolean)
-            ' Failures are ignored, so the caller is not told when the marker could not be
-            ' written.
+            ' A marker that could not be written is reported to the caller as an exception.
             Try
                 Dim xorCipher As New Xor_Encrypt()
 
@@ -456,16 +457,20 @@ Public Class INI_ReadWrite
                 ' Only the marker changes here; values already in the file are not re-encoded, so
                 ' switching modes changes how those values are read back. The marker is written
                 ' straight through the API, outside the reserved-section check in KeyValue.
+                Dim lngLen As Int32
                 If Value Then
                     ' set the flag of Encrypt which is under the Encrypt section
-                    WritePrivateProfileString("Encrypt", "State", xorCipher.Encrypt("1234567890"), m_FileName)
+                    lngLen = WritePrivateProfileString("Encrypt", "State", xorCipher.Encrypt("1234567890"), m_FileName)
                 Else
                     ' set the flag of Encrypt which is under the Encrypt section
-                    WritePrivateProfileString("Encrypt", "State", xorCipher.Encrypt("Aldenia"), m_FileName)
+                    lngLen = WritePrivateProfileString("Encrypt", "State", xorCipher.Encrypt("Aldenia"), m_FileName)
                 End If
+                mLastKeyFile = Nothing
+                mLastFile = Nothing
+                If lngLen = 0 Then Throw New Exception("写入加密标志失败！")
 
-            Catch
-
+            Catch ex As Exception
+                Throw New Exception("设置加密标志时发生错误！" & "描述：" & ex.Message)
             End Try
         End Set
     End Property
