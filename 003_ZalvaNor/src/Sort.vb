@@ -16,7 +16,7 @@ Public Class Sort
         On Error GoTo EndSort
 
         If IsArray(SortArray) = False Then Exit Function  '不是数组退出
-        If (Hi <= Low) Then Exit Function
+        If (Hi <= Low) Then Return True
 
         lngLeft = Low
         lngRight = Hi
