@@ -158,7 +158,7 @@ Public Class Xor_Encrypt
         NewCharacter = ""
         OldCharacter = ""
 
-        For I = 1 To Len(Character) - 1
+        For I = 1 To Len(Character)
             OldCharacter = Mid(Character, I, 1)
             AscValue = Asc(OldCharacter)
             If AscValue >= 30 And AscValue <= 255 Then ''有效字符表为30-255,如果是无效字符则跳过去
