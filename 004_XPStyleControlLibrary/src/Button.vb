@@ -156,7 +156,8 @@ Description("控件中包含的文本")> _
         Dim r2 As System.Drawing.Rectangle
 
         Try
-            With Me.CreateGraphics
+            Using gr As Graphics = Me.CreateGraphics
+            With gr
                 ' The background fill is skipped for sizes of 3 pixels or less, but the borders
                 ' are still drawn.
                 If Me.Width > 3 AndAlso Me.Height > 3 Then
@@ -166,10 +167,13 @@ Description("控件中包含的文本")> _
                         ' Vertical gradient, white at the top to beige at the bottom.
                         br = New Drawing.Drawing2D.LinearGradientBrush(r2, ColorTranslator.FromWin32(RGB(255, 255, 255)), ColorTranslator.FromWin32(RGB(232, 232, 221)), Drawing.Drawing2D.LinearGradientMode.Vertical)
                         .FillRectangle(br, New Drawing.Rectangle(1, 1, Width - 2, Height - 2))
+                        br.Dispose()
                     Else
                         Border1 = New Pen(ColorTranslator.FromWin32(RGB(231, 231, 219)))
                         Dim ForeBrush As Brush = Border1.Brush
                         .FillRectangle(ForeBrush, New Drawing.Rectangle(1, 1, Width - 2, Height - 2))
+                        ForeBrush.Dispose()
+                        Border1.Dispose()
                     End If
                 End If
 
@@ -183,36 +187,42 @@ Description("控件中包含的文本")> _
 
                 ' draw the borders in XP style
                 ' first draw top borders
-                .DrawLine(New Pen(BorderColor_Normal), 2, 0, Me.Width - 3, 0)
+                DrawPenLine(gr, BorderColor_Normal, 2, 0, Me.Width - 3, 0)
                 ' The inner highlight lines are drawn only when enabled.
-                If Enabled Then .DrawLine(New Pen(ColorTranslator.FromWin32(RGB(236, 233, 216))), 3, 1, Me.Width - 4, 1)
+                If Enabled Then DrawPenLine(gr, ColorTranslator.FromWin32(RGB(236, 233, 216)), 3, 1, Me.Width - 4, 1)
                 ' Short diagonals at each corner cut 2–3 pixels to give the rounded look.
-                .DrawLine(New Pen(BorderColor_Normal), Me.Width - 3, 0, Me.Width, 3)
+                DrawPenLine(gr, BorderColor_Normal, Me.Width - 3, 0, Me.Width, 3)
                 ' draw right borders in XP style
-                .DrawLine(New Pen(BorderColor_Normal), Me.Width - 1, 3, Me.Width - 1, Me.Height - 4)
+                DrawPenLine(gr, BorderColor_Normal, Me.Width - 1, 3, Me.Width - 1, Me.Height - 4)
                 If Enabled Then
-                    .DrawLine(New Pen(ColorTranslator.FromWin32(RGB(219, 219, 204))), Me.Width - 2, 3, Me.Width - 2, Me.Height - 3)
-                    .DrawLine(New Pen(ColorTranslator.FromWin32(RGB(232, 232, 219))), Me.Width - 3, 4, Me.Width - 3, Me.Height - 3)
+                    DrawPenLine(gr, ColorTranslator.FromWin32(RGB(219, 219, 204)), Me.Width - 2, 3, Me.Width - 2, Me.Height - 3)
+                    DrawPenLine(gr, ColorTranslator.FromWin32(RGB(232, 232, 219)), Me.Width - 3, 4, Me.Width - 3, Me.Height - 3)
                 End If
-                .DrawLine(New Pen(BorderColor_Normal), Width - 3, Height - 1, Width - 1, Height - 3)
+                DrawPenLine(gr, BorderColor_Normal, Width - 3, Height - 1, Width - 1, Height - 3)
                 ' draw bottom borders in XP style
-                .DrawLine(New Pen(BorderColor_Normal), 3, Height - 1, Width - 4, Height - 1)
+                DrawPenLine(gr, BorderColor_Normal, 3, Height - 1, Width - 4, Height - 1)
                 If Enabled Then
-                    .DrawLine(New Pen(ColorTranslator.FromWin32(RGB(207, 207, 188))), 2, Height - 2, Width - 3, Height - 2)
-                    .DrawLine(New Pen(ColorTranslator.FromWin32(RGB(223, 223, 209))), 3, Height - 3, Width - 3, Height - 3)
+                    DrawPenLine(gr, ColorTranslator.FromWin32(RGB(207, 207, 188)), 2, Height - 2, Width - 3, Height - 2)
+                    DrawPenLine(gr, ColorTranslator.FromWin32(RGB(223, 223, 209)), 3, Height - 3, Width - 3, Height - 3)
                 End If
                 ' draw left borders in XP style
-                .DrawLine(New Pen(BorderColor_Normal), 0, Height - 3, 3, Height)
-                .DrawLine(New Pen(BorderColor_Normal), 0, 3, 0, Height - 3)
-                .DrawLine(New Pen(BorderColor_Normal), 0, 2, 2, 0)
+                DrawPenLine(gr, BorderColor_Normal, 0, Height - 3, 3, Height)
+                DrawPenLine(gr, BorderColor_Normal, 0, 3, 0, Height - 3)
+                DrawPenLine(gr, BorderColor_Normal, 0, 2, 2, 0)
 
             End With
+            End Using
         Catch
         Finally
         End Try
     End Sub
+    Private Shared Sub DrawPenLine(ByVal g As Graphics, ByVal LineColor As Color, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        Using LinePen As New Pen(LineColor)
+            g.DrawLine(LinePen, x1, y1, x2, y2)
+        End Using
+    End Sub
     Private Sub PaintFont()
-        Dim gh As System.Drawing.Graphics
+        Dim gh As System.Drawing.Graphics = Nothing
         Dim HotKey As String = ""
         Dim HotKeyWidth As Short = 0
         Dim HotKeyPosition As Short = 0
@@ -236,7 +246,7 @@ Description("控件中包含的文本")> _
                             GoTo next_i
                     End Select
                     j = InStr(CInt(i), mvarCaption, "&")
-                    If j > 0 Then
+                    If j = i Then
                         HotKeyPosition = j
                         HotKey = CStr(c)
                     End If
@@ -279,11 +289,12 @@ next_i:
             End With
         Catch
         End Try
+        If gh IsNot Nothing Then gh.Dispose()
     End Sub
     Private Sub DrawText(ByVal TextLeft As Integer, ByVal HotKeyPosition As Integer, ByVal HotKey As String, ByVal HotKeyWidth As Short)
-        Dim gh As Graphics
-        Dim TextBrush As Brush
-        Dim CharForeColor As Pen
+        Dim gh As Graphics = Nothing
+        Dim TextBrush As Brush = Nothing
+        Dim CharForeColor As Pen = Nothing
         Dim tempX As Single
         Dim tempY As Single
 
@@ -320,6 +331,9 @@ next_i:
             End If
         Catch
         End Try
+        If TextBrush IsNot Nothing Then TextBrush.Dispose()
+        If CharForeColor IsNot Nothing Then CharForeColor.Dispose()
+        If gh IsNot Nothing Then gh.Dispose()
     End Sub
 
     ''' <summary>
@@ -349,6 +363,7 @@ next_i:
                 r2 = New Drawing.Rectangle(Width - 3, 3, 2, Height - 4 - 1)
                 br = New Drawing.Drawing2D.LinearGradientBrush(r2, ColorTranslator.FromWin32(RGB(253, 216, 137)), ColorTranslator.FromWin32(RGB(248, 178, 48)), Drawing.Drawing2D.LinearGradientMode.Vertical)
                 .FillRectangle(br, New Drawing.Rectangle(Width - 3, 3, 2, Height - 4 - 1))
+                .Dispose()
             End With
         Catch
         End Try
@@ -380,6 +395,7 @@ next_i:
                 r2 = New Drawing.Rectangle(Width - 3, 3, 2, Height - 4 - 1)
                 br = New Drawing.Drawing2D.LinearGradientBrush(r2, ColorTranslator.FromWin32(RGB(188, 212, 246)), ColorTranslator.FromWin32(RGB(137, 173, 228)), Drawing.Drawing2D.LinearGradientMode.Vertical)
                 .FillRectangle(br, New Drawing.Rectangle(Width - 3, 3, 2, Height - 4 - 1))
+                .Dispose()
             End With
         Catch
         End Try
@@ -410,6 +426,7 @@ next_i:
                 br = New Drawing.Drawing2D.LinearGradientBrush(r2, ColorTranslator.FromWin32(RGB(228, 228, 214)), ColorTranslator.FromWin32(RGB(223, 223, 209)), Drawing.Drawing2D.LinearGradientMode.Vertical)
                 .FillRectangle(br, New Drawing.Rectangle(Width - 3, 2, 2, Height - 4 - 1))
 
+                .Dispose()
             End With
         Catch
         End Try
@@ -505,6 +522,14 @@ next_i:
         PaintFont()
     End Sub
 
+    ''' <summary>
+    ''' A key released after focus moved on, or after the click opened a dialog, never reaches
+    ''' KeyUp here, so the next press must not be taken for a repeat.
+    ''' </summary>
+    Private Sub Button_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
+        isKeyUp = True
+    End Sub
+
     Private Sub Button_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         Try
             PaintBorder()
@@ -563,7 +588,7 @@ next_i:
                             tmrRaiseClick.Enabled = True
                         End If
                 End Select
-                isKeyUp = True
+                If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Space Then isKeyUp = False
                 e.Handled = True
             End If
         End If
