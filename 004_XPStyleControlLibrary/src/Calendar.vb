@@ -18,8 +18,8 @@ Imports System.ComponentModel
     End Sub
 
     Protected Overrides Sub OnParentBackColorChanged(ByVal e As System.EventArgs)
-        ' This copies the form's color, not the direct parent's.
-        Me.BackColor = Me.ParentForm.BackColor
+        ' This copies the direct parent's color.
+        Me.BackColor = Me.Parent.BackColor
     End Sub
 
     Public Property BackColorSel() As Color
@@ -83,6 +83,8 @@ Imports System.ComponentModel
     End Sub
 
     Private Sub lstYear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstYear.Click
+        ' A year outside 1900 to 2050 opens the list with nothing selected, so Enter has no year to take.
+        If lstYear.SelectedIndex < 0 Then Exit Sub
         lblYear.Text = lstYear.Items.Item(lstYear.SelectedIndex)
         lblYear.Refresh()
         lstYear.Visible = False
@@ -104,7 +106,12 @@ Imports System.ComponentModel
 
     Private Sub lstYear_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstYear.VisibleChanged
         If lstYear.Visible Then
-            lstYear.SelectedIndex = Val(lblYear.Text) - 1900
+            Dim YearIndex As Integer = CInt(Val(lblYear.Text)) - 1900
+            If YearIndex >= 0 AndAlso YearIndex < lstYear.Items.Count Then
+                lstYear.SelectedIndex = YearIndex
+            Else
+                lstYear.SelectedIndex = -1
+            End If
             lstYear.Focus()
         End If
     End Sub
@@ -285,9 +292,9 @@ Imports System.ComponentModel
 
         Try
 
-            ' Any parse or range error drops into the empty Catch below, and the grid keeps its
+            ' Any range error drops into the empty Catch below, and the grid keeps its
             ' previous contents.
-            Today = CDate(lblYear.Text & "-" & lblMonth.Text & "-1")
+            Today = New Date(CInt(Val(lblYear.Text)), CInt(Val(lblMonth.Text)), 1)
 
             ' Column J equals the DayOfWeek value, so column 0 is Sunday, under the "星期日" header.
             Select Case Today.DayOfWeek
