@@ -109,9 +109,9 @@ Imports System.ComponentModel
                 ' The field is updated before DoEvents runs, so any message handled during
                 ' DoEvents already sees the new value.
                 mvarChecked = Value
-                System.Windows.Forms.Application.DoEvents()
 
                 RaiseEvent CheckChanged(Me, New EventArgs)
+                System.Windows.Forms.Application.DoEvents()
             End If
         End Set
     End Property
@@ -132,11 +132,11 @@ Imports System.ComponentModel
 
             If mvarChecked <> Value Then
                 mvarChecked = Value
-                System.Windows.Forms.Application.DoEvents()
 
                 If RaiseCheckChanged = True Then
                     RaiseEvent CheckChanged(Me, New EventArgs)
                 End If
+                System.Windows.Forms.Application.DoEvents()
             End If
         End Set
     End Property
@@ -199,18 +199,23 @@ Imports System.ComponentModel
             lblCaption.Height - 5)
         Windows.Forms.ControlPaint.DrawFocusRectangle( _
             CaptionGraphics, rect, Color.Black, Me.BackColor)
+        CaptionGraphics.Dispose()
     End Sub
 
     Protected Overrides Sub OnLostFocus(ByVal e As System.EventArgs)
         ' Erases the focus mark by drawing over it in the back color, then repaints the label.
         With lblCaption.CreateGraphics
-            .DrawRectangle( _
-               New Pen(Me.BackColor), _
-               New Rectangle(0, 0, _
-               lblCaption.Width - 3, _
-               lblCaption.Height - 4))
+            Using ErasePen As New Pen(Me.BackColor)
+                .DrawRectangle( _
+                   ErasePen, _
+                   New Rectangle(0, 0, _
+                   lblCaption.Width - 3, _
+                   lblCaption.Height - 4))
+            End Using
+            .Dispose()
         End With
         lblCaption.Refresh()
+        MyBase.OnLostFocus(e)
     End Sub
 
     ''' <summary>
@@ -223,9 +228,11 @@ Imports System.ComponentModel
             Dim MyRect As New Rectangle(1, 1, .Width - 2, .Height - 2)
             Dim MyBrush As New Drawing2D.LinearGradientBrush(MyRect, System.Drawing.ColorTranslator.FromWin32(RGB(226, 226, 221)), System.Drawing.ColorTranslator.FromWin32(RGB(242, 242, 237)), System.Drawing.Drawing2D.LinearGradientMode.ForwardDiagonal)
             MyGraphics.FillRectangle(MyBrush, MyRect)
+            MyBrush.Dispose()
 
             Dim MyPen As New Pen(System.Drawing.ColorTranslator.FromWin32(RGB(28, 81, 128)))
             MyGraphics.DrawRectangle(MyPen, 0, 0, .Width - 1, .Height - 1)
+            MyPen.Dispose()
 
             MyPen = New Pen(System.Drawing.ColorTranslator.FromWin32(RGB(33, 161, 33)))
 
@@ -238,6 +245,8 @@ Imports System.ComponentModel
             MyPoints(5) = New Point(3, 7)
 
             MyGraphics.FillPolygon(MyPen.Brush, MyPoints)
+            MyPen.Dispose()
+            MyGraphics.Dispose()
         End With
     End Sub
 
@@ -283,6 +292,7 @@ Imports System.ComponentModel
             MyPoints(5) = New Point(3, 7)
 
             MyGraphics.FillPolygon(MyPen.Brush, MyPoints)
+            MyGraphics.Dispose()
         End With
     End Sub
 
@@ -310,6 +320,7 @@ Imports System.ComponentModel
             MyPoints(5) = New Point(3, 7)
 
             MyGraphics.FillPolygon(MyPen.Brush, MyPoints)
+            MyGraphics.Dispose()
 
         End With
     End Sub
@@ -326,6 +337,7 @@ Imports System.ComponentModel
 
             Dim MyPen As New Pen(System.Drawing.ColorTranslator.FromWin32(RGB(28, 81, 128)))
             MyGraphics.DrawRectangle(MyPen, 0, 0, .Width - 1, .Height - 1)
+            MyGraphics.Dispose()
 
         End With
     End Sub
@@ -342,6 +354,7 @@ Imports System.ComponentModel
 
             Dim MyPen As New Pen(System.Drawing.ColorTranslator.FromWin32(RGB(28, 81, 128)))
             MyGraphics.DrawRectangle(MyPen, 0, 0, .Width - 1, .Height - 1)
+            MyGraphics.Dispose()
 
         End With
     End Sub
@@ -371,6 +384,7 @@ Imports System.ComponentModel
             MyRect = New Rectangle(1, 3, 2, .Height - 6)
             MyBrush = New Drawing2D.LinearGradientBrush(MyRect, System.Drawing.ColorTranslator.FromWin32(RGB(255, 233, 186)), System.Drawing.ColorTranslator.FromWin32(RGB(251, 204, 107)), System.Drawing.Drawing2D.LinearGradientMode.Vertical)
             MyGraphics.FillRectangle(MyBrush, MyRect)
+            MyGraphics.Dispose()
 
         End With
     End Sub
@@ -410,7 +424,7 @@ Imports System.ComponentModel
     ''' The back color follows the containing form, not the immediate parent.
     ''' </summary>
     Protected Overrides Sub OnParentBackColorChanged(ByVal e As System.EventArgs)
-        Me.BackColor = Me.ParentForm.BackColor
+        If Me.ParentForm IsNot Nothing Then Me.BackColor = Me.ParentForm.BackColor
     End Sub
     <Description("回车自动发送Tab键")> Public Property EnterSendTab() As Boolean
         Get
