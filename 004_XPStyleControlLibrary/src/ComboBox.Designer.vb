@@ -12,6 +12,7 @@ Partial Class ComboBox
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'La procédure suivante est requise par le Concepteur de composants
