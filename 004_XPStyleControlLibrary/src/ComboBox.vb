@@ -104,9 +104,10 @@ Public Class ComboBox
         End Get
         Set(ByVal Value As DropStyle)
             Try
-                Me.mvarDropDownStyle = Value
                 '将PopUpList的内容保存到SimpleList中来！
-                If mvarDropDownStyle <> DropStyle.Simple And CType(Value, DropStyle) = DropStyle.Simple Then
+                If Me.PopUpList Is Nothing Then
+                    ' Before Load, as when the designer sets the style, there is no PopUpList and no item to move.
+                ElseIf mvarDropDownStyle <> DropStyle.Simple And CType(Value, DropStyle) = DropStyle.Simple Then
                     Me.lstList.Items.Clear()
                     Dim obj As Object
                     For Each obj In Me.PopUpList.Items
@@ -119,6 +120,7 @@ Public Class ComboBox
                         If Not obj Is Nothing Then Me.PopUpList.Items.Add(obj)
                     Next
                 End If
+                Me.mvarDropDownStyle = Value
 
                 If CType(Value, DropStyle) = DropStyle.DropList Then
                     ' In DropList the text box is hidden. PositonText draws the caption directly
@@ -464,6 +466,8 @@ Public Class ComboBox
                     lst = Me.PopUpList
                 End If
                 lst.Items.Clear()
+                mItem = Nothing
+                mArray = Nothing
                 Me.txtEdit.Text = ""
                 '检查参数的有效性！
                 If DataTable Is Nothing OrElse DataTable.Rows.Count <= 0 Then
@@ -654,6 +658,8 @@ Public Property EnterNullSendTab() As Boolean
         ' item. With items present and nothing selected, the range check below fails and the
         ' message box is shown.
         If Me.ItemCounts > 0 Then
+            If mArray Is Nothing OrElse UBound(mArray) <> Me.ItemCounts - 1 Then _
+                ReDim Preserve mArray(Me.ItemCounts - 1)
             If Index < 0 Then Index = Me.SelectedIndex
             If Index >= 0 AndAlso Index <= UBound(mArray) Then
                 Try
