@@ -72,16 +72,21 @@ Public Class DatePicker
 
             'backGround
             Dim RectPen As New Pen(Me.BackColor)
-            Ctl.FillRectangle(RectPen.Brush, 1, 1, (Me.Width - 2), (Me.Height - 2))
+            Using BackBrush As New SolidBrush(Me.BackColor)
+                Ctl.FillRectangle(BackBrush, 1, 1, (Me.Width - 2), (Me.Height - 2))
+            End Using
 
-            RectPen = New Pen(BorderColor_Normal)
-            ' The border height follows txtRuller, which matches the control height that Resize
-            ' keeps.
-            Ctl.DrawRectangle(RectPen, 0, 0, (Me.Width - 1), (Me.txtRuller.Height - 1))
+            Using BorderPen As New Pen(BorderColor_Normal)
+                ' The border height follows txtRuller, which matches the control height that Resize
+                ' keeps.
+                Ctl.DrawRectangle(BorderPen, 0, 0, (Me.Width - 1), (Me.txtRuller.Height - 1))
+            End Using
 
-            Ctl.DrawRectangle(New Pen(Me.BackColor), 1, 1, (Me.Width - 3), (Me.txtRuller.Height - 3)) '内部
+            Ctl.DrawRectangle(RectPen, 1, 1, (Me.Width - 3), (Me.txtRuller.Height - 3)) '内部
 
-            Ctl.DrawRectangle(New Pen(Me.BackColor), Me.Width - 19, 2, 1, (Me.txtRuller.Height - 4)) '内部
+            Ctl.DrawRectangle(RectPen, Me.Width - 19, 2, 1, (Me.txtRuller.Height - 4)) '内部
+            RectPen.Dispose()
+            Ctl.Dispose()
 
         Catch
         End Try
@@ -99,7 +104,10 @@ Public Class DatePicker
             Dim Ctl As Graphics = Me.CreateGraphics()
 
             '背景色
-            Ctl.FillRectangle(New Pen(Me.BackColor).Brush, Rect)
+            Using BackBrush As New SolidBrush(Me.BackColor)
+                Ctl.FillRectangle(BackBrush, Rect)
+            End Using
+            Ctl.Dispose()
             Rect = New Rectangle(Me.Width - 17, 2, 15, (Me.txtRuller.Height - 4))
             ' The state must match one of these strings exactly. Any other value clears the button
             ' area and draws nothing on it.
@@ -127,8 +135,9 @@ Public Class DatePicker
             Dim ctl As Graphics = Me.CreateGraphics
             Dim brush As Drawing2D.LinearGradientBrush
             'outline
-            ctl.DrawLine(New Pen( _
-ColorTranslator.FromWin32(RGB(&HBB, &HC2, &HDC))), _
+            Dim OutlinePen As New Pen( _
+ColorTranslator.FromWin32(RGB(&HBB, &HC2, &HDC)))
+            ctl.DrawLine(OutlinePen, _
 rect.X, _
 rect.Y, _
 rect.X + rect.Width - 1, _
@@ -143,6 +152,7 @@ ColorTranslator.FromWin32(RGB(&H77, &H86, &HD9)), _
 Drawing2D.LinearGradientMode.Horizontal)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Rec = New Rectangle(rect.X, rect.Y + 1, 1, rect.Height - 2)
             brush = New Drawing2D.LinearGradientBrush( _
@@ -152,6 +162,7 @@ ColorTranslator.FromWin32(RGB(&H73, &H81, &HD9)), _
 Drawing2D.LinearGradientMode.Vertical)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Rec = New Rectangle(rect.X + 1, rect.Y + 1, rect.Width - 2, rect.Height - 2)
             brush = New Drawing2D.LinearGradientBrush( _
@@ -161,12 +172,14 @@ ColorTranslator.FromWin32(RGB(&HD2, &HDE, &HEB)), _
 Drawing2D.LinearGradientMode.ForwardDiagonal)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Dim HighLitePen As New Pen( _
 ColorTranslator.FromWin32(RGB(&HD9, &HE3, &HF6)))
 
             ctl.DrawLine(HighLitePen, rect.X, rect.Y + rect.Height - 1, rect.X + rect.Width - 1, rect.Y + rect.Height - 1)
 
+            HighLitePen.Dispose()
             HighLitePen = New Pen(ColorTranslator.FromWin32(RGB(&HBC, &HCC, &HF3)))
             ctl.DrawLine(HighLitePen, rect.X + 1, rect.Y + rect.Height - 1, rect.X + rect.Width - 2, rect.Y + rect.Height - 1)
             ctl.DrawLine(HighLitePen, rect.X + rect.Width - 1, rect.Y + 1, rect.X + rect.Width - 1, rect.Y + rect.Height - 2)
@@ -186,7 +199,13 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
             p(3) = New Point(rect.X + center.X, rect.Y + center.Y + 1)
             p(4) = New Point(rect.X + center.X + 3, rect.Y + center.Y - 3)
             p(5) = New Point(rect.X + center.X + 5, rect.Y + center.Y - 1)
-            ctl.FillPolygon(ArrowPen.Brush, p)
+            Using ArrowBrush As Brush = ArrowPen.Brush
+                ctl.FillPolygon(ArrowBrush, p)
+            End Using
+            ArrowPen.Dispose()
+            HighLitePen.Dispose()
+            OutlinePen.Dispose()
+            ctl.Dispose()
         Catch
         End Try
     End Sub
@@ -203,7 +222,8 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
             Dim ctl As Graphics = Me.CreateGraphics
             Dim brush As Drawing2D.LinearGradientBrush
             'outline
-            ctl.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(&HCF, &HDB, &HEC))), _
+            Dim OutlinePen As New Pen(ColorTranslator.FromWin32(RGB(&HCF, &HDB, &HEC)))
+            ctl.DrawLine(OutlinePen, _
 rect.X, _
 rect.Y, _
 rect.X + rect.Width - 1, _
@@ -218,6 +238,7 @@ ColorTranslator.FromWin32(RGB(&H8A, &HA6, &HE3)), _
 Drawing2D.LinearGradientMode.Horizontal)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Rec = New Rectangle(rect.X, rect.Y + 1, 1, rect.Height - 2)
             brush = New Drawing2D.LinearGradientBrush( _
@@ -227,6 +248,7 @@ ColorTranslator.FromWin32(RGB(&H87, &HA0, &HDE)), _
 Drawing2D.LinearGradientMode.Vertical)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Rec = New Rectangle(rect.X + 1, rect.Y + 1, rect.Width - 2, rect.Height - 2)
             brush = New Drawing2D.LinearGradientBrush(Rec, _
@@ -235,12 +257,14 @@ ColorTranslator.FromWin32(RGB(&HB9, &HDA, &HFB)), _
 Drawing2D.LinearGradientMode.ForwardDiagonal)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Dim HighLitePen As New Pen( _
 ColorTranslator.FromWin32(RGB(&HC3, &HCD, &HE7)))
 
             ctl.DrawLine(HighLitePen, rect.X, rect.Y + rect.Height - 1, rect.X + rect.Width - 1, rect.Y + rect.Height - 1)
 
+            HighLitePen.Dispose()
             HighLitePen = New Pen( _
 ColorTranslator.FromWin32(RGB(&H91, &HAB, &HE1)))
             ctl.DrawLine(HighLitePen, rect.X + 1, rect.Y + rect.Height - 1, rect.X + rect.Width - 2, rect.Y + rect.Height - 1)
@@ -258,7 +282,13 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
             p(3) = New Point(rect.X + center.X, rect.Y + center.Y + 1)
             p(4) = New Point(rect.X + center.X + 3, rect.Y + center.Y - 3)
             p(5) = New Point(rect.X + center.X + 5, rect.Y + center.Y - 1)
-            ctl.FillPolygon(ArrowPen.Brush, p)
+            Using ArrowBrush As Brush = ArrowPen.Brush
+                ctl.FillPolygon(ArrowBrush, p)
+            End Using
+            ArrowPen.Dispose()
+            HighLitePen.Dispose()
+            OutlinePen.Dispose()
+            ctl.Dispose()
         Catch
         End Try
     End Sub
@@ -275,8 +305,9 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
             Dim ctl As Graphics = Me.CreateGraphics
             Dim brush As Drawing2D.LinearGradientBrush
             'outline
-            ctl.DrawLine(New Pen( _
-ColorTranslator.FromWin32(RGB(&HE6, &HEE, &HFC))), _
+            Dim OutlinePen As New Pen( _
+ColorTranslator.FromWin32(RGB(&HE6, &HEE, &HFC)))
+            ctl.DrawLine(OutlinePen, _
 rect.X, _
 rect.Y, _
 rect.X + rect.Width - 1, _
@@ -290,6 +321,7 @@ ColorTranslator.FromWin32(RGB(&H8A, &HA6, &HE3)), _
 Drawing2D.LinearGradientMode.Horizontal)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Rec = New Rectangle(rect.X, rect.Y + 1, 1, rect.Height - 2)
             brush = New Drawing2D.LinearGradientBrush( _
@@ -298,6 +330,7 @@ ColorTranslator.FromWin32(RGB(&HD1, &HE0, &HFD)), _
 ColorTranslator.FromWin32(RGB(&HAF, &HC5, &HF4)), _
 Drawing2D.LinearGradientMode.Vertical)
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
             Rec = New Rectangle(rect.X + 1, rect.Y + 1, rect.Width - 2, rect.Height - 2)
 
             brush = New Drawing2D.LinearGradientBrush( _
@@ -307,11 +340,13 @@ ColorTranslator.FromWin32(RGB(&HAB, &HC1, &HF4)), _
 Drawing2D.LinearGradientMode.ForwardDiagonal)
 
             ctl.FillRectangle(brush, Rec)
+            brush.Dispose()
 
             Dim HighLitePen As New Pen( _
 ColorTranslator.FromWin32(RGB(&HDB, &HE3, &HF8)))
 
             ctl.DrawLine(HighLitePen, rect.X, rect.Y + rect.Height - 1, rect.X + rect.Width - 1, rect.Y + rect.Height - 1)
+            HighLitePen.Dispose()
             HighLitePen = New Pen( _
 ColorTranslator.FromWin32(RGB(&HB9, &HCB, &HF3)))
 
@@ -330,7 +365,13 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
             p(3) = New Point(rect.X + center.X, rect.Y + center.Y + 1)
             p(4) = New Point(rect.X + center.X + 3, rect.Y + center.Y - 3)
             p(5) = New Point(rect.X + center.X + 5, rect.Y + center.Y - 1)
-            ctl.FillPolygon(ArrowPen.Brush, p)
+            Using ArrowBrush As Brush = ArrowPen.Brush
+                ctl.FillPolygon(ArrowBrush, p)
+            End Using
+            ArrowPen.Dispose()
+            HighLitePen.Dispose()
+            OutlinePen.Dispose()
+            ctl.Dispose()
         Catch
         End Try
     End Sub
@@ -347,7 +388,9 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
             ' is overridden.
             Me.Height = Me.txtRuller.Height
             ' Repaints immediately through CreateGraphics instead of waiting for a WM_PAINT.
-            DatePicker_Paint(sender, New System.Windows.Forms.PaintEventArgs(Me.CreateGraphics, New Rectangle(0, 0, Me.Width, Me.Height)))
+            Using ResizeGraphics As Graphics = Me.CreateGraphics
+                DatePicker_Paint(sender, New System.Windows.Forms.PaintEventArgs(ResizeGraphics, New Rectangle(0, 0, Me.Width, Me.Height)))
+            End Using
         Catch
         End Try
     End Sub
@@ -638,7 +681,7 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
                 If tmpWidth > (tmpWorkingAreaWidth - tmpLeftBottom.X) Then
                     '屏幕宽度不够了
                     If tmpWidth >= tmpLeftTop.X Then
-                        .Left = .Width
+                        .Left = 0
                     Else
                         ' Right-aligns the pop-up with the control's right edge when it does not
                         ' fit to the right.
@@ -835,24 +878,30 @@ ColorTranslator.FromWin32(RGB(&H4D, &H61, &H85)))
     Private Sub txtDay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDay.KeyDown
         Select Case e.KeyCode
             Case Keys.Up
-                If Val(Me.txtDay.Text) = 1 Then
-                    ' Wraps from day 1 to the month's last day, for example 29 for 2024-02. That
-                    ' value is 28 to 31, so it is already two digits. The year and month boxes
-                    ' must hold integers, and the month must be 1 to 12, or CInt or DaysInMonth
-                    ' throws, with no handler here.
-                    Me.txtDay.Text = System.DateTime.DaysInMonth(CInt(Me.txtYear.Text), CInt(Me.txtMonth.Text))
-                Else
-                    Me.txtDay.Text = Format(Val(Me.txtDay.Text) - 1, "00")
-                End If
+                Try
+                    If Val(Me.txtDay.Text) = 1 Then
+                        ' Wraps from day 1 to the month's last day, for example 29 for 2024-02. That
+                        ' value is 28 to 31, so it is already two digits. The year and month boxes
+                        ' must hold integers, and the month must be 1 to 12, or CInt or DaysInMonth
+                        ' throws and the day is left as it is.
+                        Me.txtDay.Text = System.DateTime.DaysInMonth(CInt(Me.txtYear.Text), CInt(Me.txtMonth.Text))
+                    Else
+                        Me.txtDay.Text = Format(Val(Me.txtDay.Text) - 1, "00")
+                    End If
+                Catch
+                End Try
                 Me.txtDay.SelectAll()
                 e.Handled = True
             Case Keys.Down
-                ' Wraps from the last day of the month back to "01".
-                If Val(Me.txtDay.Text) = System.DateTime.DaysInMonth(CInt(Me.txtYear.Text), CInt(Me.txtMonth.Text)) Then
-                    Me.txtDay.Text = "01"
-                Else
-                    Me.txtDay.Text = Format(Val(Me.txtDay.Text) + 1, "00")
-                End If
+                Try
+                    ' Wraps from the last day of the month back to "01".
+                    If Val(Me.txtDay.Text) = System.DateTime.DaysInMonth(CInt(Me.txtYear.Text), CInt(Me.txtMonth.Text)) Then
+                        Me.txtDay.Text = "01"
+                    Else
+                        Me.txtDay.Text = Format(Val(Me.txtDay.Text) + 1, "00")
+                    End If
+                Catch
+                End Try
                 Me.txtDay.SelectAll()
                 e.Handled = True
             Case Keys.Left
