@@ -120,12 +120,13 @@ Partial Public Class EditGrid
             ' This test must run before BackColor changes below. The fixed-cell color follows the
             ' parent only if it still equals the control's old back color.
             If ColorTranslator.ToWin32(Me.FlexGrid.BackColorFixed) = ColorTranslator.ToWin32(Me.BackColor) Then
-                Me.FlexGrid.BackColorFixed = Me.ParentForm.BackColor
+                Me.FlexGrid.BackColorFixed = Me.Parent.BackColor
             End If
-            ' A missing Parent or ParentForm ends up in the empty Catch.
+            ' A missing Parent ends up in the empty Catch.
             Me.BackColor = Me.Parent.BackColor
         Catch
         End Try
+        MyBase.OnParentBackColorChanged(e)
     End Sub
 
     Private Sub EditGrid_Load(ByVal sender As Object, _
@@ -212,8 +213,8 @@ Partial Public Class EditGrid
         ' Moving Row or Col inside this handler raises EnterCell again, and this flag stops that
         ' re-entry.
         If Me.blnHaltRespond Then Return
-        Me.blnHaltRespond = True
         If Me.DesignMode Then Return
+        Me.blnHaltRespond = True
         ' Errors are skipped rather than thrown, so the reset of blnHaltRespond further down is
         ' still reached.
         On Error Resume Next
@@ -483,7 +484,7 @@ Partial Public Class EditGrid
                         Me.FlexGrid.Row = Me.FlexGrid.FixedRows
                     End If
                 Case System.Windows.Forms.Keys.PageDown
-                    If Me.FlexGrid.Cols > Me.FlexGrid.FixedCols Then
+                    If Me.FlexGrid.Rows > Me.FlexGrid.FixedRows Then
                         Me.FlexGrid.Row = Me.FlexGrid.Rows - 1
                     End If
                 Case Else
