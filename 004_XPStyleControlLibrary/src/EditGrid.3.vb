@@ -128,7 +128,7 @@ Partial Public Class EditGrid
         If blnHaltRespond Then Exit Sub
         blnHaltRespond = True
         RaiseEvent LeaveCell(FlexGrid.Row, FlexGrid.Col)
-        If FlexGrid.Row < FlexGrid.FixedRows Or FlexGrid.Col < FlexGrid.FixedCols Then txtEdit.Visible = False : Exit Sub
+        If FlexGrid.Row < FlexGrid.FixedRows Or FlexGrid.Col < FlexGrid.FixedCols Then txtEdit.Visible = False : blnHaltRespond = False : Exit Sub
         ' LeaveCell fires before the current cell moves, so the editor text is written back to the
         ' cell being left.
         If txtEdit.Visible Then txtEdit.Visible = False : FlexGrid.Text = txtEdit.Text
@@ -175,10 +175,18 @@ Partial Public Class EditGrid
 
     Private Sub FlexGrid_MouseMoveEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_MouseMoveEvent) Handles FlexGrid.MouseMoveEvent
         Try
-            RaiseEvent MouseMove(sender, New System.Windows.Forms.MouseEventArgs(e.button, 1, e.x / 15, e.y / 15, 0))
+            RaiseEvent MouseMove(sender, New System.Windows.Forms.MouseEventArgs(ToMouseButtons(e.button), 1, e.x / 15, e.y / 15, 0))
         Catch
         End Try
     End Sub
+
+    Private Function ToMouseButtons(ByVal intButton As Integer) As System.Windows.Forms.MouseButtons
+        Dim mb As System.Windows.Forms.MouseButtons = System.Windows.Forms.MouseButtons.None
+        If (intButton And 1) <> 0 Then mb = mb Or System.Windows.Forms.MouseButtons.Left
+        If (intButton And 2) <> 0 Then mb = mb Or System.Windows.Forms.MouseButtons.Right
+        If (intButton And 4) <> 0 Then mb = mb Or System.Windows.Forms.MouseButtons.Middle
+        Return mb
+    End Function
 
     Private Sub FlexGrid_MouseUpEvent(ByVal sender As Object, ByVal e As AxMSFlexGridLib.DMSFlexGridEvents_MouseUpEvent) Handles FlexGrid.MouseUpEvent
         Try
@@ -203,7 +211,7 @@ Partial Public Class EditGrid
                 If FlexGrid.ColSel <> FlexGrid.Col AndAlso FlexGrid.SelectionMode <> 1 Then FlexGrid.Col = FlexGrid.ColSel
                 If FlexGrid.RowSel <> FlexGrid.Row AndAlso FlexGrid.SelectionMode <> 2 Then FlexGrid.Row = FlexGrid.RowSel
             End If
-            RaiseEvent MouseUp(sender, New System.Windows.Forms.MouseEventArgs(e.button, 1, e.x / 15, e.y / 15, 0))
+            RaiseEvent MouseUp(sender, New System.Windows.Forms.MouseEventArgs(ToMouseButtons(e.button), 1, e.x / 15, e.y / 15, 0))
         Catch
         End Try
     End Sub
@@ -389,6 +397,8 @@ Partial Public Class EditGrid
             Try
                 ' Outside edit mode the getter returns False and the setter does nothing.
                 If Not blnEditMode Then Exit Property
+                If RowIndex < 0 Then RowIndex = FlexGrid.Row
+                If ColIndex < 0 Then ColIndex = FlexGrid.Col
                 arrySplit = Split(PropertyGrid.TextMatrix(RowIndex, ColIndex), SplitString)
                 BerthRight = CBln(arrySplit(2))
             Catch
