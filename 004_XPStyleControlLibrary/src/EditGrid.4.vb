@@ -565,11 +565,11 @@ Partial Public Class EditGrid
                 Dim i As Integer
                 If Trim(ColCaption) <> "" Then
                     Dim intRowTitle As Integer
-                    intRowTitle = IIf(FlexGrid.FixedRows > 0, FlexGrid.FixedRows - 1, 0)
+                    intRowTitle = 0 '与 ColCaption 写入的第0行一致
                     arrySplit = Split(ColCaption, "|")
                     '新扩充的列标题
                     For i = reDimCol To Value - 1
-                        If FlexGrid.get_TextMatrix(0, i) = "" Then
+                        If FlexGrid.get_TextMatrix(intRowTitle, i) = "" Then
                             ' Captions run out before the new columns do, so later columns keep
                             ' their empty titles.
                             If i > UBound(arrySplit) Then Exit For
