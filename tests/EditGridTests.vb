@@ -139,6 +139,18 @@ Public Class EditGridTests
         End Using
     End Sub
 
+    ' 如 frmFee_Collect 的 LetAlone 表格：窗体还没有活动控件时装入数据。
+    <Fact>
+    Public Sub LetAloneGridLoadsWhileTheFormHasNoActiveControl()
+        Using f As New Form
+            Dim g As New EditGrid With {.LetAlone = True}
+            f.Controls.Add(g)
+            g.DataSource(False, True, False, False) = Owners()
+            Assert.Equal(4, g.Rows)
+            Assert.True(f.Enabled)
+        End Using
+    End Sub
+
     ' As the popup grid of 欠费汇总单: filled while hidden, then shown.
     <Fact>
     Public Sub AGridFilledWhileHiddenKeepsItsCurrentCellWhenShown()

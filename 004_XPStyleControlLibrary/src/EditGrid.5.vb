@@ -225,8 +225,8 @@ Partial Public Class EditGrid
                     End If
                 Else
                     For intRowIndex = 0 To intCols - 1
-                        If arryColName(intRowIndex) = "" Then
-                            arryColName(intRowIndex) = Me.FlexGrid.get_TextMatrix(IIf(Me.FlexGrid.FixedRows > 0, Me.FlexGrid.FixedRows - 1, 0), intRowIndex)
+                        If arryColName(intRowIndex + Me.FlexGrid.FixedCols) = "" Then
+                            arryColName(intRowIndex + Me.FlexGrid.FixedCols) = Me.FlexGrid.get_TextMatrix(IIf(Me.FlexGrid.FixedRows > 0, Me.FlexGrid.FixedRows - 1, 0), intRowIndex + Me.FlexGrid.FixedCols)
                         End If
                     Next
                 End If
@@ -314,7 +314,7 @@ Partial Public Class EditGrid
                 '恢复父窗体
                 If blnLetAlone Then
                     Me.ParentForm.Enabled = True
-                    ParentActiveControl.Focus()
+                    If ParentActiveControl IsNot Nothing Then ParentActiveControl.Focus()
                 End If
                 ' -1 marks that no cell was selected, so the next selection counts as a change.
                 intLastRow = -1 : intLastCol = -1
@@ -329,6 +329,7 @@ Partial Public Class EditGrid
                 RaiseEvent RowChanged(-1, Me.FlexGrid.Row)
                 blnDataSourceChanged = False
             Catch eX As Exception
+                If blnLetAlone AndAlso Me.ParentForm IsNot Nothing Then Me.ParentForm.Enabled = True
                 Throw New Exception("刷新表格时发生错误！描述：" & eX.Message)
             Finally
                 ' The wait cursor is reset even when the load throws.
@@ -405,6 +406,8 @@ Partial Public Class EditGrid
                 ' the PropertyGrid cell, split on SplitString, with EnterMoveNext as the fourth
                 ' field.
                 If Not blnEditMode Then Exit Property
+                If RowIndex < 0 Then RowIndex = FlexGrid.Row
+                If ColIndex < 0 Then ColIndex = FlexGrid.Col
                 arrySplit = Split(Me.PropertyGrid.get_TextMatrix(RowIndex, ColIndex), SplitString)
                 Return CBln(arrySplit(3))
             Catch
