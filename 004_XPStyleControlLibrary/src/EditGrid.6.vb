@@ -586,6 +586,8 @@ Line1:
         Get
             On Error Resume Next
             If blnEditMode = False Then Exit Property
+            If RowIndex < 0 Then RowIndex = FlexGrid.Row
+            If ColIndex < 0 Then ColIndex = FlexGrid.Col
             ' Reads field 1 of the PropertyGrid cell. Outside edit mode it returns False.
             arrySplit = Split(PropertyGrid.TextMatrix(RowIndex, ColIndex), SplitString)
             FocusSelAll = CBln(arrySplit(1))
