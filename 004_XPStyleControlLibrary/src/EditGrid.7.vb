@@ -193,7 +193,7 @@ Partial Public Class EditGrid
             Next I
             If Not blnFound Then
                 For I = FlexGrid.Row To FlexGrid.Rows - 1
-                    If FlexGrid.RowHeight(I) > LittleLW Then
+                    If FlexGrid.RowHeight(I) >= LittleLW Then
                         FlexGrid.Row = I
                         Exit For
                     End If
@@ -228,8 +228,10 @@ Partial Public Class EditGrid
             Next I
             If Not blnFound Then
                 For I = FlexGrid.Col To FlexGrid.Cols - 1
-                    FlexGrid.Col = I
-                    Exit For
+                    If FlexGrid.ColWidth(I) >= LittleLW Then
+                        FlexGrid.Col = I
+                        Exit For
+                    End If
                 Next I
             End If
         Else
