@@ -239,7 +239,7 @@ Partial Public Class EditGrid
     ''' </summary>
     Public Function SignSelectedState(Optional ByVal RowIndex As Integer = -1, Optional ByVal ColIndex As Integer = -1) As SelectedEnum
         If RowIndex >= 0 Then
-            If FlexGrid.FixedCols < 0 Then
+            If FlexGrid.FixedCols <= 0 Then
                 Return SelectedEnum.UnAware
             End If
             Select Case FlexGrid.TextMatrix(RowIndex, 0)
@@ -254,7 +254,7 @@ Partial Public Class EditGrid
             End Select
 
         ElseIf ColIndex >= 0 Then
-            If FlexGrid.FixedRows < 0 Then
+            If FlexGrid.FixedRows <= 0 Then
                 Return SelectedEnum.UnAware
             End If
             Select Case FlexGrid.TextMatrix(0, ColIndex)
