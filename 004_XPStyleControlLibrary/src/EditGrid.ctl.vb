@@ -105,8 +105,8 @@ Partial Public Class EditGrid
         ' Example: one fixed row, three data rows and Value "a|b|c|d|e". j is 4 and is clamped to
         ' 2, so a, b and c fill the new column and d and e are dropped. The Rows assignment leaves
         ' the row count as it was.
-        If j >= (FlexGrid.Rows - FlexGrid.FixedRows) AndAlso AutoAddRow = False Then
-            j = FlexGrid.Rows - FlexGrid.FixedRows - 1
+        If j >= (FlexGrid.Rows - FlexGrid.FixedRows) Then
+            If AutoAddRow = False Then j = FlexGrid.Rows - FlexGrid.FixedRows - 1
             Me.Rows = Me.FixedRows + j + 1
         End If
         For i = 0 To j
@@ -166,6 +166,9 @@ Partial Public Class EditGrid
             If j >= (FlexGrid.Cols - FlexGrid.FixedCols) And AutoAddColumns = False Then
                 j = FlexGrid.Cols - FlexGrid.FixedCols - 1
                 Me.Cols = Me.FixedCols + j + 1
+            ElseIf j >= FlexGrid.Cols Then
+                ' AddItem fills from column 0, fixed columns included, so j + 1 columns are needed.
+                Me.Cols = j + 1
             End If
 
             ' AddItem fills cells from column 0, including fixed columns. A RowIndex of -1
@@ -233,11 +236,14 @@ Partial Public Class EditGrid
         BackPropertyGrid.Rows = PropertyGrid.Rows
         BackPropertyGrid.Cols = PropertyGrid.Cols
 
-        ' Both grids are copied using FlexGrid's size, so PropertyGrid must have at least as many
-        ' rows and columns. Only text, size and cursor position are kept.
+        ' Each grid is copied using its own size. Only text, size and cursor position are kept.
         For intRow = 0 To FlexGrid.Rows - 1
             For intCol = 0 To FlexGrid.Cols - 1
                 BackGrid.TextMatrix(intRow, intCol) = FlexGrid.TextMatrix(intRow, intCol)
+            Next
+        Next
+        For intRow = 0 To PropertyGrid.Rows - 1
+            For intCol = 0 To PropertyGrid.Cols - 1
                 BackPropertyGrid.TextMatrix(intRow, intCol) = PropertyGrid.TextMatrix(intRow, intCol)
             Next
         Next
@@ -364,6 +370,7 @@ Partial Public Class EditGrid
                 End If
             End If
         Catch
+            blnHaltRespond = False
             Exit Sub
         End Try
         blnHaltRespond = False
@@ -467,6 +474,7 @@ L0:
             End If
 
             If EndRow <= 0 Then EndRow = RowIndex
+            If EndRow > FlexGrid.Rows - 1 Then EndRow = FlexGrid.Rows - 1
 
             Dim r As Integer
             ' Rows are removed from the bottom up, so the indices not yet visited still point at
@@ -554,6 +562,10 @@ L0:
         For intRow = 0 To BackGrid.Rows - 1
             For intCol = 0 To BackGrid.Cols - 1
                 FlexGrid.TextMatrix(intRow, intCol) = BackGrid.TextMatrix(intRow, intCol)
+            Next
+        Next
+        For intRow = 0 To BackPropertyGrid.Rows - 1
+            For intCol = 0 To BackPropertyGrid.Cols - 1
                 PropertyGrid.TextMatrix(intRow, intCol) = BackPropertyGrid.TextMatrix(intRow, intCol)
             Next
         Next
@@ -729,10 +741,10 @@ L0:
                 End If
             End If
 
-            ' A repeated name with a cached hit returns without searching. A cached miss searches
-            ' again.
+            ' A repeated name whose cached index still holds that name returns without searching.
+            ' Otherwise it searches again.
             If ColName = ColInfo Then
-                If SelectCol < 0 Then
+                If SelectCol < 0 OrElse arryColName Is Nothing OrElse SelectCol > UBound(arryColName) OrElse UCase(arryColName(SelectCol)) <> UCase(ColName) Then
                 Else
                     Return SelectCol
                 End If
