@@ -47,7 +47,7 @@ Public Class Graph
             y_DW = (Me.lbl_Y.Height - 20) / 10
             ' Rows share the X axis width minus 20 px, e.g. width 184 and xnum 20 give 8.2 px per
             ' row.
-            x_DW = (Me.lbl_X.Width - 20) / xnum
+            x_DW = (Me.lbl_X.Width - 20) / Math.Max(xnum, 1)
             ' Draw Vertical Line
             For II = 1 To 10
                 gr.DrawLine(New System.Drawing.Pen(Me.GridColor), Me.lbl_Y.Left, Me.lbl_Y.Top + Me.lbl_Y.Height - y_DW * II, Me.lbl_X.Left + x_DW * xnum, Me.lbl_Y.Top + Me.lbl_Y.Height - y_DW * II)
@@ -78,7 +78,7 @@ Public Class Graph
                                 iColumn = iColumn + 1
                                 ' Val reads the leading number of the text, so DBNull, empty or
                                 ' non-numeric cells plot as 0.
-                                aryColumnValues(iColumn, II) = Val(Me.mvardt.Rows.Item(II).Item(JJ) & "")
+                                aryColumnValues(iColumn, II) = Val(Convert.ToString(Me.mvardt.Rows.Item(II).Item(JJ), System.Globalization.CultureInfo.InvariantCulture))
                             End If
                         Next JJ
                     Next II
@@ -95,7 +95,7 @@ Public Class Graph
                         For JJ = 0 To Me.mvardt.Columns.Count - 1
                             If UCase(Me.mvardt.Columns(JJ).ColumnName) <> UCase(Me.RowField) Then
                                 iColumn = iColumn + 1
-                                aryColumnValues(iColumn, last_iColumn) = Val(Me.mvardt.Rows.Item(II).Item(JJ) & "")
+                                aryColumnValues(iColumn, last_iColumn) = Val(Convert.ToString(Me.mvardt.Rows.Item(II).Item(JJ), System.Globalization.CultureInfo.InvariantCulture))
                             End If
                         Next JJ
                     Next II
@@ -119,6 +119,8 @@ Public Class Graph
                 Next II
             End If
         Catch ex As System.Exception
+        Finally
+            If gr IsNot Nothing Then gr.Dispose()
         End Try
     End Sub
 
@@ -247,12 +249,15 @@ Public Class Graph
             ' The timer is disabled first so each request draws once.
             Me.tmrPaint.Enabled = False
             ' Clears to BackColor so lines from the previous draw don't remain.
-            CreateGraphics().FillRectangle(New Pen(Me.BackColor).Brush, New Rectangle(0, 0, Width, Height))
+            Using g As Graphics = CreateGraphics(), br As New SolidBrush(Me.BackColor)
+                g.FillRectangle(br, New Rectangle(0, 0, Width, Height))
+            End Using
             Me.PaintArrow_XY()
         Catch
         End Try
     End Sub
     Protected Overrides Sub OnParentBackColorChanged(ByVal e As System.EventArgs)
-        Me.BackColor = Me.ParentForm.BackColor
+        If Me.Parent IsNot Nothing Then Me.BackColor = Me.Parent.BackColor
+        MyBase.OnParentBackColorChanged(e)
     End Sub
 End Class
