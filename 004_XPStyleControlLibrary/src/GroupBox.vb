@@ -128,8 +128,11 @@ Imports System.ComponentModel
             ' Fills the caption area with the background colour to hide the top line behind the
             ' text. The hidden label's AutoSize width gives the caption length.
             grfx.FillRectangle(pens.Brush, 8, 0, lblRullor.Width - 4, lblRullor.Height)
+            pens.Dispose()
             pens = New Pen(mCaptionColor)
             grfx.DrawString(lblRullor.Text, lblRullor.Font, pens.Brush, 8, 0)
+            pens.Dispose()
+            grfx.Dispose()
         Catch
         End Try
     End Sub
@@ -146,6 +149,7 @@ Imports System.ComponentModel
             hgt = Me.Font.Height / 2
             ' The sides stop two pixels short of each corner. The short segments below fill those
             ' gaps in steps, giving rounded corners.
+            pen.Dispose()
             pen = New Pen(mvarLineColor)
             '上
             grfx.DrawLine(pen, 2, hgt, Me.Width - 3, hgt)
@@ -167,6 +171,8 @@ Imports System.ComponentModel
             '左下
             grfx.DrawLine(pen, 0, Me.Height - 3, 1, Me.Height - 3)
             grfx.DrawLine(pen, 1, Me.Height - 2, 2, Me.Height - 2)
+            pen.Dispose()
+            grfx.Dispose()
         Catch
         End Try
     End Sub
