@@ -117,7 +117,7 @@ Err0:
             BorderStyle = mvarBorderStyle
         End Get
         Set(ByVal Value As BorderStyleEnum)
-            mvarBorderStyle = BorderStyleEnum.XpStyle
+            mvarBorderStyle = Value
             If mvarBorderStyle = BorderStyleEnum.XpStyle Then
                 OnPaintBorder("MouseEnter")
             Else
@@ -132,8 +132,8 @@ Err0:
     ''' pen, so the border becomes invisible.
     ''' </summary>
     Private Sub OnPaintBorder(ByVal Station As String)
-        Dim oGraphic As System.Drawing.Graphics
-        Dim oPen As System.Drawing.Pen
+        Dim oGraphic As System.Drawing.Graphics = Nothing
+        Dim oPen As System.Drawing.Pen = Nothing
         Try
             oGraphic = Me.CreateGraphics()
             oPen = New System.Drawing.Pen(Me.BackColor)
@@ -143,13 +143,18 @@ Err0:
                 Case "MouseLeave"
                     ' RGB packs the colour as a Win32 value, so FromWin32 is needed to read the
                     ' channels correctly.
+                    oPen.Dispose()
                     oPen = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromWin32(RGB(127, 157, 185)))
                 Case "MouseEnter"
+                    oPen.Dispose()
                     oPen = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromWin32(RGB(169, 197, 239)))
             End Select
             oGraphic.DrawRectangle(oPen, 0, 0, Me.Width - 1, Me.Height - 1)
         Catch
 
+        Finally
+            If oPen IsNot Nothing Then oPen.Dispose()
+            If oGraphic IsNot Nothing Then oGraphic.Dispose()
         End Try
     End Sub
 
@@ -171,6 +176,9 @@ Err0:
 
     <System.ComponentModel.Browsable(False)> Public Function ItemRemoveAt(ByVal Index As Short) As Boolean
         Dim i As Short
+        If mArray Is Nothing OrElse UBound(mArray) <> Me.ItemCounts - 1 Then
+            ReDim Preserve mArray(0 To Me.ItemCounts - 1)
+        End If
         If (Index >= 0 AndAlso Index <= UBound(mArray)) Then
             Try
                 Me.lstDisplay.Items.RemoveAt(CInt(Index))
@@ -332,7 +340,7 @@ Err0:
     End Sub
 
     Protected Overrides Sub OnParentBackColorChanged(ByVal e As System.EventArgs)
-        Me.BackColor = MyBase.ParentForm.BackColor
+        If Me.Parent IsNot Nothing Then Me.BackColor = Me.Parent.BackColor
     End Sub
 
     <System.ComponentModel.Description("回车自动发送Tab键")> Public Property EnterSendTab() As Boolean
