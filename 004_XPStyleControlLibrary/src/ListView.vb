@@ -20,23 +20,23 @@ Public Class ListView
     ''' land on x=0 and x=327.
     ''' </summary>
     Private Sub ListView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        With Me.CreateGraphics()
-            .DrawRectangle(New Pen(BorderColor_Normal), 0, 0, Me.Width - 1, Me.Height - 1)
-        End With
+        Using g As Graphics = Me.CreateGraphics(), p As New Pen(BorderColor_Normal)
+            g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+        End Using
     End Sub
     '进入边框颜色
     Private Sub ListView_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
         ' The hover colour is drawn straight onto the control and is not remembered. It lasts only
         ' until the next Paint, which draws the normal colour again.
-        With Me.CreateGraphics()
-            .DrawRectangle(New Pen(BorderColor_LastFocus), 0, 0, Me.Width - 1, Me.Height - 1)
-        End With
+        Using g As Graphics = Me.CreateGraphics(), p As New Pen(BorderColor_LastFocus)
+            g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+        End Using
     End Sub
     '离开边框颜色
     Private Sub ListView_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
-        With Me.CreateGraphics()
-            .DrawRectangle(New Pen(BorderColor_Normal), 0, 0, Me.Width - 1, Me.Height - 1)
-        End With
+        Using g As Graphics = Me.CreateGraphics(), p As New Pen(BorderColor_Normal)
+            g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+        End Using
     End Sub
 
     ''' <summary>
