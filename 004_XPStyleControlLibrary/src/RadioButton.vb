@@ -98,6 +98,12 @@ Imports System.Drawing.Drawing2D
             g.DrawLine(Gray2Pen, Dx + 6, Dy + 14, Dx + 8, Dy + 14)
             g.DrawLine(Gray1Pen, Dx + 7, Dy + 14, Dx + 7, Dy + 13)
             g.DrawLine(WhitePen, Dx + 7, Dy + 13, Dx + 7, Dy + 12)
+            WhitePen.Dispose()
+            BackColorPen.Dispose()
+            Gray1Pen.Dispose()
+            Gray2Pen.Dispose()
+            CType(Gray3Pen, Pen).Dispose()
+            g.Dispose()
 
         Catch
         End Try
@@ -111,20 +117,30 @@ Imports System.Drawing.Drawing2D
             Dim rFill As Rectangle = New Rectangle(Dx + 4, Dy + 5, 7, 7)
             Dim BrushMonochrome As New LinearGradientBrush(rFill, ColorTranslator.FromWin32(RGB(183, 183, 173)), ColorTranslator.FromWin32(RGB(253, 253, 252)), LinearGradientMode.ForwardDiagonal)
             g.FillRectangle(BrushMonochrome, rFill)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(188, 188, 179))), Dx + 4, Dy + 5, Dx + 5, Dy + 5)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(182, 183, 175))), Dx + 7, Dy + 3, Dx + 7, Dy + 4)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(183, 183, 173))), Dx + 5, Dy + 4, Dx + 7, Dy + 4)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(205, 204, 192))), Dx + 8, Dy + 4, Dx + 9, Dy + 4)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(182, 183, 175))), Dx + 2, Dy + 8, Dx + 3, Dy + 8)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(183, 183, 173))), Dx + 3, Dy + 6, Dx + 3, Dy + 8)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(199, 198, 187))), Dx + 3, Dy + 9, Dx + 3, Dy + 10)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(226, 226, 214))), Dx + 12, Dy + 8, Dx + 11, Dy + 8)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(223, 221, 207))), Dx + 11, Dy + 6, Dx + 11, Dy + 8)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(237, 235, 219))), Dx + 11, Dy + 9, Dx + 11, Dy + 10)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(226, 226, 214))), Dx + 7, Dy + 12, Dx + 7, Dy + 13)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(227, 226, 211))), Dx + 5, Dy + 12, Dx + 6, Dy + 12)
-            g.DrawLine(New Pen(ColorTranslator.FromWin32(RGB(237, 235, 219))), Dx + 8, Dy + 12, Dx + 9, Dy + 12)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(188, 188, 179)), Dx + 4, Dy + 5, Dx + 5, Dy + 5)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(182, 183, 175)), Dx + 7, Dy + 3, Dx + 7, Dy + 4)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(183, 183, 173)), Dx + 5, Dy + 4, Dx + 7, Dy + 4)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(205, 204, 192)), Dx + 8, Dy + 4, Dx + 9, Dy + 4)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(182, 183, 175)), Dx + 2, Dy + 8, Dx + 3, Dy + 8)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(183, 183, 173)), Dx + 3, Dy + 6, Dx + 3, Dy + 8)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(199, 198, 187)), Dx + 3, Dy + 9, Dx + 3, Dy + 10)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(226, 226, 214)), Dx + 12, Dy + 8, Dx + 11, Dy + 8)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(223, 221, 207)), Dx + 11, Dy + 6, Dx + 11, Dy + 8)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(237, 235, 219)), Dx + 11, Dy + 9, Dx + 11, Dy + 10)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(226, 226, 214)), Dx + 7, Dy + 12, Dx + 7, Dy + 13)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(227, 226, 211)), Dx + 5, Dy + 12, Dx + 6, Dy + 12)
+            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(237, 235, 219)), Dx + 8, Dy + 12, Dx + 9, Dy + 12)
+            BrushMonochrome.Dispose()
+            g.Dispose()
         Catch
+        End Try
+    End Sub
+    Private Sub DrawShadeLine(ByVal g As Graphics, ByVal c As Color, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        Dim p As New Pen(c)
+        Try
+            g.DrawLine(p, x1, y1, x2, y2)
+        Finally
+            p.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -170,6 +186,11 @@ Imports System.Drawing.Drawing2D
             g.DrawLine(Green1Pen, Dx + 6, Dy + 9, Dx + 8, Dy + 9)
             g.DrawLine(Green3Pen, Dx + 6, Dy + 10, Dx + 8, Dy + 10)
             g.DrawLine(Green1Pen, Dx + 7, Dy + 10, Dx + 7, Dy + 9)
+            BackColorPen.Dispose()
+            Green1Pen.Dispose()
+            Green2Pen.Dispose()
+            CType(Green3Pen, Pen).Dispose()
+            g.Dispose()
         Catch
         End Try
     End Sub
@@ -214,6 +235,11 @@ Imports System.Drawing.Drawing2D
             g.DrawLine(Yellow2Pen, Dx + 5, Dy + 12, Dx + 9, Dy + 12)
             g.DrawLine(Yellow1Pen, Dx + 6, Dy + 13, Dx + 8, Dy + 13)
             g.DrawLine(Yellow2Pen, Dx + 7, Dy + 13, Dx + 7, Dy + 12)
+            BackColorPen.Dispose()
+            Yellow1Pen.Dispose()
+            Yellow2Pen.Dispose()
+            CType(Yellow3Pen, Pen).Dispose()
+            g.Dispose()
         Catch
         End Try
     End Sub
@@ -231,11 +257,10 @@ Imports System.Drawing.Drawing2D
                 If Value Then
                     Call OnPaintBorder_Selected()
                     ' Mutual exclusion covers only the direct parent's controls, and siblings are
-                    ' matched by Name rather than by reference, so another RadioButton with the
-                    ' same Name is never unchecked. Setting a sibling to False takes the Else
+                    ' matched by reference. Setting a sibling to False takes the Else
                     ' branch, so this does not recurse further.
                     For Each obj As Control In Me.Parent.Controls
-                        If TypeOf obj Is RadioButton AndAlso obj.Name <> Me.Name Then
+                        If TypeOf obj Is RadioButton AndAlso Not obj Is Me Then
                             CType(obj, RadioButton).Checked = False
                         End If
                     Next obj
@@ -272,7 +297,7 @@ Imports System.Drawing.Drawing2D
                 If Value Then
                     Call OnPaintBorder_Selected()
                     For Each obj As Control In Me.Parent.Controls
-                        If TypeOf obj Is RadioButton AndAlso obj.Name <> Me.Name Then
+                        If TypeOf obj Is RadioButton AndAlso Not obj Is Me Then
                             ' Siblings are cleared through the same overload with False, so
                             ' unchecking them raises no CheckedChanged either.
                             CType(obj, RadioButton).Checked(False) = False
@@ -385,14 +410,10 @@ Imports System.Drawing.Drawing2D
         Call RadioButton_MouseEnter(sender, New EventArgs)
     End Sub
     Private Sub RadioButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
-        Dim oldvalue As Boolean = Checked
         Me.Checked() = True
         Call RadioButton_MouseEnter(sender, New EventArgs)
         Me.Focus()
         RaiseEvent Click(sender, e)
-        If oldvalue = False Then
-            RaiseEvent CheckedChanged(Me, e)
-        End If
     End Sub
     Private Sub lblCaption_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblCaption.MouseDown
         Call RadioButton_MouseDown(sender, e)
@@ -407,15 +428,11 @@ Imports System.Drawing.Drawing2D
         Call RadioButton_MouseUp(sender, e)
     End Sub
     Private Sub lblCaption_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCaption.Click
-        Dim oldvalue As Boolean = Checked
         Me.Checked() = True
         Call RadioButton_MouseEnter(sender, New EventArgs)
         Me.Focus()
         ' Unlike RadioButton_Click, the sender is always this control, never the label.
         RaiseEvent Click(Me, e)
-        If oldvalue = False Then
-            RaiseEvent CheckedChanged(Me, e)
-        End If
     End Sub
     Private Sub RadioButton_FontChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FontChanged
         lblCaption.Font = Me.Font
@@ -424,6 +441,7 @@ Imports System.Drawing.Drawing2D
         Me.Height = lblCaption.Height + 2
     End Sub
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        MyBase.OnLoad(e)
         Me.Height = lblCaption.Height + 2
     End Sub
     <System.ComponentModel.DescriptionAttribute("控件中包含的文本"), _
@@ -454,6 +472,7 @@ Imports System.Drawing.Drawing2D
             ' The focus rectangle from Enter is overdrawn in the back colour, then the label
             ' repaints its text.
             g.DrawRectangle(New Pen(Me.BackColor), rBorder)
+            g.Dispose()
             lblCaption.Refresh()
         Catch
         Finally
@@ -465,6 +484,7 @@ Imports System.Drawing.Drawing2D
             Dim rBorder As Rectangle = New Rectangle(0, 0, lblCaption.Width - 5, lblCaption.Height - 4)
             ' The focus rectangle is drawn on the caption label, not on the indicator.
             ControlPaint.DrawFocusRectangle(g, rBorder, Color.Black, Me.BackColor)
+            g.Dispose()
         Catch
         Finally
         End Try
@@ -534,6 +554,6 @@ Imports System.Drawing.Drawing2D
     End Sub
     Protected Overloads Overrides Sub OnParentBackColorChanged(ByVal e As System.EventArgs)
         ' The back colour is taken from the containing form, not from the immediate parent.
-        Me.BackColor = MyBase.ParentForm.BackColor
+        If MyBase.ParentForm IsNot Nothing Then Me.BackColor = MyBase.ParentForm.BackColor
     End Sub
 End Class
