@@ -35,6 +35,7 @@ Partial Public Class Separator
             lblShadow.Height = Me.Height
             Me.Width = 2
         End If
+        MyBase.OnResize(e)
     End Sub
 
     Dim mvarOrientation As System.Windows.Forms.Orientation = 0
