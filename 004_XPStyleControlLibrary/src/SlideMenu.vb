@@ -86,7 +86,7 @@ Partial Public Class SlideMenu
         Get
             Try
                 If (PanelIndex < 0 OrElse ItemIndex < 0) Then
-                    Return Enabled(-1, -1)
+                    Return Menus(Math.Max(PanelIndex, 0)).Enabled(ItemIndex)
                 Else
                     Return Menus(PanelIndex).Enabled(ItemIndex)
                 End If
@@ -121,7 +121,7 @@ Partial Public Class SlideMenu
             End If
             ' A value of 0.3 gives mStep = 30, that is, 30 pixels per animation tick; the getter
             ' divides back by 100.
-            mStep = 100 * Value
+            mStep = Math.Max(1, CInt(100 * Value))
         End Set
     End Property
     <System.ComponentModel.DescriptionAttribute("设计期需要展开的根菜单，如果超出菜单上下限，系统将不设置当前菜单项！")> _
@@ -390,7 +390,7 @@ Partial Public Class SlideMenu
                         Running = False
                     Else
                         Running = True
-                        RaiseEvent ItemClick(Menus(I), PanelIndex, Menus(I).Items(Menus(I).ItemIndex), Menus(I).ItemIndex)
+                        RaiseEvent ItemClick(Menus(I), I, Menus(I).Items(Menus(I).ItemIndex), Menus(I).ItemIndex)
                         ' ItemIndex is reset after the event so the same item is not reported
                         ' again on the next tick.
                         Menus(I).ItemIndex = -1
@@ -400,6 +400,8 @@ Partial Public Class SlideMenu
                 End If
             Next
         Catch
+        Finally
+            Running = False
         End Try
     End Sub
 
@@ -834,7 +836,7 @@ Partial Public Class SlideMenu
         Public Property Enabled(Optional ByVal Index As Short = -1) As Boolean
             Get
                 Try
-                    If (Index < 0 AndAlso Index > Items.Count - 1) Then Index = 0
+                    If (Index < 0 OrElse Index > Items.Count - 1) Then Index = 0
                     ' Before the first set, and for items added after mEnabled was sized, every
                     ' item reads as enabled.
                     If (mEnabled Is Nothing OrElse Index >= mEnabled.Length) Then Return True
@@ -845,11 +847,12 @@ Partial Public Class SlideMenu
             Set(ByVal Value As Boolean)
                 Try
                     Dim I, StartIndex, EndIndex As Integer
-                    If (mEnabled Is Nothing) Then
-                        ' mEnabled is sized to the items present at the first set, all enabled,
+                    If (mEnabled Is Nothing OrElse mEnabled.Length < Items.Count) Then
+                        ' mEnabled is grown to the items present, new entries enabled,
                         ' before the requested change is applied.
-                        ReDim mEnabled(Items.Count - 1)
-                        For I = 0 To Items.Count - 1
+                        StartIndex = If(mEnabled Is Nothing, 0, mEnabled.Length)
+                        ReDim Preserve mEnabled(Items.Count - 1)
+                        For I = StartIndex To Items.Count - 1
                             mEnabled(I) = True
                         Next
                     End If
@@ -978,7 +981,7 @@ Partial Public Class SlideMenu
                     Exit Sub
                 Else
                     Dim I As Short
-                    For I = 0 To Count - 1
+                    For I = Count - 1 To 0 Step -1
                         If List(I).name = Name Then
                             List.RemoveAt(I)
                         End If
