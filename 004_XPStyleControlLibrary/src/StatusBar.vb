@@ -215,6 +215,7 @@ Partial Public Class StatusBar
 
 #End Region
     Private Sub DrawStatusBar(Optional ByVal RedrawIndex As Short = -1)
+        Dim mGraphics As Graphics = Nothing
         Try
             ' There is nothing to lay out without panels. When Redraw is False, all drawing is
             ' suppressed until it is set True again.
@@ -234,7 +235,7 @@ Partial Public Class StatusBar
             End If
 
             RaiseEvent BeforeRedraw()
-            Dim mGraphics As Graphics = Me.CreateGraphics
+            mGraphics = Me.CreateGraphics
             If RedrawIndex < 0 Then
                 mGraphics.Clear(Me.BackColor)
                 Select Case Style
@@ -421,7 +422,7 @@ Partial Public Class StatusBar
                         End Select
                     End If
                     '绘制文本
-                    Dim mBrush As Brush = (New Pen(mPanel.ForeColor)).Brush
+                    Dim mBrush As Brush = New SolidBrush(mPanel.ForeColor)
                     ' This centres the font height vertically, plus 1 px. For example, with a
                     ' panel height of 22 and a font height of 13: 11 - 6.5 + 1 = 5.5, and CLng
                     ' rounds it to 6.
@@ -460,6 +461,7 @@ Partial Public Class StatusBar
                                 End Select
                         End Select
                     End If
+                    mBrush.Dispose()
                 End If
                 mPanel = Nothing
             Next
@@ -471,6 +473,7 @@ Partial Public Class StatusBar
             ' caller.
             MsgBox(ex.Message)
         Finally
+            If mGraphics IsNot Nothing Then mGraphics.Dispose()
         End Try
     End Sub
 
@@ -514,6 +517,9 @@ Partial Public Class StatusBar
                     g.FillEllipse(hLight.Brush, Width - 13 + 1, Height - 6 + 1, 1, 2)
                     g.FillEllipse(hDark.Brush, Width - 12 + 1, Height - 5 + 1, 1, 2)
             End Select
+            hLight.Dispose()
+            hDark.Dispose()
+            g.Dispose()
         Catch
         End Try
     End Sub
@@ -549,7 +555,9 @@ Partial Public Class StatusBar
         For Index = 0 To Panels.Count - 1
             Dim mp As Panel = Panels.Item(Index)
             If mIconHeight < mp.IconSize.Height Then mIconHeight = mp.IconSize.Height
-            If mFontHeight < mp.Font.Height Then mFontHeight = mp.Font.Height
+            Dim mpFont As Font = mp.Font
+            If mpFont Is Nothing Then mpFont = Me.Font
+            If mFontHeight < mpFont.Height Then mFontHeight = mpFont.Height
         Next
         If mIconHeight < mFontHeight Then mIconHeight = mFontHeight
         ' The bar grows only when it is shorter than the tallest icon or font. It then becomes
@@ -639,6 +647,8 @@ Partial Public Class StatusBar
     Private Sub tmrDayTime_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDayTime.Tick
         Try
             If DayIndex < 0 AndAlso TimeIndex < 0 Then tmrDayTime.Enabled = False
+            If DayIndex >= 0 AndAlso Panels(DayIndex).Type <> Panel.PanelTypeEnum.Days Then Throw New InvalidOperationException()
+            If TimeIndex >= 0 AndAlso Panels(TimeIndex).Type <> Panel.PanelTypeEnum.Time Then Throw New InvalidOperationException()
             If DayIndex >= 0 Then
                 ' The date text is assigned only when it differs. The Text setter then measures it
                 ' and may trigger a full relayout, so repeating the same value would cost a
@@ -663,6 +673,7 @@ Partial Public Class StatusBar
     ''' </summary>
     Private Sub tmrDelay_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDelay.Tick
         tmrDelay.Enabled = False
+        DayIndex = -1 : TimeIndex = -1
         Dim Index As Short
         For Index = 0 To Panels.Count - 1
             Dim mPanel As Panel = Panels.Item(Index)
@@ -740,7 +751,7 @@ Partial Public Class StatusBar
         Public Sub Remove(ByVal Name As String)
             If Trim(Name) = "" Then MsgBox("面板名称错误！") : Exit Sub
             Dim Index As Short
-            For Index = 0 To Count - 1
+            For Index = Count - 1 To 0 Step -1
                 If List.Item(Index).name = Name Then List.RemoveAt(Index)
             Next
         End Sub
@@ -757,9 +768,8 @@ Partial Public Class StatusBar
 
         Default Public ReadOnly Property Item(ByVal Index As Integer) As Panel
             Get
-                ' Each lookup re-points the single WithEvents field at the returned panel, so only
-                ' the panel most recently fetched through Item has its DrawPanel notifications
-                ' handled.
+                ' Each lookup re-points the single WithEvents field at the returned panel. DrawPanel
+                ' notifications are handled for every panel in the collection.
                 mPanel = CType(List.Item(Index), Panel)
                 Return mPanel
             End Get
@@ -794,12 +804,26 @@ Partial Public Class StatusBar
         End Property
 
         Private WithEvents mPanel As Panel
+        Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
+            AddHandler CType(value, Panel).DrawPanel, AddressOf mPanel_DrawPanel
+            MyBase.OnInsertComplete(index, value)
+        End Sub
+        Protected Overrides Sub OnRemoveComplete(ByVal index As Integer, ByVal value As Object)
+            RemoveHandler CType(value, Panel).DrawPanel, AddressOf mPanel_DrawPanel
+            MyBase.OnRemoveComplete(index, value)
+        End Sub
+        Protected Overrides Sub OnClear()
+            For Each p As Panel In InnerList
+                RemoveHandler p.DrawPanel, AddressOf mPanel_DrawPanel
+            Next
+            MyBase.OnClear()
+        End Sub
         ''' <summary>
         ''' A Text or Icon change with IsChanged set asks for a full relayout (-1); without it, only
         ''' that panel is repainted. A Visible change always relays out. Other notification kinds,
-        ''' including the Picture kind that the Icon setter raises, cause no redraw here.
+        ''' such as Picture, cause no redraw here.
         ''' </summary>
-        Private Sub mPanel_DrawPanel(ByVal sender As Object, ByVal RaiseType As Panel.RaisePropertyEnum, ByVal IsChanged As Boolean) Handles mPanel.DrawPanel
+        Private Sub mPanel_DrawPanel(ByVal sender As Object, ByVal RaiseType As Panel.RaisePropertyEnum, ByVal IsChanged As Boolean)
             If sender Is Nothing Then Exit Sub
             Dim Index As Short
             For Index = 0 To Count - 1
@@ -1066,7 +1090,7 @@ Partial Public Class StatusBar
         Set(ByVal value As Icon)
             If Not mIcon Is value Then
                 mIcon = value
-                RaiseEvent DrawPanel(Me, RaisePropertyEnum.Picture, True)
+                RaiseEvent DrawPanel(Me, RaisePropertyEnum.Icon, True)
             End If
         End Set
     End Property
