@@ -23,20 +23,23 @@ Public Class TreeView
     Dim BorderColor_LastFocus As System.Drawing.Color = System.Drawing.ColorTranslator.FromWin32(RGB(169, 197, 239))
 
     Private Sub TreeView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Dim g As System.Drawing.Graphics = Me.CreateGraphics
-        ' Width - 1 and Height - 1 keep the right and bottom edges inside the control. At 210x272
-        ' the frame covers pixels 0..209 across and 0..271 down.
-        g.DrawRectangle(New System.Drawing.Pen(BorderColor_Normal), 0, 0, Me.Width - 1, Me.Height - 1)
+        Using g As System.Drawing.Graphics = Me.CreateGraphics, p As New System.Drawing.Pen(BorderColor_Normal)
+            ' Width - 1 and Height - 1 keep the right and bottom edges inside the control. At 210x272
+            ' the frame covers pixels 0..209 across and 0..271 down.
+            g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+        End Using
     End Sub
 
     Private Sub TreeView_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter
-        Dim g As System.Drawing.Graphics = Me.CreateGraphics
-        g.DrawRectangle(New System.Drawing.Pen(BorderColor_LastFocus), 0, 0, Me.Width - 1, Me.Height - 1)
+        Using g As System.Drawing.Graphics = Me.CreateGraphics, p As New System.Drawing.Pen(BorderColor_LastFocus)
+            g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+        End Using
     End Sub
 
     Private Sub TreeView_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
-        Dim g As System.Drawing.Graphics = Me.CreateGraphics
-        g.DrawRectangle(New System.Drawing.Pen(BorderColor_Normal), 0, 0, Me.Width - 1, Me.Height - 1)
+        Using g As System.Drawing.Graphics = Me.CreateGraphics, p As New System.Drawing.Pen(BorderColor_Normal)
+            g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+        End Using
     End Sub
 
     ''' <summary>
@@ -166,6 +169,7 @@ Public Class TreeView
         Set(ByVal NewValue As System.Data.DataTable)
             ' A missing field list or table leaves the current nodes as they are. Otherwise the
             ' tree is cleared and rebuilt from the rows.
+            mDataSource = NewValue
             If FieldsArray Is Nothing OrElse NewValue Is Nothing Then Return
             With TreeView1
                 .Nodes.Clear()
@@ -182,9 +186,9 @@ Public Class TreeView
                     ' Each row becomes one path. Fields {"Dept","Name"} with rows Sales/Ann and
                     ' Sales/Bob give one Sales node holding Ann and Bob.
                     If KeyValueFields = "" Then
-                        LoopFindNode(TreeView1.TopNode, myString, 0, "")
+                        LoopFindNode(FirstRoot(), myString, 0, "")
                     Else
-                        LoopFindNode(TreeView1.TopNode, myString, 0, NewValue.Rows(Index2).Item(KeyValueFields) & "")
+                        LoopFindNode(FirstRoot(), myString, 0, NewValue.Rows(Index2).Item(KeyValueFields) & "")
                     End If
                 Next
             End With
@@ -195,9 +199,14 @@ Public Class TreeView
 
 #Region "------------------------------ 增删改 -----------------------------------------"
 
+    Private Function FirstRoot() As TreeNode
+        If TreeView1.Nodes.Count = 0 Then Return Nothing
+        Return TreeView1.Nodes(0)
+    End Function
+
     Public Sub AddItem(ByVal InputArray() As String, Optional ByVal KeyValue As String = "")
         Try
-            LoopFindNode(TreeView1.TopNode, InputArray, 0, KeyValue) '寻找节点
+            LoopFindNode(FirstRoot(), InputArray, 0, KeyValue) '寻找节点
         Catch '这里希望外部判断
             Return
         End Try
@@ -333,6 +342,7 @@ Public Class TreeView
                         Return Nothing
                     Else
                         '①首先在下一层搜索
+                        If Index > 0 Then
                         For Each subNode In m_Nodes.Nodes
                             Str_Node = subNode
                             If Str_Node.Text = SearchValue Then
@@ -341,9 +351,10 @@ Public Class TreeView
                                 Return Nothing
                             End If
                         Next
+                        End If
                         '②在同一层搜索
-                        If m_Nodes.Parent Is Nothing Then '父级是根节点,套根节点
-                            ' Root nodes are searched only when the current node has no parent. A
+                        If Index = 0 Then '父级是根节点,套根节点
+                            ' Root nodes are searched only for the first value. A
                             ' deeper level with no match falls through and is created under
                             ' m_Nodes.
                             For Each subNode In TreeView1.Nodes
@@ -414,9 +425,9 @@ Public Class TreeView
         End Get
         Set(ByVal Value As String)
             If Node Is Nothing Then
-                TreeView1.SelectedNode.Tag = ""
+                TreeView1.SelectedNode.Tag = Value
             Else
-                Node.Tag = ""
+                Node.Tag = Value
             End If
         End Set
     End Property
