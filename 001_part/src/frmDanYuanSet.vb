@@ -60,7 +60,7 @@ Public Class frmDanYuanSet
             '文本框清0
             ActiveX_Property.Texts("", txtCode, txtCaption)
             '启用编辑
-            ActiveX_Property.Enableds(True, txtCode, txtCaption, cmdOK, cmdCancel, False, grd, cboZhuang, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+            ActiveX_Property.Enableds(True, txtCode, txtCaption, cmdOK, cmdCancel, False, grd, cboZhuang, cboXiaoQu, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
             '焦点传递
             ActiveX_Property.Focusing(txtCode)
         Catch Err As Exception
@@ -70,12 +70,13 @@ Public Class frmDanYuanSet
 
     Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         isAdd = False
-        ActiveX_Property.Enableds(True, txtCaption, cmdOK, cmdCancel, False, grd, cmdDelete, cboZhuang, cmdEdit, cmdAdd, cmdReturn)
+        ActiveX_Property.Enableds(True, txtCaption, cmdOK, cmdCancel, False, grd, cmdDelete, cboZhuang, cboXiaoQu, cmdEdit, cmdAdd, cmdReturn)
         ActiveX_Property.Focusing(txtCaption)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ActiveX_Property.Enableds(False, txtCode, txtCaption, cmdOK, cmdCancel, True, grd, cboZhuang, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+        cboXiaoQu.Enabled = UserInfo.PPD >= 3
         ' Enableds above turned Edit and Delete on even with no rows; these two calls reload the
         ' text boxes from the current row and set those buttons again from the row count.
         grd_RowChanged(-1, grd.Row)
@@ -110,6 +111,7 @@ Public Class frmDanYuanSet
             End If
             '设置文本框和按扭。禁用
             ActiveX_Property.Enableds(False, txtCode, txtCaption, cmdOK, cmdCancel, True, grd, cboZhuang, cmdDelete, cmdEdit, cmdAdd, cmdReturn)
+            cboXiaoQu.Enabled = UserInfo.PPD >= 3
             '焦点传递
             ActiveX_Property.Focusing(cmdAdd)
         Catch Err As Exception
