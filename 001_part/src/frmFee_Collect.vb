@@ -323,6 +323,8 @@ Public Class frmFee_Collect
                 ' A4 is set only for printing; the preview keeps the report's own page setting.
                 rpt.PrintOptions.PaperSize = PaperSize.PaperA4
                 fmd = New frmPrintView(CType(rpt, Object), adGrd.DataTable) : fmd.Print()
+                fmd.Dispose()
+                rpt.Dispose()
                 ' After printing, both buttons stay disabled until grd_RowsChanged enables them
                 ' again.
                 Me.Enabled = True : ActiveX_Property.Enableds(False, cmdPrint, cmdPRV)

@@ -150,6 +150,8 @@ Partial Public Class frmItemChargePrint
                         FCL.Show(f, False)
                     Else '打印
                         f.Print()
+                        f.Dispose()
+                        rpt.Dispose()
                     End If
                     Return True
                 Else

@@ -168,6 +168,8 @@ Public Class frmJieZhangPrint
                 End With
                 Dim frm As New frmPrintView(rpt)
                 frm.Print()
+                frm.Dispose()
+                rpt.Dispose()
                 Call ActiveX_Property.Enableds(True, Me.cmdReturn)
             Catch Ex As Exception
                 Tip.Tip(1, 5) = "打印时发生错误！" & Ex.Message

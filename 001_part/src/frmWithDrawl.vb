@@ -179,6 +179,8 @@ Public Class frmWithDrawl
                 FCL.Show(frm2)
             Else
                 frm2.Print()
+                frm2.Dispose()
+                crp.Dispose()
             End If
 
             Return True
@@ -221,6 +223,8 @@ Public Class frmWithDrawl
                 FCL.Show(frm2)
             Else
                 frm2.Print()
+                frm2.Dispose()
+                crp.Dispose()
             End If
 
             Return True

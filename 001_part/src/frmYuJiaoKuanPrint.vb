@@ -126,6 +126,8 @@ Public Class frmYuJiaoKuanPrint
                 FCL.Show(frmPV, False)
             Else
                 frmPV.Print()
+                frmPV.Dispose()
+                rptBill.Dispose()
             End If
             Return True
         Catch eX As Exception

@@ -269,6 +269,8 @@ Public Class frmZhangHuYuChun
                 FCL.Show(RPT, False)
             Else
                 RPT.Print()
+                RPT.Dispose()
+                cptYuFuKuanBill.Dispose()
             End If
             Return True
         Catch Err As Exception

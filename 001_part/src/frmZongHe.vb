@@ -808,6 +808,8 @@ Public Class frmZongHe
             CType(rpt.Section6.ReportObjects.Item("text2"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "[" & cboXiaoQu.Text & "] 住宅小区缴费收据"
             Dim frm As New App_Class_Library.frmPrintView(rpt, trs.DataSet)
             frm.Print()
+            frm.Dispose()
+            rpt.Dispose()
             Return True
         Catch ex As Exception
             tip.Tip(1, 5) = ex.Message
@@ -832,6 +834,8 @@ Public Class frmZongHe
             CType(rpt.Section3.ReportObjects.Item("text14"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = apCls.Clientele
             Dim frm As New App_Class_Library.frmPrintView(rpt, trs.DataTable)
             frm.Print()
+            frm.Dispose()
+            rpt.Dispose()
             Return True
         Catch ex As Exception
             tip.Tip(1, 5) = ex.Message
