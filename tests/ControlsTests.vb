@@ -70,6 +70,20 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub ComboBoxSimpleStyleKeepsItsItemsWhenChangedToDropDown()
+        ' FrmUser 的 cboUser 在设计器里就设成 Simple，那时还没有弹出列表
+        Using f As New Form
+            Dim cbo As New XP.ComboBox With {.DropDownStyle = XP.ComboBox.DropStyle.Simple}
+            f.Controls.Add(cbo) : f.Show()
+            Assert.Equal(XP.ComboBox.DropStyle.Simple, cbo.DropDownStyle)
+            cbo.NewItem("一区", "1")
+            ' 改成下拉样式后，条目搬到弹出列表里
+            cbo.DropDownStyle = XP.ComboBox.DropStyle.DropDown
+            Assert.Equal({"一区"}, cbo.Items.Cast(Of String)())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ListBoxNewItemKeepsDataPerItem()
         Dim lst As New XP.ListBox
         Dim counts As New List(Of Integer)
@@ -109,6 +123,37 @@ Public Class ControlsTests
             Raise(dtp.PopUpCal.lblCalendar31, "OnClick", EventArgs.Empty)
             Assert.Equal("2026-04-13", dtp.Value())
             dtp.PopUpForm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DatePickerDayKeysLeaveTheDayWhenTheMonthIsEmpty()
+        ' 月份框清空后在日框按上下键，日子不变，也不出错
+        Dim dtp As New XP.DatePicker
+        dtp.Value() = "2026-03-31"
+        dtp.txtMonth.Text = ""
+        Raise(dtp.txtDay, "OnKeyDown", New KeyEventArgs(Keys.Down))
+        Assert.Equal("31", dtp.txtDay.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ButtonHeldEnterClicksOnce()
+        ' 按住回车时键盘连发的 KeyDown 只按一次；松开或焦点离开后再按又会按下
+        Using b As New XP.Button
+            Dim clicks As Integer
+            AddHandler b.Click, Sub(s, e) clicks += 1
+            For n = 1 To 3
+                Raise(b, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Pump(Function() Not b.tmrRaiseClick.Enabled)
+            Next
+            Assert.Equal(1, clicks)
+            Raise(b, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+            Raise(b, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Pump(Function() clicks = 2)
+            Raise(b, "OnLostFocus", EventArgs.Empty)
+            Raise(b, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Pump(Function() clicks = 3)
+            Assert.Equal(3, clicks)
         End Using
     End Sub
 
@@ -152,6 +197,24 @@ Public Class ControlsTests
             Pump(Function() clicked.Count > 0)
             Application.DoEvents()
             Assert.Equal({"0:退出系统:1"}, clicked)
+        End Using
+    End Sub
+
+    ' 如业主信息录入：幢、单元、楼层、姓名四层，幢号与单元号都可能是 "1"、"2"。
+    <Fact>
+    Public Sub TreeViewPutsEachPathUnderItsOwnRoot()
+        Using f As New Form
+            Dim tv As New XP.TreeView
+            f.Controls.Add(tv) : f.Show()
+            Dim dt As New DataTable
+            dt.Columns.Add("ID") : dt.Columns.Add("Building") : dt.Columns.Add("Cell") : dt.Columns.Add("Floor") : dt.Columns.Add("Name")
+            dt.Rows.Add("1", "1", "2", "3", "张三") : dt.Rows.Add("2", "2", "3", "1", "李四")
+            tv.DataSource(New String() {"Building", "Cell", "Floor", "Name"}, "ID") = dt
+            Assert.Equal(2, tv.Nodes.Count)
+            Assert.Equal("2\3\1\李四", tv.FindNode("2").FullPath)
+            ' 2幢新增1单元的业主，不能挂到1幢下
+            tv.AddItem(New String() {"2", "1", "2", "王五"}, "3")
+            Assert.Equal("2\1\2\王五", tv.FindNode("3").FullPath)
         End Using
     End Sub
 
