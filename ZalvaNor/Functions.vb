@@ -530,9 +530,9 @@ Public Class Functions
     Function ToServerDayTime(ByVal ConnectString As String) As Date    '必须用WIN32 API确定系统时间
         Try    '从服务器取时间
             Dim sql As String = "Select Getdate() as strDateTime"
-            Dim ServerConnectString As New OleDbConnection(ConnectString)
-            Dim MyCommand As New OleDb.OleDbCommand(sql, ServerConnectString)
-            ServerConnectString.Open()
+            Dim ServerConnection As New OleDbConnection(ConnectString)
+            Dim MyCommand As New OleDb.OleDbCommand(sql, ServerConnection)
+            ServerConnection.Open()
             Dim RstData As OleDbDataReader = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
             RstData.Read()
             '转换输出格式

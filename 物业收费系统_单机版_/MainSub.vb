@@ -102,18 +102,17 @@ Module MainSub
     <STAThread()> _
     Public Sub Main()
         Try
-            Dim mymod As Diagnostics.Process = Diagnostics.Process.GetCurrentProcess
-            Dim mooel() As Diagnostics.Process = Diagnostics.Process.GetProcessesByName(mymod.ProcessName)
+            Dim CurrentProcess As Diagnostics.Process = Diagnostics.Process.GetCurrentProcess
+            Dim SameNameProcesses() As Diagnostics.Process = Diagnostics.Process.GetProcessesByName(CurrentProcess.ProcessName)
             ' The list includes this process, so an upper bound above zero means another copy is
             ' running.
-            If UBound(mooel) > 0 Then
-                ' 292 is Yes/No with a question icon and No as default; 7 is No, which ends this
-                ' copy, while Yes kills every other copy.
-                If MsgBox("您需要加载的程序正在运行 ..." & vbNewLine & vbNewLine & "是否重新加载？", 292, "重新加载？") = 7 Then
-                    mymod.Kill()
+            If UBound(SameNameProcesses) > 0 Then
+                ' No (the default) ends this copy, while Yes kills every other copy.
+                If MsgBox("您需要加载的程序正在运行 ..." & vbNewLine & vbNewLine & "是否重新加载？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "重新加载？") = MsgBoxResult.No Then
+                    CurrentProcess.Kill()
                 Else
-                    For Each p As Diagnostics.Process In mooel
-                        If p Is mymod = False Then
+                    For Each p As Diagnostics.Process In SameNameProcesses
+                        If p Is CurrentProcess = False Then
                             p.Kill()
                         End If
                     Next

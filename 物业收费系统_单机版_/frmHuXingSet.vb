@@ -123,7 +123,7 @@ Public Class frmHuXingSet
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         ' 4 + 32 shows Yes/No buttons with a question icon; 7 means No.
-        If MsgBox("你确定要删除【" & txtCaption.Text & "】吗？", 4 + 32) = 7 Then Exit Sub
+        If MsgBox("你确定要删除【" & txtCaption.Text & "】吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
         Execute("Delete From XiaoQu_JianZhuMianJi Where Code=? And XiaoQuCode=?", txtCode.Text, CurrentXiaoQuCode)
         grd.RemoveRow(-1, -1)
     End Sub
