@@ -216,7 +216,7 @@ Description("控件中包含的文本")> _
         Finally
         End Try
     End Sub
-    Private Shared Sub DrawPenLine(ByVal g As Graphics, ByVal LineColor As Color, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+    Friend Shared Sub DrawPenLine(ByVal g As Graphics, ByVal LineColor As Color, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
         Using LinePen As New Pen(LineColor)
             g.DrawLine(LinePen, x1, y1, x2, y2)
         End Using

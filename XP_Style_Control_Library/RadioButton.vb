@@ -117,30 +117,22 @@ Imports System.Drawing.Drawing2D
             Dim rFill As Rectangle = New Rectangle(Dx + 4, Dy + 5, 7, 7)
             Dim BrushMonochrome As New LinearGradientBrush(rFill, ColorTranslator.FromWin32(RGB(183, 183, 173)), ColorTranslator.FromWin32(RGB(253, 253, 252)), LinearGradientMode.ForwardDiagonal)
             g.FillRectangle(BrushMonochrome, rFill)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(188, 188, 179)), Dx + 4, Dy + 5, Dx + 5, Dy + 5)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(182, 183, 175)), Dx + 7, Dy + 3, Dx + 7, Dy + 4)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(183, 183, 173)), Dx + 5, Dy + 4, Dx + 7, Dy + 4)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(205, 204, 192)), Dx + 8, Dy + 4, Dx + 9, Dy + 4)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(182, 183, 175)), Dx + 2, Dy + 8, Dx + 3, Dy + 8)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(183, 183, 173)), Dx + 3, Dy + 6, Dx + 3, Dy + 8)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(199, 198, 187)), Dx + 3, Dy + 9, Dx + 3, Dy + 10)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(226, 226, 214)), Dx + 12, Dy + 8, Dx + 11, Dy + 8)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(223, 221, 207)), Dx + 11, Dy + 6, Dx + 11, Dy + 8)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(237, 235, 219)), Dx + 11, Dy + 9, Dx + 11, Dy + 10)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(226, 226, 214)), Dx + 7, Dy + 12, Dx + 7, Dy + 13)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(227, 226, 211)), Dx + 5, Dy + 12, Dx + 6, Dy + 12)
-            DrawShadeLine(g, ColorTranslator.FromWin32(RGB(237, 235, 219)), Dx + 8, Dy + 12, Dx + 9, Dy + 12)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(188, 188, 179)), Dx + 4, Dy + 5, Dx + 5, Dy + 5)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(182, 183, 175)), Dx + 7, Dy + 3, Dx + 7, Dy + 4)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(183, 183, 173)), Dx + 5, Dy + 4, Dx + 7, Dy + 4)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(205, 204, 192)), Dx + 8, Dy + 4, Dx + 9, Dy + 4)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(182, 183, 175)), Dx + 2, Dy + 8, Dx + 3, Dy + 8)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(183, 183, 173)), Dx + 3, Dy + 6, Dx + 3, Dy + 8)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(199, 198, 187)), Dx + 3, Dy + 9, Dx + 3, Dy + 10)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(226, 226, 214)), Dx + 12, Dy + 8, Dx + 11, Dy + 8)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(223, 221, 207)), Dx + 11, Dy + 6, Dx + 11, Dy + 8)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(237, 235, 219)), Dx + 11, Dy + 9, Dx + 11, Dy + 10)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(226, 226, 214)), Dx + 7, Dy + 12, Dx + 7, Dy + 13)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(227, 226, 211)), Dx + 5, Dy + 12, Dx + 6, Dy + 12)
+            Button.DrawPenLine(g, ColorTranslator.FromWin32(RGB(237, 235, 219)), Dx + 8, Dy + 12, Dx + 9, Dy + 12)
             BrushMonochrome.Dispose()
             g.Dispose()
         Catch
-        End Try
-    End Sub
-    Private Sub DrawShadeLine(ByVal g As Graphics, ByVal c As Color, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
-        Dim p As New Pen(c)
-        Try
-            g.DrawLine(p, x1, y1, x2, y2)
-        Finally
-            p.Dispose()
         End Try
     End Sub
     ''' <summary>

@@ -768,10 +768,7 @@ Partial Public Class StatusBar
 
         Default Public ReadOnly Property Item(ByVal Index As Integer) As Panel
             Get
-                ' Each lookup re-points the single WithEvents field at the returned panel. DrawPanel
-                ' notifications are handled for every panel in the collection.
-                mPanel = CType(List.Item(Index), Panel)
-                Return mPanel
+                Return CType(List.Item(Index), Panel)
             End Get
         End Property
         Default Public ReadOnly Property Item(ByVal Name As String) As Panel
@@ -782,8 +779,7 @@ Partial Public Class StatusBar
                 Dim Index As Short
                 For Index = 0 To Count - 1
                     If List.Item(Index).name = Name Then
-                        mPanel = CType(List.Item(Index), Panel)
-                        Return mPanel
+                        Return CType(List.Item(Index), Panel)
                     End If
                 Next
                 Return Nothing
@@ -795,26 +791,24 @@ Partial Public Class StatusBar
                 Dim Index As Short
                 For Index = 0 To Count - 1
                     If List.Item(Index) Is pnl Then
-                        mPanel = CType(List.Item(Index), Panel)
-                        Return mPanel
+                        Return CType(List.Item(Index), Panel)
                     End If
                 Next
                 Return Nothing
             End Get
         End Property
 
-        Private WithEvents mPanel As Panel
         Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
-            AddHandler CType(value, Panel).DrawPanel, AddressOf mPanel_DrawPanel
+            AddHandler CType(value, Panel).DrawPanel, AddressOf Panel_DrawPanel
             MyBase.OnInsertComplete(index, value)
         End Sub
         Protected Overrides Sub OnRemoveComplete(ByVal index As Integer, ByVal value As Object)
-            RemoveHandler CType(value, Panel).DrawPanel, AddressOf mPanel_DrawPanel
+            RemoveHandler CType(value, Panel).DrawPanel, AddressOf Panel_DrawPanel
             MyBase.OnRemoveComplete(index, value)
         End Sub
         Protected Overrides Sub OnClear()
             For Each p As Panel In InnerList
-                RemoveHandler p.DrawPanel, AddressOf mPanel_DrawPanel
+                RemoveHandler p.DrawPanel, AddressOf Panel_DrawPanel
             Next
             MyBase.OnClear()
         End Sub
@@ -823,7 +817,7 @@ Partial Public Class StatusBar
         ''' that panel is repainted. A Visible change always relays out. Other notification kinds,
         ''' such as Picture, cause no redraw here.
         ''' </summary>
-        Private Sub mPanel_DrawPanel(ByVal sender As Object, ByVal RaiseType As Panel.RaisePropertyEnum, ByVal IsChanged As Boolean)
+        Private Sub Panel_DrawPanel(ByVal sender As Object, ByVal RaiseType As Panel.RaisePropertyEnum, ByVal IsChanged As Boolean)
             If sender Is Nothing Then Exit Sub
             Dim Index As Short
             For Index = 0 To Count - 1
