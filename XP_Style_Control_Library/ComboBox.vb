@@ -1748,7 +1748,7 @@ L2:
         Catch
 
         End Try
-
+        MyBase.OnGotFocus(e)
     End Sub
     Private Sub ComboBox_ForeColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ForeColorChanged
         Try

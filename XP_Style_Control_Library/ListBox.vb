@@ -289,6 +289,7 @@ Err0:
         Me.lstDisplay.Font = Me.Font
         ' A new font changes the inner list's row height, so the outer height is recomputed.
         ListBox_Resize(Me, New System.EventArgs)
+        MyBase.OnFontChanged(e)
     End Sub
 
     Private Sub lstDisplay_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstDisplay.SelectedIndexChanged

@@ -247,6 +247,7 @@ Imports System.Drawing
             Me.txtEdit.Top = CInt((Me.Height / 2) - (Me.txtEdit.Height / 2))
         Catch
         End Try
+        MyBase.OnFontChanged(e)
     End Sub
     Private Sub TextBox_ParentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ParentChanged
         ' Drawing from BackColor and SizeChanged makes the window before the control has a parent. Under Mono such a
@@ -312,24 +313,29 @@ Imports System.Drawing
     End Sub
     ''' <summary>
     ''' Setting e.Handled in KeyDown does not stop the character from reaching KeyPress, so a
-    ''' rejected key sets this flag and txtEdit_KeyPress discards the character. The flag is
-    ''' reset only while OnlyNumeric is on.
+    ''' rejected key sets this flag and txtEdit_KeyPress discards the character. Every KeyDown
+    ''' resets the flag first.
     ''' </summary>
     Dim blnHungUpKeyPress As Boolean = False
     Private Sub txtEdit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
         Handles txtEdit.KeyDown
         Try
 
-            ' The numeric filter accepts digits, Delete, Backspace, arrows, Home, End, Enter,
-            ' Space and modifier keys. It accepts a single decimal point and at most one
+            ' The numeric filter accepts unshifted digits, Delete, Backspace, arrows, Home, End,
+            ' Enter, Space and modifier keys. It accepts a single decimal point and at most one
             ' leading sign. Any other key is rejected.
+            blnHungUpKeyPress = False
             If mOnlyNumeric Then
-                blnHungUpKeyPress = False
                 Select Case e.KeyCode
                     Case Keys.D0 To Keys.D9, Keys.NumPad0 To Keys.NumPad9
+                        ' Shift with a top-row digit gives a symbol such as "!".
+                        If e.Shift Then
+                            e.Handled = True
+                            blnHungUpKeyPress = True
+                        End If
                     Case Keys.Delete, Keys.Back
                     Case Keys.Decimal, Keys.OemPeriod
-                        If InStr(Me.txtEdit.Text, ".") > 0 Then
+                        If e.Shift OrElse InStr(Me.txtEdit.Text, ".") > 0 Then
                             e.Handled = True
                             blnHungUpKeyPress = True
                         End If
@@ -485,6 +491,7 @@ Imports System.Drawing
             Me.txtEdit.ForeColor = MyBase.ForeColor
         Catch
         End Try
+        MyBase.OnForeColorChanged(e)
     End Sub
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
@@ -496,6 +503,7 @@ Imports System.Drawing
             End If
         Catch
         End Try
+        MyBase.OnGotFocus(e)
     End Sub
     Public Sub SendKeys()
         Try

@@ -185,10 +185,13 @@ Public Class Functions
                 strValuePre = strValue
                 strValuePost = ""
             End If
+            ' The sign is set aside, so padding and carrying work on the digits alone.
+            Dim strSign As String = IIf(Left(strValuePre, 1) = "-", "-", "")
+            strValuePre = Mid(strValuePre, Len(strSign) + 1)
             If Len(strValuePre) < Len(strFormat) Then '先填整数
-                ' The padding characters are taken from the format string itself. Format(5,
-                ' "000.00") gives "005.00", and a "#" format would pad with "#".
-                strValuePre = Mid(strFormat, 1, Len(strFormat) - Len(strValuePre)) & strValuePre
+                ' The format's own "0" characters pad the digits; a "#" place pads nothing.
+                ' Format(5, "000.00") gives "005.00", and Format(-5, "000.00") gives "-005.00".
+                strValuePre = Replace(Mid(strFormat, 1, Len(strFormat) - Len(strValuePre)), "#", "") & strValuePre
             End If
             If Len(strFormatPoint) > 0 Then  '补整数大于沟通=留大于交换，小于后面加格式串
                 ' Rounds the fraction on its own and Mid then drops the leading "0.". With 3.14159
@@ -197,12 +200,12 @@ Public Class Functions
                 If Left(strValuePost, 1) <> "0" Then strValuePre = CarryOne(strValuePre)
                 strValuePost = Mid(strValuePost, 3)
                 If Len(strValuePost) < Len(strFormatPoint) Then
-                    ' Short fractions are filled from the format's own decimal characters: "0.00"
-                    ' with no fraction gives "00".
-                    strValuePost = strValuePost & Mid(strFormatPoint, Len(strValuePost) + 1)
+                    ' Short fractions are filled from the format's own "0" decimal places: "0.00"
+                    ' with no fraction gives "00", "0.##" gives nothing.
+                    strValuePost = strValuePost & Replace(Mid(strFormatPoint, Len(strValuePost) + 1), "#", "")
                 End If
             End If
-            Return (strValuePre & IIf(Len(strFormatPoint) > 0, "." & strValuePost, ""))
+            Return (strSign & strValuePre & IIf(Len(strValuePost) > 0 AndAlso Len(strFormatPoint) > 0, "." & strValuePost, ""))
         Catch ex As Exception
             Return Trim(CStr(Value))
         End Try

@@ -413,6 +413,9 @@ Public Class INI_ReadWrite
 
     Public Property FileName() As String
         Set(ByVal Value As String)
+            ' A bare or relative name is made full against the current folder, where Dir looks;
+            ' the profile functions would look for it in the Windows folder.
+            If Value <> "" Then Value = IO.Path.GetFullPath(Value)
             mFileName = Value
         End Set
         Get

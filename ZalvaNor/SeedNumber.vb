@@ -131,6 +131,8 @@ Public Class SeedNumber
         Catch
             ' Puts the drawn number back so it can be issued again. The function then returns 0.
             ResetSeed(CStr(temp))
+        Finally
+            SQL.Closed()
         End Try
     End Function
 
@@ -267,10 +269,10 @@ Public Class SeedNumber
                 ElseIf MyIf = 1 Then
                     '非序列型的种子数,测试当前种子在本月是否是当月是否已经生成数据.如果已经生成数据则＋1,否则测试是否是第一次有记录数据的月份,如果不是则重置以mStartValue打头+n1
                     Seed = SQL.RowItem("Slave")
-                    ' Val stops at the first non-digit, so a stored value that starts with
-                    ' letters, or is zero, counts as 0. The sequence then restarts from
+                    ' The counter is read after the prefix, so a letter prefix such as "AB" still
+                    ' gives its number. A counter that reads as 0 restarts the sequence from
                     ' mStartValue.
-                    If Val(Seed) <> 0 Then
+                    If Val(Mid(Seed, Len(mPrefix) + 1)) <> 0 Then
                         If ((mStartValue <> "") And (mPrefixLength > 0)) Then  '除了序列号以外的情况
                             ' The stored value belongs to the current period only if its length is
                             ' mStartValue plus one, it starts with mPrefix and its counter is
@@ -294,24 +296,25 @@ Public Class SeedNumber
                         End If
                         '获取当前mStartValue+1的结果。更新字段
                         Try
-                            ' CDbl drops leading zeros. For example, "00005" + 1 gives "6", so the
-                            ' lines below rebuild the width.
-                            Dim newMax As String = CStr(CDbl(Seed) + 1)
+                            ' Val drops leading zeros and reads a letter prefix as 0. For example,
+                            ' "00005" + 1 gives "6", so the lines below rebuild the width and prefix.
+                            Dim newMax As String = CStr(Val(Seed) + 1)
                             'if mFormatString不等于序列号
                             If SeedType <> SeedTypeEnum.Serial Then
                                 If Val(Right(Seed, mPrefixLength)) = 0 Then
                                     Seed = mStartValue & "1"
                                     newMax = mStartValue & "2"
                                 ElseIf Len(Trim(Str(Val(Seed)))) < Len(Seed) Then
-                                    Seed = mPrefix & Format(Val(Seed), Right(mFormatString, mPrefixLength))
-                                    newMax = mPrefix & Format(Val(CDbl(Seed) + 1), Right(mFormatString, mPrefixLength))
+                                    Seed = mPrefix & Format(Val(Right(Seed, mPrefixLength)), Right(mFormatString, mPrefixLength))
+                                    newMax = mPrefix & Format(Val(Right(Seed, mPrefixLength)) + 1, Right(mFormatString, mPrefixLength))
                                 End If
                             End If
 
                             mSQL.BeginTrans()
                             ' Matches on the old Slave value, so Seed must equal the stored text
-                            ' exactly.
-                            mSQL.CommandTo("Update SeedTable Set Slave='" & newMax & "' Where [Primary]='" & SqlText(ItemName) & "' And Slave='" & SqlText(Seed) & "'")
+                            ' exactly. When another client moved the value first, no row changes
+                            ' and the rows are read again.
+                            If Not Changed(mSQL, "Update SeedTable Set Slave='" & newMax & "' Where [Primary]='" & SqlText(ItemName) & "' And Slave='" & SqlText(Seed) & "'") Then mSQL.RollbackTrans() : GoTo ArrangeOnce
                             mSQL.CommitTrans()
 
                         Catch ex As Exception
@@ -378,10 +381,11 @@ Public Class SeedNumber
                             End If
                         Else
 
-                            ' A single returned number is consumed by deleting its row.
+                            ' A single returned number is consumed by deleting its row. If another
+                            ' client consumed it first, the rows are read again.
                             Try
                                 mSQL.BeginTrans()
-                                SQL.CommandTo("Delete From SeedTable Where [Primary]='" & SqlText(ItemName) & "' And Slave='" & SqlText(Seed) & "'")
+                                If Not Changed(mSQL, "Delete From SeedTable Where [Primary]='" & SqlText(ItemName) & "' And Slave='" & SqlText(Seed) & "'") Then mSQL.RollbackTrans() : GoTo ArrangeOnce
                                 mSQL.CommitTrans()
                             Catch ex As Exception
                                 mSQL.RollbackTrans()
@@ -415,9 +419,9 @@ ArrangeOnce:
             Return ""
         Finally
             SQL.Closed()
-            SQL.Closed()
+            mSQL.Closed()
             SQL = Nothing
-            SQL = Nothing
+            mSQL = Nothing
         End Try
     End Function
 
@@ -538,6 +542,12 @@ ArrangeOnce:
             SQL.Closed()
             SQL = Nothing
         End Try
+    End Function
+
+    '在事务中执行命令，返回是否改动了行（另一客户端先改动时为False）
+    Private Function Changed(ByVal Ado As ADO_Dot_Net, ByVal CommandString As String) As Boolean
+        Ado.Command.CommandText = CommandString
+        Return Ado.Command.ExecuteNonQuery() > 0
     End Function
 
     '转义SQL字符串中的单引号

@@ -183,6 +183,8 @@ Public Class AccountTests
         Dim f As New frmJieZhangPrint
         FCL.Show(f, False)
         f.cboOperator.DataToItem("AC3")
+        ' 换了收银员，收据列表随之重新加载
+        Assert.Equal(1, CInt(f.cboReceipt.ItemCounts))
         Fire(f, "cmdRefresh_Click")
         f.cboReceipt.Text = "AC3S1"
         Assert.Equal({"100.00", "50.00", "150.00", "1"}, {f.lblYuCun.Text, f.lblXianJin.Text, f.lblShiShou.Text, f.lblYouXiaoFee.Text})

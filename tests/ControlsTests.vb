@@ -173,8 +173,24 @@ Public Class ControlsTests
         Assert.False(Takes(t, Keys.A, "a"c))
         Assert.False(Takes(t, Keys.OemPeriod, "."c))
         Assert.False(Takes(t, Keys.Enter, ChrW(13)))
+        ' Shift+1 是“!”；被拒的键之后关掉 OnlyNumeric，输入照常
+        Assert.False(Takes(t, Keys.D1 Or Keys.Shift, "!"c))
         t.OnlyNumeric = False
         Assert.True(Takes(t, Keys.A, "a"c))
+    End Sub
+
+    ' 字体、前景色改变和得到焦点时，控件照样向订阅者发出事件
+    <Fact>
+    Public Sub ControlsRaiseFontColourAndFocusEventsToSubscribers()
+        Dim t As New XP.TextBox, l As New XP.ListBox, c As New XP.ComboBox, seen As New List(Of String)
+        AddHandler t.FontChanged, Sub() seen.Add("TextBox.Font")
+        AddHandler t.ForeColorChanged, Sub() seen.Add("TextBox.ForeColor")
+        AddHandler t.GotFocus, Sub() seen.Add("TextBox.GotFocus")
+        AddHandler l.FontChanged, Sub() seen.Add("ListBox.Font")
+        AddHandler c.GotFocus, Sub() seen.Add("ComboBox.GotFocus")
+        t.Font = New Font("Arial", 12) : t.ForeColor = Color.Red : l.Font = New Font("Arial", 12)
+        Raise(t, "OnGotFocus", EventArgs.Empty) : Raise(c, "OnGotFocus", EventArgs.Empty)
+        Assert.Equal({"TextBox.Font", "TextBox.ForeColor", "ListBox.Font", "TextBox.GotFocus", "ComboBox.GotFocus"}, seen)
     End Sub
 
     <Fact>

@@ -185,4 +185,25 @@ Public Class DataAccessTests
         Assert.Equal({"9", "10", "11"}, {Door.GetSeed(""), Door.GetSeed(""), Door.GetSeed("")})
     End Sub
 
+    ' 带字母前缀的种子号逐个递增
+    <Fact>
+    Public Sub PrefixSeedsCountOnAfterALetterPrefix()
+        Dim Sn As New SeedNumber("前缀编号", Cnn, SeedNumber.SeedTypeEnum.Prefix, "AB000")
+        Assert.Equal({"AB001", "AB002", "AB003"}, {Sn.GetSeed(""), Sn.GetSeed(""), Sn.GetSeed("")})
+    End Sub
+
+    ' 读出种子后、更新之前，另一客户端已取走同一号码：不再发出这个号码
+    <Fact>
+    Public Sub ASeedTakenByAnotherClientMeanwhileIsNotIssuedAgain()
+        Dim Sn As New SeedNumber("业主门牌编号", Cnn)
+        Assert.Equal("1", Sn.GetSeed(""))
+        Dim Other As New ADO_Dot_Net(Cnn)
+        Other.BeginTrans()
+        Other.ExecuteTrans("Update SeedTable Set Slave='3' Where [Primary]='业主门牌编号' And Slave='2'")
+        Dim Issued = Threading.Tasks.Task.Run(Function() Sn.GetSeed(""))
+        Threading.Thread.Sleep(1000)
+        Other.CommitTrans()
+        Assert.Equal("3", Issued.Result)
+    End Sub
+
 End Class

@@ -64,10 +64,21 @@ Public Class FeeTests
         f.txtThisReading.Text = "25" : Fire(f, "cmdIOK_Click")
         Fire(f, "cmdICancel_Click") : Fire(f, "cmdStart_Click")
         Assert.Equal("170.00", f.txtFeeTotal.Text)
+        ' 计算后又改了读数：要重新计算才能保存
+        Fire(f, "cmdInPut_Click")
+        f.txtID.Text = "9301" : Fire(f, "txtID_KeyDown", EnterKey)
+        f.txtThisReading.Text = "130" : Fire(f, "cmdIOK_Click")
+        Fire(f, "cmdICancel_Click")
+        Assert.False(f.cmdOK.Enabled)
+        Fire(f, "cmdStart_Click")
         Answering(Sub() Fire(f, "cmdOK_Click"), DialogResult.Yes)
         Assert.Equal("以下业主的Water已经收过费，所以系统没有保存！" & vbCrLf & "[9303张三]", Said(1))
         Assert.Equal("100|130|30|2|60", Fee("9301", "FT1", "06", "LastReading,ThisReading,Amount,FeeRate,Fee"))
         Assert.Equal({"50", "60", "1"}, {Fee("9302", "FT1", "06"), Fee("9303", "FT1", "06"), Fee("9303", "FT1", "06", "IsCharged")})
+        Assert.Equal("130", CStr(Sql("Select Reading From Owner_LastReading Where OwnerID='9301' And FeeCode='FT1'").Rows(0)(0)))
+        ' 下月没录本期读数就保存：结转的读数不变
+        f.cboMonth.DataToItem("08")
+        Answering(Sub() Fire(f, "cmdOK_Click"), DialogResult.Yes)
         Assert.Equal("130", CStr(Sql("Select Reading From Owner_LastReading Where OwnerID='9301' And FeeCode='FT1'").Rows(0)(0)))
         f.Close()
     End Sub

@@ -28,6 +28,9 @@ Public Class FunctionsTests
     Public Sub FormatCarriesARoundedFractionIntoTheWholeNumber()
         Assert.Equal("100.00", Fun.Format(99.996, "0.00"))
         Assert.Equal("3.14", Fun.Format(3.14159, "0.00"))
+        ' 负数在符号之后补零；“#”位不补字符
+        Assert.Equal("-005.00", Fun.Format(-5, "000.00"))
+        Assert.Equal("5.1", Fun.Format(5.1, "###.##"))
     End Sub
 
     <Fact>

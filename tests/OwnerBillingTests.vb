@@ -57,6 +57,31 @@ Public Class OwnerBillingTests
         g.Close()
     End Sub
 
+    ' 二幢：一单元一层 9101、二层 9102，二单元一层 9103。删楼层、单元、幢节点，只删其下的业主
+    <Fact>
+    Public Sub DeletingABuildingUnitOrFloorNodeDeletesTheOwnersUnderIt()
+        Estate()
+        For Each s In {"Property_ZhuangDongInfo (XiaoQuCode,Code,Caption) Values ('OB','02','二幢')",
+                       "Property_DanYuanInfo (XiaoQuCode,Zhuang,Code,Caption) Values ('OB','02','01','一单元'),('OB','02','02','二单元')",
+                       "Property_Floor (XiaoQuCode,Zhuang,Code,Caption) Values ('OB','02','01','一层'),('OB','02','02','二层')",
+                       "XiaoQu_YeZhuInfo (ID,XiaoQuCode,Code,Name,ZuangHao,DanYuanHao,Floor) Values ('9101','OB','101','赵一','02','01','01'),('9102','OB','102','赵二','02','01','02'),('9103','OB','201','赵三','02','02','01')"}
+            AdoNet.CommandTo("Insert Into " & s)
+        Next
+        Dim Owners As Func(Of String) = Function() String.Join(" ", Sql("Select ID From XiaoQu_YeZhuInfo Where XiaoQuCode='OB' And ZuangHao='02' Order By ID").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+        Dim f As New frmYeZuInfo_InPut
+        FCL.Show(f, False)
+        f.tv.SelectedNode = f.tv.FindNode("9102").Parent
+        Answering(Sub() Fire(f, "btnDelete_Click"), DialogResult.Yes)
+        Assert.Equal("9101 9103", Owners())
+        f.tv.SelectedNode = f.tv.FindNode("9103").Parent.Parent
+        Answering(Sub() Fire(f, "btnDelete_Click"), DialogResult.Yes)
+        Assert.Equal("9101", Owners())
+        f.tv.SelectedNode = f.tv.FindNode("9101").Parent.Parent.Parent
+        Answering(Sub() Fire(f, "btnDelete_Click"), DialogResult.Yes)
+        Assert.Equal("", Owners())
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub OwnerWithoutPropertyTypeIsNotSaved()
         Estate()

@@ -22,8 +22,8 @@ Public Class frmDanYuanSet
         End If
         '加载窗体后文本框清0
         ActiveX_Property.Texts("", txtCode, txtCaption)
-        ' Loads every unit of the current estate once; choosing a building only filters this table
-        ' in memory.
+        ' The query for the current estate's units; choosing a building queries it again with the
+        ' building as one more condition (FilterDataTable), so the grid shows what is saved.
         adoxiaoqu.DataTableTo("Select Code,Caption From Property_DanYuanInfo Where XiaoQuCode='" & CurrentXiaoQuCode & "'")
         If Me.DesignMode Then Exit Sub
         ' Leaves only the header row, then lists the units of the building shown (the one

@@ -351,7 +351,7 @@ Public Class frmJiLiangFee
     End Sub
     ''' <summary>
     ''' Only the two reading cells change here. 实际用量 and 费用 keep their old values until 计算 runs
-    ''' again, and cmdOK saves whatever those cells hold.
+    ''' again, so save is turned off until then.
     ''' </summary>
     Private Sub cmdIOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIOK.Click
         Try
@@ -367,6 +367,8 @@ Public Class frmJiLiangFee
                     .CellText(-1, .ToCol("本期读数")) = txtThisReading.Text
                 End With
                 Enableds(False, cmdIOK, True, cmdINext)
+                ' Set directly: the panel holding cmdOK is off during entry, so Enableds sees it off.
+                cmdOK.Enabled = False
                 Focusing(cmdINext, 0)
             End If
         Catch ex As Exception
@@ -497,11 +499,11 @@ Public Class frmJiLiangFee
                     SqlWhere = AdoNet.WhereLink("", "ownerid", .CellText(i, Col_ID))
                     ' This owner's stored reading for the item is replaced by this period's
                     ' reading. The next refresh copies it into 上期读数 for rows that have no readings
-                    ' saved for the period.
+                    ' saved for the period. A household with no reading entered keeps its stored one.
                     SqlWhere = AdoNet.WhereLink(SqlWhere, "feecode", cboFeeItem.ItemData(-1))
-                    ADO.ExecuteTrans("Delete From Owner_lastReading Where " & SqlWhere)
+                    If Trim(.CellText(i, Col_ThisReading)) <> "" Then ADO.ExecuteTrans("Delete From Owner_lastReading Where " & SqlWhere)
                     'insert
-                    If Val(.CellText(i, Col_ThisReading)) >= 0 Then ADO.ExecuteTrans( _
+                    If Trim(.CellText(i, Col_ThisReading)) <> "" AndAlso Val(.CellText(i, Col_ThisReading)) >= 0 Then ADO.ExecuteTrans( _
                         "Insert Into Owner_LastReading (OwnerID,FeeCode,Reading) Values ('" & _
                         Replace(.CellText(i, Col_ID), "'", "''") & "','" & Replace(cboFeeItem.ItemData(-1), "'", "''") & "'," & _
                         Val(.CellText(i, Col_ThisReading)) & ")")

@@ -323,19 +323,19 @@ Public Class frmYeZuInfo_InPut
 
                     '删除小区节点以下所有的栋号及其下的业主资料
                     mtv1 = tv.SelectedNode
-                    ' Only top-level nodes are compared. A selected top-level node deletes by
-                    ' ZuangHao; a node one level below matches through its parent and deletes by
-                    ' DanYuanHao.
+                    ' Only top-level nodes are compared. A selected unit or floor node matches
+                    ' through its building; a building node matches itself. The nodes show
+                    ' captions, so the owners are those keyed on the leaves under the node.
                     For Each mtv In tv.Nodes
 
 
-                        If mtv Is mtv1.Parent Then
+                        If mtv Is mtv1.Parent OrElse (mtv1.Level = 2 AndAlso mtv Is mtv1.Parent.Parent) Then
 
 
                             ' The IDs and door codes are read before the delete, so they can still
                             ' be handed back to the counters once the rows are gone.
-                            AdoNet.DataTableTo("Select ID,code From XiaoQu_YeZhuInfo Where DanYuanHao='" & SqlText(mtv.Text) & "'")
-                            AdoNet.CommandTo("Delete From XiaoQu_YeZhuInfo Where DanYuanHao='" & SqlText(mtv.Text) & "'")
+                            AdoNet.DataTableTo("Select ID,code From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv1) & ")")
+                            AdoNet.CommandTo("Delete From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv1) & ")")
 
                             '恢复序列号，以免被占用了序号
                             For i = 0 To AdoNet.Counts("") - 1
@@ -346,8 +346,8 @@ Public Class frmYeZuInfo_InPut
                             Exit For
                         ElseIf mtv Is mtv1 Then
 
-                            AdoNet.DataTableTo("Select ID,code From XiaoQu_YeZhuInfo Where ZuangHao='" & SqlText(mtv.Text) & "'")
-                            AdoNet.CommandTo("Delete From XiaoQu_YeZhuInfo Where ZuangHao='" & SqlText(mtv.Text) & "'")
+                            AdoNet.DataTableTo("Select ID,code From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv) & ")")
+                            AdoNet.CommandTo("Delete From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv) & ")")
 
                             '恢复序列号，以免被占用了序号
                             For i = 0 To AdoNet.Counts("") - 1
@@ -369,6 +369,18 @@ Public Class frmYeZuInfo_InPut
             Tip.Tip(1, 5) = "执行删除操作发生错误！" & err.Message
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The record IDs keyed on the owner leaves under Node, quoted and comma-separated for an In
+    ''' list; nodes without a key add '0', which no record has.
+    ''' </summary>
+    Private Function OwnerIDs(ByVal Node As TreeNode) As String
+        Dim IDs As String = "'" & Val(Node.Tag) & "'"
+        For Each Child As TreeNode In Node.Nodes
+            IDs &= "," & OwnerIDs(Child)
+        Next
+        Return IDs
+    End Function
 
     ''' <summary>
     ''' The empty-community hint is shown again whenever the tree becomes empty.
