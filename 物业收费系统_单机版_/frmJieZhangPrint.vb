@@ -88,16 +88,12 @@ Public Class frmJieZhangPrint
 
     Private Sub cboOperator_SelectedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOperator.SelectedChanged
         Call InitText()
-        ' The receipt list is reloaded for the new cashier, which drops the selection; Print
-        ' then stays disabled until a receipt is chosen.
+        ' The receipt list is reloaded for the new cashier, which drops the selection, so Print
+        ' stays disabled until a receipt is chosen.
         Me.cboReceipt.DataSource("receiptno", "", "", "", True) = adQuery.DataTableTo( _
         "SELECT * FROM OperatorJieZhang " & _
     "WHERE (OperatorCode = '" & Replace(Me.cboOperator.ItemData(-1) & "", "'", "''") & "') and (daytime between #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Morning) & "# and #" & Me.DatePicker1.Value(XP_Style_Control_Library.DatePicker.FormatEnum.Night) & "#)")
-        If Me.cboReceipt.SelectedIndex < 0 Then
-            ActiveX_Property.Enableds(False, Me.cmdPrint)
-        Else
-            Call ActiveX_Property.Enableds(True, Me.cmdPrint)
-        End If
+        ActiveX_Property.Enableds(False, Me.cmdPrint)
     End Sub
 
     Private Sub cmdRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click

@@ -323,31 +323,20 @@ Public Class frmYeZuInfo_InPut
 
                     '删除小区节点以下所有的栋号及其下的业主资料
                     mtv1 = tv.SelectedNode
-                    ' Only top-level nodes are compared. A selected unit or floor node matches
-                    ' through its building; a building node matches itself. The nodes show
-                    ' captions, so the owners are those keyed on the leaves under the node.
+                    ' Only top-level nodes are compared: a selected building, unit or floor node
+                    ' matches through its building. The nodes show captions, so the owners are
+                    ' those keyed on the leaves under the node.
                     For Each mtv In tv.Nodes
 
 
-                        If mtv Is mtv1.Parent OrElse (mtv1.Level = 2 AndAlso mtv Is mtv1.Parent.Parent) Then
+                        If mtv Is mtv1 OrElse mtv Is mtv1.Parent OrElse (mtv1.Level = 2 AndAlso mtv Is mtv1.Parent.Parent) Then
 
 
                             ' The IDs and door codes are read before the delete, so they can still
                             ' be handed back to the counters once the rows are gone.
-                            AdoNet.DataTableTo("Select ID,code From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv1) & ")")
-                            AdoNet.CommandTo("Delete From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv1) & ")")
-
-                            '恢复序列号，以免被占用了序号
-                            For i = 0 To AdoNet.Counts("") - 1
-                                seed.ResetSeed(CStr(Val(AdoNet.RowItem(i, "ID"))))
-                                '恢复序列号，以免被占用了序号
-                                seedDoorNo.ResetSeed(CStr(Val(AdoNet.RowItem(i, "code"))))
-                            Next i
-                            Exit For
-                        ElseIf mtv Is mtv1 Then
-
-                            AdoNet.DataTableTo("Select ID,code From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv) & ")")
-                            AdoNet.CommandTo("Delete From XiaoQu_YeZhuInfo Where ID In (" & OwnerIDs(mtv) & ")")
+                            Dim IDs As String = OwnerIDs(mtv1)
+                            AdoNet.DataTableTo("Select ID,code From XiaoQu_YeZhuInfo Where ID In (" & IDs & ")")
+                            AdoNet.CommandTo("Delete From XiaoQu_YeZhuInfo Where ID In (" & IDs & ")")
 
                             '恢复序列号，以免被占用了序号
                             For i = 0 To AdoNet.Counts("") - 1
